@@ -1,0 +1,238 @@
+using System;
+using System.Collections.Generic;
+using System.Text;
+using Valvolio.Midi.Chords;
+using Valvolio.Midi.Instruments;
+
+namespace Valvolio.Midi.Optimizers
+{
+    public class PlayChord : List<AbstractNoteLocation>, IComparable<PlayChord>
+    {
+        int _averageLocationMajor = -999999999;
+        int _averageLocationMinor = -999999999;
+
+        int _maxMajorLocation = -999999999;
+        int _minMajorLocation = -999999999;
+        int _maxMinorLocation = -999999999;
+        int _minMinorLocation = -999999999;
+
+        public PlayChord(AbstractInstrument Instrument, MidiChord Chord)
+        {
+            this.Instrument = Instrument;
+            this.Chord = Chord;
+        }
+
+        #region Properties
+
+        public MidiChord Chord { get; private set; }
+        public AbstractInstrument Instrument { get; private set; }
+
+        #endregion Properties
+
+        #region Methods
+
+        #region Private
+
+        private void GetMinMaxMajor(ref int maxMajorLocation, ref int minMajorLocation)
+        {
+            if (_maxMajorLocation < 0)
+            {
+                if (Count > 0)
+                {
+                    _maxMajorLocation = -999999999;
+                    _minMajorLocation = 999999999;
+                    foreach (AbstractNoteLocation nl in this)
+                    {
+                        if (nl.LocationMajor > _maxMajorLocation)
+                            _maxMajorLocation = nl.LocationMajor;
+
+                        if (nl.LocationMajor < _minMajorLocation)
+                            _minMajorLocation = nl.LocationMajor;
+                    }
+                }
+                else
+                    _maxMajorLocation = _minMajorLocation = 0;
+            }
+            maxMajorLocation = _maxMajorLocation;
+            minMajorLocation = _minMajorLocation;
+        }
+
+        private void GetMinMaxMinor(ref int maxMinorLocation, ref int minMinorLocation)
+        {
+            if (_maxMinorLocation < 0)
+            {
+                if (Count > 0)
+                {
+                    _maxMinorLocation = -999999999;
+                    _minMinorLocation = 999999999;
+                    foreach (AbstractNoteLocation nl in this)
+                    {
+                        if (nl.LocationMinor > _maxMinorLocation)
+                            _maxMinorLocation = nl.LocationMinor;
+
+                        if (nl.LocationMinor < _minMinorLocation)
+                            _minMinorLocation = nl.LocationMinor;
+                    }
+                }
+                else
+                    _maxMinorLocation = _minMinorLocation = 0;
+            }
+            maxMinorLocation = _maxMinorLocation;
+            minMinorLocation = _minMinorLocation;
+        }
+
+        private void GetChordCost(ref int majorCost, ref int minorCost)
+        {
+            if (this.Count > 0)
+            {
+                int maxMajor = -1;
+                int minMajor = 999999999;
+
+                int maxMinor = -1;
+                int minMinor = 999999999;
+
+                GetMinMaxMajor(ref maxMajor, ref minMajor);
+                GetMinMaxMinor(ref maxMinor, ref minMinor);
+
+                majorCost = maxMajor - minMajor;
+                minorCost = maxMinor - minMinor;
+            }
+        }
+
+        #endregion Private
+
+        #endregion Methods
+
+        #region Properties
+
+        internal int AverageLocationMajor
+        {
+            get
+            {
+                if (_averageLocationMajor < 0)
+                {
+                    if (Count > 0)
+                    {
+                        int maxMajor = -1;
+                        int minMajor = 999999999;
+                        GetMinMaxMajor(ref maxMajor, ref minMajor);
+                        _averageLocationMajor = (int)((minMajor + ((maxMajor - minMajor) / 2.0)) * 1000);
+                    }
+                    else
+                        _averageLocationMajor = 0;
+                }
+                return _averageLocationMajor;
+            }
+        }
+
+        internal int AverageLocationMinor
+        {
+            get
+            {
+                if (_averageLocationMinor < 0)
+                {
+                    if (Count > 0)
+                    {
+                        int maxMinor = -1;
+                        int minMinor = 999999999;
+                        GetMinMaxMinor(ref maxMinor, ref minMinor);
+
+                        return (int)((minMinor + ((maxMinor - minMinor) / 2.0)) * 1000);
+                    }
+                    _averageLocationMinor = 0;
+                }
+                return _averageLocationMinor;
+            }
+        }
+
+        #endregion Properties
+
+        #region IComparable<PlayChord> Members
+
+        public int CompareTo(PlayChord other)
+        {
+            int maxMajorBit1 = 0;
+            int minMajorBit1 = 0;
+            int maxMajorBit2 = 0;
+            int minMajorBit2 = 0;
+            GetChordCost(ref maxMajorBit1, ref minMajorBit1);
+            other.GetChordCost(ref maxMajorBit2, ref minMajorBit2);
+
+            if (this.Instrument.OptimizedAxis == AbstractInstrument.OptimizeAxis.Minor)
+            {
+                if (minMajorBit1 < minMajorBit2)
+                    return -1;
+                else if (minMajorBit1 == minMajorBit2)
+                {
+                    if (maxMajorBit1 < maxMajorBit2)
+                        return -1;
+                    else if (maxMajorBit1 == maxMajorBit2)
+                    {
+                        float minorAvg1 = this.AverageLocationMinor;
+                        float minorAvg2 = other.AverageLocationMinor;
+
+                        if (minorAvg1 < minorAvg2)
+                            return -1;
+                        else if (minorAvg1 == minorAvg2)
+                        {
+                            return 0;
+                        }
+                    }
+                }
+            }
+            else
+            {
+                if (maxMajorBit1 < maxMajorBit2)
+                    return -1;
+                else if (maxMajorBit1 == maxMajorBit2)
+                {
+                    if (minMajorBit1 < minMajorBit2)
+                        return -1;
+                    else if (minMajorBit1 == minMajorBit2)
+                    {
+                        float majorAvg1 = this.AverageLocationMajor;
+                        float majorAvg2 = other.AverageLocationMajor;
+
+                        if (majorAvg1 < majorAvg2)
+                            return -1;
+                        else if (majorAvg1 == majorAvg2)
+                        {
+                            return 0;
+                        }
+                    }
+                }
+            }
+            return 1;
+        }
+
+        #endregion
+
+        public override string ToString()
+        {
+            StringBuilder sb = new StringBuilder();
+            int maxMajorBit = 0;
+            int minMajorBit = 0;
+            this.GetChordCost(ref maxMajorBit, ref minMajorBit);
+
+            sb.Append("Chord(");
+            sb.Append(this.Count);
+            sb.Append(")");
+            foreach (AbstractNoteLocation nl in this)
+            {
+                sb.Append(" ");
+                sb.Append(nl.LocationMajor);
+                sb.Append("/");
+                sb.Append(nl.LocationMinor);
+            }
+            sb.Append(" Cost=");
+            sb.Append(maxMajorBit);
+            sb.Append("/");
+            sb.Append(minMajorBit);
+            sb.Append(" Avg=");
+            sb.Append(this.AverageLocationMajor);
+            sb.Append("/");
+            sb.Append(this.AverageLocationMinor);
+            return sb.ToString();
+        }
+    }
+}
