@@ -11,7 +11,7 @@ Namespace dbo
         Public DefaultValue As String
         Public IsKeyColumn, IsAutoColumn As Boolean
 
-        Public Sub New(ColumnName As String, DataType As String, SqlDataType As String, Length As Integer, DefaultValue As String, IsKeyColumn As Boolean, IsAutoColumn As Boolean)
+        Public Sub New(ColumnName As String, DataType As String, SqlDataType As String, Length As Integer, Optional DefaultValue As String = "", Optional IsKeyColumn As Boolean = False, Optional IsAutoColumn As Boolean = False)
             Me.ColumnName = ColumnName
             Me.DataType = DataType
             Me.Length = Length

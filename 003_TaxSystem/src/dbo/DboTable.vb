@@ -7,6 +7,7 @@ Namespace dbo
 ''' never closed here.
 ''' </summary>
 Public Class DboTable
+  Inherits DBobj
 
   ' This is the base class which all of the other classes will extend.
   '   It provides base-level methods to the class.
@@ -102,7 +103,7 @@ Public Class DboTable
     Return CvtShort(Me.DataRow(columnName), defaultValue)
   End Function
 
-  Protected Function GetIntegerColumn(columnName As String, defaultValue As Integer) As Integer
+  Protected Function GetIntegerColumn(columnName As String, Optional defaultValue As Integer = 0) As Integer
     If Me.DataRow Is Nothing Then
       Return defaultValue
     End If
@@ -123,7 +124,7 @@ Public Class DboTable
     Return CvtDbl(Me.DataRow(columnName), defaultValue)
   End Function
 
-  Protected Function GetDecimalColumn(columnName As String, defaultValue As Decimal) As Decimal
+  Protected Function GetDecimalColumn(columnName As String, Optional defaultValue As Decimal = 0) As Decimal
     If Me.DataRow Is Nothing Then
       Return defaultValue
     End If
