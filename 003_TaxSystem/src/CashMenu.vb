@@ -10,7 +10,7 @@ Public Class CashMenu
 
 
         ' Each time the menu opens, the cash date is reset to today.
-        taxDates.CashDate = Now.Date
+        TaxMenu.taxDates.CashDate = Now.Date
 
         ' Cleared last so the guard in cashDate_ValueChanged covers the whole load.
         startingUp = False
@@ -27,20 +27,20 @@ Public Class CashMenu
         Dim dlg = New DueDatesBoro()
         dlg.ShowDialog(Me)
         dlg.Dispose()
-        loadTaxDates()
+        TaxMenu.loadTaxDates()
     End Sub
 
     Private Sub menuDueDatesSchool_Click(sender As Object, e As EventArgs) Handles menuDueDatesSchool.Click
 
         ' An empty CountyNo means the Boro/County due dates have not been set up yet.
-        If taxDates.CountyNo.Equals("") Then
+        If TaxMenu.taxDates.CountyNo.Equals("") Then
             MsgBox("You must set up the Due Dates, etc. for Boro/County first")
             Exit Sub
         End If
         Dim dlg = New DueDatesSchool()
         dlg.ShowDialog(Me)
         dlg.Dispose()
-        loadTaxDates()
+        TaxMenu.loadTaxDates()
 
 
     End Sub
@@ -119,11 +119,11 @@ Public Class CashMenu
     Private Sub cashDate_ValueChanged(sender As Object, e As EventArgs) Handles cashDate.ValueChanged
 
         If startingUp = False Then
-            taxDates.CashDate = cashDate.Value
-            If isDualCounty() = True Then
-                taxDates2.CashDate = cashDate.Value
+            TaxMenu.taxDates.CashDate = cashDate.Value
+            If TaxMenu.isDualCounty() = True Then
+                TaxMenu.taxDates2.CashDate = cashDate.Value
             End If
-            If Not readOnlyDatabase Then taxDates.Update()
+            If Not TaxMenu.readOnlyDatabase Then TaxMenu.taxDates.Update()
         End If
 
     End Sub
@@ -152,7 +152,7 @@ Public Class CashMenu
 
         dlg1.ShowDialog(Me)
         If Not dlg1.FileName = "" Then
-            Dim destName As String = Valvolio.Funcs.AssembleFileName(myDocsPath, "SpCash", "dat")
+            Dim destName As String = Valvolio.Funcs.AssembleFileName(TaxMenu.myDocsPath, "SpCash", "dat")
             Try
                 ' File.Delete fails on a read-only file, so that flag is cleared first. If no
                 ' earlier copy exists, GetAttributes throws and the empty Catch lets the copy go

@@ -3,8 +3,8 @@ Public Class CreditPaidPerCapita
     Dim row As DataRow = Nothing
 
     Private Sub CreditPaidPerCapita_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        GradientColor1 = formColor1
-        GradientColor2 = formColor2
+        GradientColor1 = TaxMenu.formColor1
+        GradientColor2 = TaxMenu.formColor2
 
         ' The grid always holds exactly one row; every other method indexes Rows(0).
         dgvUnpay.Rows.Add()
@@ -43,12 +43,12 @@ Public Class CreditPaidPerCapita
             Exit Sub
         End If
 
-        Dim pc As New TaxSystem.dbo.TaxPerCapita(conn, Val(acct.Text), PerCapitaType)
+        Dim pc As New TaxSystem.dbo.TaxPerCapita(TaxMenu.conn, Val(acct.Text), PerCapitaMenu.PerCapitaType)
         If Not pc.Valid Then
             Exit Sub
         End If
 
-        Dim da As New TaxSystem.dbo.TaxPerCapitaCash(conn)
+        Dim da As New TaxSystem.dbo.TaxPerCapitaCash(TaxMenu.conn)
         da.AccountNo = pc.AccountNo
         da.Type = pc.Type
         ' Negating each stored amount makes this entry offset the original payment, e.g.
@@ -67,7 +67,7 @@ Public Class CreditPaidPerCapita
             ' An empty or non-date cell makes CDate throw, so the cash date is used.
             da.DatePaid = CDate(dgvUnpay.Rows(0).Cells(1).Value)
         Catch
-            da.DatePaid = taxDates.CashDate
+            da.DatePaid = TaxMenu.taxDates.CashDate
         End Try
         ' The cash entry is written before the tax record is reset, so a failed insert leaves the
         ' tax still marked paid.
@@ -78,7 +78,7 @@ Public Class CreditPaidPerCapita
 
         pc.AmountPaid = 0
         pc.Paid = ""
-        pc.DatePaid = minDate
+        pc.DatePaid = TaxMenu.minDate
         pc.Update()
 
         clearForm()
@@ -90,14 +90,14 @@ Public Class CreditPaidPerCapita
     End Sub
 
     Private Sub acct_Leave(sender As Object, e As EventArgs) Handles acct.Leave
-        Dim pc As New TaxSystem.dbo.TaxPerCapita(conn, Val(acct.Text), PerCapitaType)
+        Dim pc As New TaxSystem.dbo.TaxPerCapita(TaxMenu.conn, Val(acct.Text), PerCapitaMenu.PerCapitaType)
 
         If Not pc.Valid Then
             row = Nothing
             Exit Sub
         End If
 
-        ok.Enabled = Not readOnlyDatabase
+        ok.Enabled = Not TaxMenu.readOnlyDatabase
         pcName.Text = pc.Name
         pcAddr1.Text = pc.Address(0)
         pcAddr2.Text = pc.Address(1)
@@ -108,7 +108,7 @@ Public Class CreditPaidPerCapita
         ' Newest non-credit cash row for this account and type, by highest Id.
         Dim sql As String = "select top 1 * from TaxPerCapitaCash where AccountNo=" + CStr(Val(acct.Text)) +
                             " and Type=? and Credit<>'X' order by Id desc;"
-        Dim adp As New OleDbDataAdapter(sql, conn)
+        Dim adp As New OleDbDataAdapter(sql, TaxMenu.conn)
         adp.SelectCommand.Parameters.AddWithValue("@Type", If(pc.Type, ""))
         Dim table As New DataTable
         adp.Fill(table)

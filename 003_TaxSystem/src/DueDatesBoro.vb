@@ -28,7 +28,7 @@ Public Class DueDatesBoro
             dgvFixed.Rows(m).Cells(2).Value = False
         Next
 
-        ok.Enabled = Not readOnlyDatabase
+        ok.Enabled = Not TaxMenu.readOnlyDatabase
 
         ' getData must run first because checkForDualCounty reads the county number it places in
         ' pc1 and pc2.
@@ -46,28 +46,28 @@ Public Class DueDatesBoro
 
             Dim countyNum As String = "2201"
 
-            Dim td As New TaxDates(conn, countyNum)
+            Dim td As New TaxDates(TaxMenu.conn, countyNum)
             ' A new record is built only when the current one is not Valid. The insert is skipped
             ' on a read-only database, but the record is still adopted.
-            If Not taxDates.Valid Then
+            If Not TaxMenu.taxDates.Valid Then
                 td.CountyNo = countyNum
-                If Not readOnlyDatabase Then td.Insert()
-                taxDates = td
+                If Not TaxMenu.readOnlyDatabase Then td.Insert()
+                TaxMenu.taxDates = td
                 editTaxDates = td
             End If
 
             countyNum = "2202"
-            td = New TaxDates(conn, countyNum)
-            If Not taxDates2.Valid Then
+            td = New TaxDates(TaxMenu.conn, countyNum)
+            If Not TaxMenu.taxDates2.Valid Then
                 td.CountyNo = countyNum
-                If Not readOnlyDatabase Then td.Insert()
-                taxDates2 = td
+                If Not TaxMenu.readOnlyDatabase Then td.Insert()
+                TaxMenu.taxDates2 = td
             End If
 
             ' Both records are then marked Valid, so later saves take the Update path instead of
             ' Insert.
-            taxDates.Valid = True
-            taxDates2.Valid = True
+            TaxMenu.taxDates.Valid = True
+            TaxMenu.taxDates2.Valid = True
         End If
 
     End Sub
@@ -114,7 +114,7 @@ Public Class DueDatesBoro
             disc98.Checked = editTaxDates.TwpPercent.Equals("X")
 
             For m = 0 To 7
-                dgvMillage.Rows(m).Cells(0).Value = editTaxDates.taxDesc(m)
+                dgvMillage.Rows(m).Cells(0).Value = editTaxDates.CtyDesc(m)
                 dgvMillage.Rows(m).Cells(1).Value = editTaxDates.County(m).Equals("Y")
                 ' Millage is stored scaled by 10000, so 123456 shows as 12.3456. updateData
                 ' multiplies it back.
@@ -180,7 +180,7 @@ Public Class DueDatesBoro
 
     Private Function updateData() As Boolean
         ' On a read-only database this returns True, so Ok closes the dialog without saving.
-        If readOnlyDatabase Then Return True
+        If TaxMenu.readOnlyDatabase Then Return True
 
 
         If pc1.Text.Length < 2 Or pc2.Text.Length < 2 Then
@@ -189,7 +189,7 @@ Public Class DueDatesBoro
             Return False
         End If
 
-        editTaxDates.Conn = conn
+        editTaxDates.Conn = TaxMenu.conn
         ' A changed county number marks the record not Valid, so it is inserted under the new key
         ' instead of updating the old one.
         If Not editTaxDates.CountyNo.Equals(pc1.Text & pc2.Text) Then
@@ -212,9 +212,9 @@ Public Class DueDatesBoro
 
         For m = 0 To 7
             If Not dgvMillage.Rows(m).Cells(0).Value Is Nothing Then
-                editTaxDates.taxDesc(m) = dgvMillage.Rows(m).Cells(0).Value.ToString()
+                editTaxDates.CtyDesc(m) = dgvMillage.Rows(m).Cells(0).Value.ToString()
             Else
-                editTaxDates.taxDesc(m) = ""
+                editTaxDates.CtyDesc(m) = ""
             End If
             editTaxDates.County(m) = If(CBool(dgvMillage.Rows(m).Cells(1).Value), "Y", "N")
             ' Val turns a blank or non-numeric cell into 0.
@@ -278,7 +278,7 @@ Public Class DueDatesBoro
                 countyParam = editTaxDates.CountyNo
             End If
 
-            Dim dcmd As OleDbCommand = New OleDbCommand(sql, conn)
+            Dim dcmd As OleDbCommand = New OleDbCommand(sql, TaxMenu.conn)
             ' OLE DB matches ? placeholders by position, so the parameter name is not used.
             If countyParam IsNot Nothing Then dcmd.Parameters.AddWithValue("@CountyNo", countyParam)
             dcmd.ExecuteNonQuery()
@@ -305,8 +305,8 @@ Public Class DueDatesBoro
         ' The current county is saved before switching, and the result is not checked. Previous
         ' only moves from the second record to the first.
         updateData()
-        If editTaxDates.CountyNo.Equals(taxDates2.CountyNo) Then
-            editTaxDates = taxDates
+        If editTaxDates.CountyNo.Equals(TaxMenu.taxDates2.CountyNo) Then
+            editTaxDates = TaxMenu.taxDates
             getData()
         Else
             MsgBox("No more counties.")
@@ -315,8 +315,8 @@ Public Class DueDatesBoro
 
     Private Sub nextCounty_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles nextCounty.LinkClicked
         updateData()
-        If editTaxDates.CountyNo.Equals(taxDates.CountyNo) Then
-            editTaxDates = taxDates2
+        If editTaxDates.CountyNo.Equals(TaxMenu.taxDates.CountyNo) Then
+            editTaxDates = TaxMenu.taxDates2
             getData()
         Else
             MsgBox("No more counties.")

@@ -26,7 +26,7 @@ Public Class DueDatesIntBoro
         priorYear.Text = taxPriorHeader.PrevYear.ToString
         heading.Text = taxHeader.CtyMessage
         For i As Integer = 0 To 7
-            dgvMillage.Rows(i).Cells(0).Value = taxHeader.TaxDesc(i)
+            dgvMillage.Rows(i).Cells(0).Value = taxHeader.CtyDesc(i)
             dgvMillage.Rows(i).Cells(1).Value = taxHeader.County(i).Equals("Y")
             ' Stored millage is 10000 times the rate, so a stored 125000 shows as 12.5.
             dgvMillage.Rows(i).Cells(2).Value = taxHeader.CtyMillage(i) / 10000
@@ -61,8 +61,8 @@ Public Class DueDatesIntBoro
         taxHeader.PrevYear = Val(prevYear.Text)
         taxHeader.CtyMessage = heading.Text
         For i As Integer = 0 To 7
-            taxHeader.TaxDesc(i) = dgvMillage.Rows(i).Cells(0).Value.ToString
-            If taxHeader.TaxDesc(i) Is Nothing Then taxHeader.TaxDesc(i) = ""
+            taxHeader.CtyDesc(i) = dgvMillage.Rows(i).Cells(0).Value.ToString
+            If taxHeader.CtyDesc(i) Is Nothing Then taxHeader.CtyDesc(i) = ""
             taxHeader.County(i) = If(dgvMillage.Rows(i).Cells(1).Value, "Y", "N")
             ' This reverses the load scaling, so 12.5 typed is saved as 125000. An empty cell
             ' saves as 0.

@@ -10,10 +10,10 @@ Public Class EnterPaidPerCapita
     Dim startingUp As Boolean = True
 
     Private Sub EnterPaidPerCapita_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        GradientColor1 = formColor1
-        GradientColor2 = formColor2
+        GradientColor1 = TaxMenu.formColor1
+        GradientColor2 = TaxMenu.formColor2
         th = TaxMenu.getFirstPerCapitaHead()
-        datePaid.Value = taxDates.CashDate
+        datePaid.Value = TaxMenu.taxDates.CashDate
         ' Pending messages run while startingUp is still True, so any handlers they raise skip the
         ' account and amount refresh.
         Application.DoEvents()
@@ -30,7 +30,7 @@ Public Class EnterPaidPerCapita
         discountAmount = 0
         penaltyAmount = 0
         ' Val returns 0 for text with no leading digits.
-        taxPerCap = New dbo.TaxPerCapita(conn, Val(acct.Text), PerCapitaType)
+        taxPerCap = New dbo.TaxPerCapita(TaxMenu.conn, Val(acct.Text), PerCapitaMenu.PerCapitaType)
         If taxPerCap.Valid Then
             propName.Text = taxPerCap.Name
             propAdd1.Text = taxPerCap.Address(0)
@@ -41,7 +41,7 @@ Public Class EnterPaidPerCapita
             If paid.Checked Then
                 datePaid.Value = taxPerCap.DatePaid
             Else
-                datePaid.Value = taxDates.CashDate
+                datePaid.Value = TaxMenu.taxDates.CashDate
             End If
             amtChange()
             Me.ok.Enabled = Not paid.Checked
@@ -54,7 +54,7 @@ Public Class EnterPaidPerCapita
     Private Sub acct_Leave(sender As Object, e As EventArgs) Handles acct.Leave
         ' This is set before the lookup; if the account is not found it stays enabled, and
         ' ok_Click then only clears the form because Valid is false.
-        ok.Enabled = Not readOnlyDatabase
+        ok.Enabled = Not TaxMenu.readOnlyDatabase
         changeAcct()
     End Sub
 
@@ -70,7 +70,7 @@ Public Class EnterPaidPerCapita
         penAmt.Text = ""
         paid.Checked = False
         ok.Enabled = False
-        datePaid.Value = taxDates.CashDate
+        datePaid.Value = TaxMenu.taxDates.CashDate
         checkNo.Text = ""
         amtDue.Text = ""
     End Sub
@@ -81,7 +81,7 @@ Public Class EnterPaidPerCapita
         ' th is loaded only in Load, so rate lookups must wait until startingUp is cleared.
         If startingUp Then Exit Sub
 
-        If PerCapitaType.Equals("1") Then
+        If PerCapitaMenu.PerCapitaType.Equals("1") Then
             faceAmt.Text = Format(Round(Val(headCount.Text) * (th.CtyRate(0) + th.CtyRate(1)), 2), "####0.00")
         Else
             faceAmt.Text = Format(Round(Val(headCount.Text) * (th.SchRate(0) + th.SchRate(1)), 2), "####0.00")
@@ -139,11 +139,11 @@ Public Class EnterPaidPerCapita
                 taxPerCap.DatePaid = datePaid.Value()
                 taxPerCap.AmountPaid = Val(amtDue.Text)
 
-                Dim ptc As New dbo.TaxPerCapitaCash(conn)
+                Dim ptc As New dbo.TaxPerCapitaCash(TaxMenu.conn)
 
                 ptc.AccountNo = Val(acct.Text)
-                ptc.Type = PerCapitaType
-                If PerCapitaType.Equals("1") Then
+                ptc.Type = PerCapitaMenu.PerCapitaType
+                If PerCapitaMenu.PerCapitaType.Equals("1") Then
                     ptc(0) = Math.Round(h * th.CtyRate(0), 2)
                     ptc(1) = Math.Round(h * th.CtyRate(1), 2)
                 Else

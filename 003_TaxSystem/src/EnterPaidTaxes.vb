@@ -371,10 +371,10 @@ Public Class EnterPaidTaxes
                     Select Case instNo - 1
                         Case 0
                             If paySchoolFace OrElse paySchoolPenalty Then
-                                taxDaily.SchFace(index) = taxCoupons.FaceAmount1(index)
+                                taxDaily.SchFace(index) = taxCoupons.FaceAmount1_(index)
                             End If
                             If paySchoolPenalty Then
-                                taxDaily.SchPenalty(index) = taxCoupons.PenaltyAmount1(index)
+                                taxDaily.SchPenalty(index) = taxCoupons.PenaltyAmount1_(index)
                             End If
                             If (paySchoolFace OrElse paySchoolDiscount OrElse paySchoolPenalty) AndAlso Val(partialAmt.Text) = 0 Then
                                 If paySchoolFace OrElse paySchoolPenalty Then
@@ -386,38 +386,38 @@ Public Class EnterPaidTaxes
                             End If
                         Case 1
                             If paySchoolFace OrElse paySchoolPenalty Then
-                                taxDaily.SchFace(index) = taxCoupons.FaceAmount2(index)
+                                taxDaily.SchFace(index) = taxCoupons.FaceAmount2_(index)
                             End If
                             If paySchoolPenalty Then
-                                taxDaily.SchPenalty(index) = taxCoupons.PenaltyAmount2(index)
+                                taxDaily.SchPenalty(index) = taxCoupons.PenaltyAmount2_(index)
                             End If
                         Case 2
                             If paySchoolFace OrElse paySchoolPenalty Then
-                                taxDaily.SchFace(index) = taxCoupons.FaceAmount3(index)
+                                taxDaily.SchFace(index) = taxCoupons.FaceAmount3_(index)
                             End If
                             If paySchoolPenalty Then
-                                taxDaily.SchPenalty(index) = taxCoupons.PenaltyAmount3(index)
+                                taxDaily.SchPenalty(index) = taxCoupons.PenaltyAmount3_(index)
                             End If
                         Case 3
                             If paySchoolFace OrElse paySchoolPenalty Then
-                                taxDaily.SchFace(index) = taxCoupons.FaceAmount4(index)
+                                taxDaily.SchFace(index) = taxCoupons.FaceAmount4_(index)
                             End If
                             If paySchoolPenalty Then
-                                taxDaily.SchPenalty(index) = taxCoupons.PenaltyAmount4(index)
+                                taxDaily.SchPenalty(index) = taxCoupons.PenaltyAmount4_(index)
                             End If
                         Case 4
                             If paySchoolFace OrElse paySchoolPenalty Then
-                                taxDaily.SchFace(index) = taxCoupons.FaceAmount5(index)
+                                taxDaily.SchFace(index) = taxCoupons.FaceAmount5_(index)
                             End If
                             If paySchoolPenalty Then
-                                taxDaily.SchPenalty(index) = taxCoupons.PenaltyAmount5(index)
+                                taxDaily.SchPenalty(index) = taxCoupons.PenaltyAmount5_(index)
                             End If
                         Case 5
                             If paySchoolFace OrElse paySchoolPenalty Then
-                                taxDaily.SchFace(index) = taxCoupons.FaceAmount6(index)
+                                taxDaily.SchFace(index) = taxCoupons.FaceAmount6_(index)
                             End If
                             If paySchoolPenalty Then
-                                taxDaily.SchPenalty(index) = taxCoupons.PenaltyAmount6(index)
+                                taxDaily.SchPenalty(index) = taxCoupons.PenaltyAmount6_(index)
                             End If
                     End Select
                 Else
@@ -779,57 +779,57 @@ Public Class EnterPaidTaxes
             Select Case instNo - 1
                 Case 0
                     For index = 0 To 3
-                        sfaceTot += taxCoupons.FaceAmount1(index)
+                        sfaceTot += taxCoupons.FaceAmount1_(index)
                     Next
                     sfaceTot += taxCoupons.SchPerCapFace
                     spenaTot = sfaceTot
                     For index = 0 To 3
-                        spenaTot += taxCoupons.PenaltyAmount1(index)
+                        spenaTot += taxCoupons.PenaltyAmount1_(index)
                     Next
 
                 Case 1
                     For index = 0 To 3
-                        sfaceTot += taxCoupons.FaceAmount2(index)
+                        sfaceTot += taxCoupons.FaceAmount2_(index)
                     Next
                     spenaTot = sfaceTot
                     For index = 0 To 3
-                        spenaTot += taxCoupons.PenaltyAmount2(index)
+                        spenaTot += taxCoupons.PenaltyAmount2_(index)
                     Next
 
                 Case 2
                     For index = 0 To 3
-                        sfaceTot += taxCoupons.FaceAmount3(index)
+                        sfaceTot += taxCoupons.FaceAmount3_(index)
                     Next
                     spenaTot = sfaceTot
                     For index = 0 To 3
-                        spenaTot += taxCoupons.PenaltyAmount3(index)
+                        spenaTot += taxCoupons.PenaltyAmount3_(index)
                     Next
 
                 Case 3
                     For index = 0 To 3
-                        sfaceTot += taxCoupons.FaceAmount4(index)
+                        sfaceTot += taxCoupons.FaceAmount4_(index)
                     Next
                     spenaTot = sfaceTot
                     For index = 0 To 3
-                        spenaTot += taxCoupons.PenaltyAmount4(index)
+                        spenaTot += taxCoupons.PenaltyAmount4_(index)
                     Next
 
                 Case 4
                     For index = 0 To 3
-                        sfaceTot += taxCoupons.FaceAmount5(index)
+                        sfaceTot += taxCoupons.FaceAmount5_(index)
                     Next
                     spenaTot = sfaceTot
                     For index = 0 To 3
-                        spenaTot += taxCoupons.PenaltyAmount5(index)
+                        spenaTot += taxCoupons.PenaltyAmount5_(index)
                     Next
 
                 Case 5
                     For index = 0 To 3
-                        sfaceTot += taxCoupons.FaceAmount6(index)
+                        sfaceTot += taxCoupons.FaceAmount6_(index)
                     Next
                     spenaTot = sfaceTot
                     For index = 0 To 3
-                        spenaTot += taxCoupons.PenaltyAmount6(index)
+                        spenaTot += taxCoupons.PenaltyAmount6_(index)
                     Next
 
             End Select

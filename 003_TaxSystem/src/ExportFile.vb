@@ -124,9 +124,9 @@ Public Class ExportFile
                         ' Substring(0, 2) throws if CountyNo is shorter than two characters. The
                         ' catch then reports it and stops the export.
                         sb.Append(csv(TaxMenu.taxDates.CountyNo.Substring(0, 2) & "-" & taxmaster.ParcelNo) & ",")
-                        sb.Append(csv(taxmaster.Name1) & ",")
-                        sb.Append(csv(taxmaster.Name2) & ",")
-                        sb.Append(csv(taxmaster.Name3) & ",")
+                        sb.Append(csv(taxmaster.OwnerName(0)) & ",")
+                        sb.Append(csv(taxmaster.OwnerName(1)) & ",")
+                        sb.Append(csv(taxmaster.OwnerName(2)) & ",")
                         sb.Append(csv(taxmaster.Address(0)) & ",")
                         sb.Append(csv(taxmaster.PropDesc(0)) & ",")
                         If taxmaster.PaidBoro.Equals("X") Then

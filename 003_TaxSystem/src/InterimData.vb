@@ -11,17 +11,17 @@ Public Class InterimData
     End Sub
 
     Private Sub InterimData_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        GradientColor1 = mainColor1
-        GradientColor2 = mainColor2
+        GradientColor1 = TaxMenu.mainColor1
+        GradientColor2 = TaxMenu.mainColor2
 
-        p1.Text = taxDates.CountyNo.Substring(0, 2)
-        p2.Text = taxDates.CountyNo.Substring(2)
+        p1.Text = TaxMenu.taxDates.CountyNo.Substring(0, 2)
+        p2.Text = TaxMenu.taxDates.CountyNo.Substring(2)
         ' The search box takes the place of the parcel boxes, and only one of them is shown at a
         ' time.
         search.Left = p1.Left
         searchType.SelectedIndex = 0
 
-        delete.Enabled = Not readOnlyDatabase
+        delete.Enabled = Not TaxMenu.readOnlyDatabase
         ' The timer puts off the first query until after Load, and it is disabled on its first
         ' tick so it fires only once.
         oneShot.Enabled = True
@@ -82,7 +82,7 @@ Public Class InterimData
                 "from TaxInterim ti " &
                 tSearch &
                 "order by " & order & ";"
-            Dim da = New OleDb.OleDbDataAdapter(sql, conn)
+            Dim da = New OleDb.OleDbDataAdapter(sql, TaxMenu.conn)
             For Each value In values
                 da.SelectCommand.Parameters.AddWithValue("?", value)
             Next
@@ -177,7 +177,7 @@ Public Class InterimData
         Dim i = dgvBill.CurrentRow.Index
         If i >= 0 Then
             Dim billNo$ = dgvBill.Rows(i).Cells("billNo").Value.ToString
-            Dim b As New dbo.TaxInterim(conn, CInt(Val(billNo)))
+            Dim b As New dbo.TaxInterim(TaxMenu.conn, CInt(Val(billNo)))
             ' A missing bill gets a message and no confirmation.
             If b.Valid Then
                 If MsgBox("Delete Bill #" & billNo & ". Are you sure?", vbYesNo, "Are You Sure?") = MsgBoxResult.Yes Then

@@ -1,6 +1,6 @@
 Public Class ParcelData
     Dim useBarcode As Boolean
-    Dim td As dbo.TaxDates = getTaxDates()
+    Dim td As dbo.TaxDates = TaxMenu.getTaxDates()
 
     ' ***************************************************************************** 
     ' * Barcode turns on a text box to enter data into that gets put into the
@@ -26,8 +26,8 @@ Public Class ParcelData
         End If
     End Sub
     Private Sub ParcelData_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        GradientColor1 = mainColor1
-        GradientColor2 = mainColor2
+        GradientColor1 = TaxMenu.mainColor1
+        GradientColor2 = TaxMenu.mainColor2
 
         ' Default the parcel number to the county number
         If td.CountyNo.Length >= 4 Then
@@ -77,7 +77,7 @@ Public Class ParcelData
             sql = "select ParcelNo, OwnerName1, OwnerName2 + chr(13) + chr(10) + OwnerName3 + chr(13) + chr(10) + Address1 as Address, " &
                     "PropDesc1 + chr(13) + chr(10) + PropDesc2 + chr(13) + chr(10) + PropDesc3 + chr(13) + chr(10) + PropDesc4 as Description from TaxMaster " &
                     wh & "order by " & oderBy & ";"
-            da = New OleDb.OleDbDataAdapter(sql, conn)
+            da = New OleDb.OleDbDataAdapter(sql, TaxMenu.conn)
             ' OLE DB binds parameters by position, so the name is not used. The trailing % makes
             ' this a prefix match, and an empty search lists every parcel.
             da.SelectCommand.Parameters.AddWithValue("@search", name & "%")

@@ -6,8 +6,8 @@ Public Class PrintInterimReceipts
     Private printToFileName As String
 
     Private Sub PrintCashReceiptsRegister_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        GradientColor1 = formColor1
-        GradientColor2 = formColor2
+        GradientColor1 = TaxMenu.formColor1
+        GradientColor2 = TaxMenu.formColor2
     End Sub
     Private Sub queryInterimReceipts(ByVal credit As Boolean)
         Dim sql As String
@@ -44,7 +44,7 @@ Public Class PrintInterimReceipts
         End If
         sql = "select * from TaxInterim where " + whereClause +
             " order by " + orderBy + ";"
-        da = New OleDb.OleDbDataAdapter(sql, conn)
+        da = New OleDb.OleDbDataAdapter(sql, TaxMenu.conn)
         dt = New DataTable
         da.Fill(dt)
         da.Dispose()
@@ -95,22 +95,22 @@ Public Class PrintInterimReceipts
 
             Dim pd As New System.Drawing.Printing.PrintDocument()
             prior = False
-            pd.PrinterSettings.PrinterName = printerName
+            pd.PrinterSettings.PrinterName = TaxMenu.printerName
             pd.DefaultPageSettings.Margins = New System.Drawing.Printing.Margins(
-            0 + printAdjX, 25, 50, 25)
+            0 + TaxMenu.printAdjX, 25, 50, 25)
             pd.DocumentName = "Interim Receipts"
             printObj = New PrintObject(printToFile, printToFileName)
             AddHandler printObj.BeginPrint, AddressOf pd_BeginPrintCashRecepts
             AddHandler printObj.PrintPage, AddressOf pd_PrintCashRecepts
 
-            printObj.zoom = printZoom
+            printObj.zoom = TaxMenu.printZoom
 
-            printObj.Print(pd, printPreview, Me)
+            printObj.Print(pd, TaxMenu.printPreview, Me)
             ' The zoom chosen in preview is carried over to the next print.
-            printZoom = printObj.zoom
+            TaxMenu.printZoom = printObj.zoom
             pd.Dispose()
             ' The message is skipped only for an on-screen preview.
-            If Not printPreview Or printToFile Then
+            If Not TaxMenu.printPreview Or printToFile Then
                 MsgBox("Done.")
             End If
         Else
@@ -177,7 +177,7 @@ Public Class PrintInterimReceipts
     End Function
 
     Private Sub pd_PrintCashRecepts(ByVal sender As Object, ByVal ev As System.Drawing.Printing.PrintPageEventArgs)
-        Dim fullCountyNo As String = taxDates.CountyNo.Substring(0, 2) + "-" + taxDates.CountyNo.Substring(2)
+        Dim fullCountyNo As String = TaxMenu.taxDates.CountyNo.Substring(0, 2) + "-" + TaxMenu.taxDates.CountyNo.Substring(2)
         Dim totalsToPrint As Boolean = False
 
         Dim face As Decimal
@@ -191,17 +191,17 @@ Public Class PrintInterimReceipts
         Dim prt As String = ""
         Dim more As Boolean = False
 
-        Dim ta As New dbo.TaxInterimAmount(conn)
+        Dim ta As New dbo.TaxInterimAmount(TaxMenu.conn)
         printObj.newPage(ev.Graphics, ev.MarginBounds)
 
-        Dim regularFont As Font = getRegularFont(10)
-        Dim boldFont As Font = getBoldFont(10)
-        Dim printFont As Font = getRegularFont(7.2F)
+        Dim regularFont As Font = TaxMenu.getRegularFont(10)
+        Dim boldFont As Font = TaxMenu.getBoldFont(10)
+        Dim printFont As Font = TaxMenu.getRegularFont(7.2F)
         printObj.printFont = printFont
 
-        printObj.printTextCenteredLine(taxDates.TwpName)
+        printObj.printTextCenteredLine(TaxMenu.taxDates.TwpName)
 
-        printObj.printText("DATE: " + Format(taxDates.CashDate, "MM/dd/yyyy"))
+        printObj.printText("DATE: " + Format(TaxMenu.taxDates.CashDate, "MM/dd/yyyy"))
         If totalsOnly.Checked Then
             prt = "TOTALS ONLY"
         ElseIf orderParcel.Checked Then
@@ -490,9 +490,9 @@ NextRowIdx:
         Dim twpHead As dbo.TaxInterimHead
 
         If prior Then
-            twpHead = getPriorYearInterimHead()
+            twpHead = TaxMenu.getPriorYearInterimHead()
         Else
-            twpHead = getFirstInterimHead()
+            twpHead = TaxMenu.getFirstInterimHead()
         End If
 
         Dim faceLoop As Decimal = 0
@@ -574,9 +574,9 @@ NextRowIdx:
         Next i
 
         For i = 0 To 2
-            If Not taxDates.Fix(i).Trim.Equals("") Then
+            If Not TaxMenu.taxDates.Fix(i).Trim.Equals("") Then
                 sb = New StringBuilder
-                sb.Append(printObj.formatLeftText(taxDates.Fix(i), 30))
+                sb.Append(printObj.formatLeftText(TaxMenu.taxDates.Fix(i), 30))
                 sb.Append(printObj.formatNum(twpFixedFace(i), 10, True) + "   ")
                 sb.Append(printObj.formatNum(twpFixedDisc(i), 10, True) + "   ")
                 sb.Append(printObj.formatNum(twpFixedPena(i), 10, True) + "   ")

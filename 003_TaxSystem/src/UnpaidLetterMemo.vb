@@ -1,9 +1,9 @@
 Public Class UnpaidLetterMemo
     Private Sub UnpaidLetterMemo_Load(sender As Object, e As EventArgs) Handles Me.Load
 
-        GradientColor1 = mainColor1
-        GradientColor2 = mainColor2
-        ok.Enabled = Not readOnlyDatabase
+        GradientColor1 = TaxMenu.mainColor1
+        GradientColor2 = TaxMenu.mainColor2
+        ok.Enabled = Not TaxMenu.readOnlyDatabase
         fillMemoType()
 
     End Sub
@@ -13,7 +13,7 @@ Public Class UnpaidLetterMemo
     ''' </summary>
     Private Sub fillMemoType()
         Dim sSQL As String = "select * from refUnpaidLetterTypes order by Letter;"
-        Dim da As New OleDb.OleDbDataAdapter(sSQL, conn)
+        Dim da As New OleDb.OleDbDataAdapter(sSQL, TaxMenu.conn)
         Dim dt As New DataTable
         da.Fill(dt)
         da.Dispose()
@@ -27,7 +27,7 @@ Public Class UnpaidLetterMemo
 
     Private Sub ok_Click(sender As Object, e As EventArgs) Handles ok.Click
         If memoType.SelectedValue Is Nothing Then Exit Sub
-        Dim ul As New dbo.TaxUnpaidLetters(conn, memoType.SelectedValue.ToString)
+        Dim ul As New dbo.TaxUnpaidLetters(TaxMenu.conn, memoType.SelectedValue.ToString)
         ul.Txt = memo.Text
         ' A type with no saved text has no row yet, so the first save inserts one.
         If ul.Valid Then
@@ -44,7 +44,7 @@ Public Class UnpaidLetterMemo
     End Sub
 
     Private Sub memoType_SelectedIndexChanged(sender As Object, e As EventArgs) Handles memoType.SelectedIndexChanged
-        Dim ul As New dbo.TaxUnpaidLetters(conn, memoType.SelectedValue.ToString)
+        Dim ul As New dbo.TaxUnpaidLetters(TaxMenu.conn, memoType.SelectedValue.ToString)
         If ul.Valid Then
             memo.Text = ul.Txt
         Else

@@ -1,8 +1,8 @@
 Public Class UnpaidLetterNewMemoType
     Private Sub UnpaidLetterNewMemoType_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        GradientColor1 = formColor1
-        GradientColor2 = formColor2
-        ok.Enabled = Not readOnlyDatabase
+        GradientColor1 = TaxMenu.formColor1
+        GradientColor2 = TaxMenu.formColor2
+        ok.Enabled = Not TaxMenu.readOnlyDatabase
     End Sub
 
     Private Sub cancel_Click(sender As Object, e As EventArgs) Handles cancel.Click
@@ -14,7 +14,7 @@ Public Class UnpaidLetterNewMemoType
         If Not memoType.Text.Equals("") Then
             Dim newType As String = "A"
             Dim sSQL As String = "select top 1 Letter from refUnpaidLetterTypes order by Letter desc;"
-            Dim da As New OleDb.OleDbDataAdapter(sSQL, conn)
+            Dim da As New OleDb.OleDbDataAdapter(sSQL, TaxMenu.conn)
             Dim dt As New DataTable
             da.Fill(dt)
             If dt.Rows.Count > 0 Then
@@ -25,7 +25,7 @@ Public Class UnpaidLetterNewMemoType
             dt.Dispose()
             da.Dispose()
 
-            Dim rl As New dbo.refUnpaidLetterTypes(conn, newType)
+            Dim rl As New dbo.refUnpaidLetterTypes(TaxMenu.conn, newType)
             rl.Letter = newType
             rl.Description = memoType.Text
             If Not rl.Insert Then
