@@ -43,7 +43,7 @@ Partial Class TaxMenu
         Me.Label1.ForeColor = System.Drawing.Color.Maroon
         Me.Label1.Location = New System.Drawing.Point(40, 14)
         Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(450, 30)
+        Me.Label1.Size = New System.Drawing.Size(500, 30)
         Me.Label1.TabIndex = 0
         Me.Label1.Text = "Tax System"
         Me.Label1.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
@@ -54,7 +54,7 @@ Partial Class TaxMenu
         Me.dbName.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.dbName.Location = New System.Drawing.Point(12, 300)
         Me.dbName.Name = "dbName"
-        Me.dbName.Size = New System.Drawing.Size(506, 18)
+        Me.dbName.Size = New System.Drawing.Size(556, 18)
         Me.dbName.TabIndex = 1
         Me.dbName.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
@@ -64,7 +64,7 @@ Partial Class TaxMenu
         Me.menuCash.ForeColor = System.Drawing.SystemColors.ControlText
         Me.menuCash.Location = New System.Drawing.Point(40, 60)
         Me.menuCash.Name = "menuCash"
-        Me.menuCash.Size = New System.Drawing.Size(210, 36)
+        Me.menuCash.Size = New System.Drawing.Size(240, 36)
         Me.menuCash.TabIndex = 10
         Me.menuCash.Text = "Cash Receipts and Master Menu"
         Me.menuCash.UseVisualStyleBackColor = False
@@ -75,7 +75,7 @@ Partial Class TaxMenu
         Me.menuInterim.ForeColor = System.Drawing.SystemColors.ControlText
         Me.menuInterim.Location = New System.Drawing.Point(40, 104)
         Me.menuInterim.Name = "menuInterim"
-        Me.menuInterim.Size = New System.Drawing.Size(210, 36)
+        Me.menuInterim.Size = New System.Drawing.Size(240, 36)
         Me.menuInterim.TabIndex = 11
         Me.menuInterim.Text = "Interim Menu"
         Me.menuInterim.UseVisualStyleBackColor = False
@@ -86,7 +86,7 @@ Partial Class TaxMenu
         Me.menuLien.ForeColor = System.Drawing.SystemColors.ControlText
         Me.menuLien.Location = New System.Drawing.Point(40, 148)
         Me.menuLien.Name = "menuLien"
-        Me.menuLien.Size = New System.Drawing.Size(210, 36)
+        Me.menuLien.Size = New System.Drawing.Size(240, 36)
         Me.menuLien.TabIndex = 12
         Me.menuLien.Text = "Liens"
         Me.menuLien.UseVisualStyleBackColor = False
@@ -97,7 +97,7 @@ Partial Class TaxMenu
         Me.menuPerCapita.ForeColor = System.Drawing.SystemColors.ControlText
         Me.menuPerCapita.Location = New System.Drawing.Point(40, 192)
         Me.menuPerCapita.Name = "menuPerCapita"
-        Me.menuPerCapita.Size = New System.Drawing.Size(210, 36)
+        Me.menuPerCapita.Size = New System.Drawing.Size(240, 36)
         Me.menuPerCapita.TabIndex = 13
         Me.menuPerCapita.Text = "Per Capita"
         Me.menuPerCapita.UseVisualStyleBackColor = False
@@ -106,9 +106,9 @@ Partial Class TaxMenu
         '
         Me.menuYearBegin.BackColor = System.Drawing.SystemColors.ButtonFace
         Me.menuYearBegin.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.menuYearBegin.Location = New System.Drawing.Point(280, 60)
+        Me.menuYearBegin.Location = New System.Drawing.Point(300, 60)
         Me.menuYearBegin.Name = "menuYearBegin"
-        Me.menuYearBegin.Size = New System.Drawing.Size(210, 36)
+        Me.menuYearBegin.Size = New System.Drawing.Size(240, 36)
         Me.menuYearBegin.TabIndex = 14
         Me.menuYearBegin.Text = "Beginning of Year Tasks"
         Me.menuYearBegin.UseVisualStyleBackColor = False
@@ -117,9 +117,9 @@ Partial Class TaxMenu
         '
         Me.menuYearMid.BackColor = System.Drawing.SystemColors.ButtonFace
         Me.menuYearMid.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.menuYearMid.Location = New System.Drawing.Point(280, 104)
+        Me.menuYearMid.Location = New System.Drawing.Point(300, 104)
         Me.menuYearMid.Name = "menuYearMid"
-        Me.menuYearMid.Size = New System.Drawing.Size(210, 36)
+        Me.menuYearMid.Size = New System.Drawing.Size(240, 36)
         Me.menuYearMid.TabIndex = 15
         Me.menuYearMid.Text = "Mid-Year Tasks"
         Me.menuYearMid.UseVisualStyleBackColor = False
@@ -128,9 +128,9 @@ Partial Class TaxMenu
         '
         Me.menuTaxBillHeadings.BackColor = System.Drawing.SystemColors.ButtonFace
         Me.menuTaxBillHeadings.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.menuTaxBillHeadings.Location = New System.Drawing.Point(280, 148)
+        Me.menuTaxBillHeadings.Location = New System.Drawing.Point(300, 148)
         Me.menuTaxBillHeadings.Name = "menuTaxBillHeadings"
-        Me.menuTaxBillHeadings.Size = New System.Drawing.Size(210, 36)
+        Me.menuTaxBillHeadings.Size = New System.Drawing.Size(240, 36)
         Me.menuTaxBillHeadings.TabIndex = 16
         Me.menuTaxBillHeadings.Text = "Tax Bill Headings and Dates"
         Me.menuTaxBillHeadings.UseVisualStyleBackColor = False
@@ -139,9 +139,9 @@ Partial Class TaxMenu
         '
         Me.menuCertInfo.BackColor = System.Drawing.SystemColors.ButtonFace
         Me.menuCertInfo.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.menuCertInfo.Location = New System.Drawing.Point(280, 192)
+        Me.menuCertInfo.Location = New System.Drawing.Point(300, 192)
         Me.menuCertInfo.Name = "menuCertInfo"
-        Me.menuCertInfo.Size = New System.Drawing.Size(210, 36)
+        Me.menuCertInfo.Size = New System.Drawing.Size(240, 36)
         Me.menuCertInfo.TabIndex = 17
         Me.menuCertInfo.Text = "Tax Cert. Information"
         Me.menuCertInfo.UseVisualStyleBackColor = False
@@ -152,7 +152,7 @@ Partial Class TaxMenu
         Me.menuAbout.ForeColor = System.Drawing.SystemColors.ControlText
         Me.menuAbout.Location = New System.Drawing.Point(40, 250)
         Me.menuAbout.Name = "menuAbout"
-        Me.menuAbout.Size = New System.Drawing.Size(210, 36)
+        Me.menuAbout.Size = New System.Drawing.Size(240, 36)
         Me.menuAbout.TabIndex = 18
         Me.menuAbout.Text = "About"
         Me.menuAbout.UseVisualStyleBackColor = False
@@ -162,9 +162,9 @@ Partial Class TaxMenu
         Me.menuExit.BackColor = System.Drawing.SystemColors.ButtonFace
         Me.menuExit.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.menuExit.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.menuExit.Location = New System.Drawing.Point(280, 250)
+        Me.menuExit.Location = New System.Drawing.Point(300, 250)
         Me.menuExit.Name = "menuExit"
-        Me.menuExit.Size = New System.Drawing.Size(210, 36)
+        Me.menuExit.Size = New System.Drawing.Size(240, 36)
         Me.menuExit.TabIndex = 100
         Me.menuExit.Text = "Exit"
         Me.menuExit.UseVisualStyleBackColor = False
@@ -173,7 +173,7 @@ Partial Class TaxMenu
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(8.0!, 15.0!)
         Me.CancelButton = Me.menuExit
-        Me.ClientSize = New System.Drawing.Size(530, 326)
+        Me.ClientSize = New System.Drawing.Size(580, 326)
         Me.Controls.Add(Me.menuExit)
         Me.Controls.Add(Me.menuAbout)
         Me.Controls.Add(Me.menuCertInfo)

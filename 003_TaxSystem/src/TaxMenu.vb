@@ -181,15 +181,28 @@ Public Class TaxMenu
         Return If(infos.Count > 0, infos(0), New dbo.TaxCollectorInfo(conn))
     End Function
 
+    ''' <summary>
+    ''' The rows of a select on the shared connection; parameters bind to the ? marks in order.
+    ''' </summary>
     Public Shared Function SqlSelect(sql As String, parameters As OleDbParameterCollection) As DataTable
-        Return Valvolio.Sql.OleDbFuncs.SqlSelect(sql, conn, parameters)
+        Dim da As New OleDbDataAdapter(sql, conn)
+        If parameters IsNot Nothing Then
+            For Each p As OleDbParameter In parameters
+                da.SelectCommand.Parameters.AddWithValue(p.ParameterName, p.Value)
+            Next
+        End If
+        Dim dt As New DataTable
+        da.Fill(dt)
+        da.Dispose()
+        Return dt
     End Function
 
     ''' <summary>
     ''' The first column of the first row; Nothing when no row comes back.
     ''' </summary>
     Public Shared Function SqlSelectScalar(sql As String, parameters As OleDbParameterCollection) As Object
-        Return Valvolio.Sql.OleDbFuncs.SqlSelectScalar(sql, conn, parameters)
+        Dim dt As DataTable = SqlSelect(sql, parameters)
+        Return If(dt.Rows.Count > 0, dt.Rows(0)(0), Nothing)
     End Function
 
     ''' <summary>
