@@ -4,7 +4,7 @@ using Pchp.Core;
 using Pchp.Core.Reflection;
 using p = Pchp.Core;
 
-namespace d
+namespace CompiledScripts
 {
     public abstract partial class CouponPdfBase
     {

@@ -2,7 +2,7 @@ using Pchp.Core;
 
 namespace e
 {
-    [Script("fpdf/ARIALN.php", unchecked(637723200413779825L))]
+    [Script("fpdf/font/ARIALN.php", unchecked(637723200413779825L))]
     public abstract class ARIALN_php
     {
         internal static PhpArray FontDescriptor;

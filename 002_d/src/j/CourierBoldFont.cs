@@ -8,7 +8,7 @@ namespace j
     /// <summary>
     /// The second argument is a timestamp the runtime keeps with this compiled script.
     /// </summary>
-    [Script("fpdf/font/courbd (1).php", 637723348243557646L)]
+    [Script("fpdf/font/courierb.php", 637723348243557646L)]
     public abstract class CourierBoldFont
     {
 	/// <summary>
