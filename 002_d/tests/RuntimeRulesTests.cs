@@ -49,6 +49,10 @@ namespace d.Tests
             Assert.Equal("250", PhpNumber.Multiply((PhpValue)"2.5", 100L).ToString());
             Assert.Equal(33333.333333333336, (double)(PhpNumber.Multiply((PhpValue)"1000", 100L) / (PhpValue)"3"));
             Assert.Equal(9.2233720368547758E+18, PhpNumber.Add((PhpValue)long.MaxValue, 1L).ToDouble());
+            // Floats print with 14 significant digits, as the stub's discount percentage ("0.07" * 100) needs.
+            Assert.Equal("7", PhpNumber.Multiply((PhpValue)"0.07", 100L).ToString());
+            Assert.Equal(new[] { "0.3", "1500.5", "1.0E+15", "0.0001", "-1.0E-5" },
+                new[] { ((PhpValue)(0.1 + 0.2)).ToString(), ((PhpValue)1500.5).ToString(), ((PhpValue)1e15).ToString(), ((PhpValue)0.0001).ToString(), ((PhpValue)(-0.00001)).ToString() });
         }
 
         [Fact]

@@ -257,7 +257,7 @@ namespace Pchp.Library
                 case PhpTypeCode.Null: sb.Append("N;"); break;
                 case PhpTypeCode.Boolean: sb.Append("b:").Append(value.ToBoolean() ? '1' : '0').Append(';'); break;
                 case PhpTypeCode.Long: sb.Append("i:").Append(value.ToString()).Append(';'); break;
-                case PhpTypeCode.Double: sb.Append("d:").Append(value.ToString()).Append(';'); break;
+                case PhpTypeCode.Double: sb.Append("d:").Append(Core.Convert.FormatDouble(value.ToDouble(), 0)).Append(';'); break;
                 case PhpTypeCode.String: WriteString(sb, value.ToString(), ctx); break;
                 case PhpTypeCode.PhpArray:
                     var array = value.ArrayOrNull();

@@ -215,19 +215,38 @@ namespace Pchp.Core
         public static long DoubleToLong(double d) =>
             double.IsNaN(d) || d >= 9.2233720368547758E+18 || d < -9.2233720368547758E+18 ? 0 : (long)d;
 
-        /// <summary>PHP 8 float text: the shortest form that reads back the same, "1.5", "100", "1.0E+25", "1.0E-5".</summary>
-        public static string DoubleToString(double d)
+        /// <summary>PHP float to string (echo, concatenation): 14 significant digits, "1.5", "100", "0.3" for 0.1+0.2,
+        /// "1.0E+15", "1.0E-5".</summary>
+        public static string DoubleToString(double d) => FormatDouble(d, 14);
+
+        /// <summary>
+        /// PHP's zend_gcvt: the value to precision significant digits (0: the shortest that reads back the same, as
+        /// serialize writes), in exponent form when the exponent is below -4 or the digits before the point would
+        /// pass precision (17 for the shortest form).
+        /// </summary>
+        public static string FormatDouble(double d, int precision)
         {
             if (double.IsNaN(d)) return "NAN";
             if (double.IsInfinity(d)) return d > 0 ? "INF" : "-INF";
-            if (d == Math.Floor(d) && Math.Abs(d) < 1e15) return d == 0 && double.IsNegative(d) ? "-0" : ((long)d).ToString(CultureInfo.InvariantCulture);
-            var r = d.ToString("R", CultureInfo.InvariantCulture);
-            int e = r.IndexOf('E');
-            if (e < 0) return r;
-            var mantissa = r.Substring(0, e);
-            if (mantissa.IndexOf('.') < 0) mantissa += ".0";
-            int exponent = int.Parse(r.Substring(e + 1), CultureInfo.InvariantCulture);
-            return mantissa + "E" + (exponent < 0 ? "-" : "+") + Math.Abs(exponent).ToString(CultureInfo.InvariantCulture);
+            if (d == 0) return double.IsNegative(d) ? "-0" : "0";
+            // The digits and where the decimal point goes, from "1.2345000000000E+014", "333.33" or "1E-05".
+            var text = Math.Abs(d).ToString(precision > 0 ? "E" + (precision - 1) : "R", CultureInfo.InvariantCulture);
+            if (precision <= 0) precision = 17;
+            int e = text.IndexOf('E'), exponent = e < 0 ? 0 : int.Parse(text.Substring(e + 1), CultureInfo.InvariantCulture);
+            var mantissa = e < 0 ? text : text.Substring(0, e);
+            int dot = mantissa.IndexOf('.');
+            int decpt = (dot < 0 ? mantissa.Length : dot) + exponent;
+            var digits = mantissa.Replace(".", "");
+            int zeros = digits.Length - digits.TrimStart('0').Length;
+            digits = digits.Substring(zeros).TrimEnd('0');
+            decpt -= zeros;
+            string result;
+            if (decpt < -3 || decpt > precision)
+                result = digits[0] + "." + (digits.Length > 1 ? digits.Substring(1) : "0") + "E" + (decpt - 1 < 0 ? "-" : "+") + Math.Abs(decpt - 1).ToString(CultureInfo.InvariantCulture);
+            else if (decpt <= 0) result = "0." + new string('0', -decpt) + digits;
+            else if (decpt >= digits.Length) result = digits + new string('0', decpt - digits.Length);
+            else result = digits.Substring(0, decpt) + "." + digits.Substring(decpt);
+            return d < 0 ? "-" + result : result;
         }
     }
 }
