@@ -92,10 +92,10 @@ namespace Valvolio.Collections
         {
             while (Count > 0)
             {
-                // Clearing slots releases references so the garbage collector can reclaim them;
-                // BottomIndex is not reset here.
+                // Clearing slots releases references so the garbage collector can reclaim them.
                 heap[--Count] = default(T);
             }
+            BottomIndex = 0;
         }
 
         public T Peek()
@@ -114,6 +114,8 @@ namespace Valvolio.Collections
             // restores heap order from the top.
             heap[0] = heap[--Count];
             heap[Count] = default(T);
+            if (BottomIndex == Count)
+                BottomIndex = 0;
             trickleDown(0);
             return value;
         }

@@ -120,8 +120,8 @@ namespace Valvolio.Collections
         /// <returns>Returns true if the path search was successful, otherwise returns false.</returns>
         private bool FindPathDfs(int index1, int index2, PStack<T> resultStack)
         {
-            // A missing vertex ends the branch. This is checked before the equality test, so a
-            // path to an empty slot is never reported.
+            // A missing vertex ends the branch (the loop below skips edges to empty slots). This is
+            // checked before the equality test, so a path to an empty slot is never reported.
             if (Vertices[index1] == null)
                 return false;
 
@@ -138,7 +138,7 @@ namespace Valvolio.Collections
 
                 for (int i = 0; i < NumberOfVertices; i++)
                 {
-                    if(AdjacencyMatrix[index1,i])
+                    if(AdjacencyMatrix[index1,i] && Vertices[i] != null)
                     {
                         // The neighbour is pushed before recursing and popped on failure, so the
                         // stack always holds the current branch.

@@ -106,7 +106,7 @@ namespace Valvolio.Collections
         public T Peek()
         {
             if (Count == 0)
-                throw new Exception("Stack empty");
+                throw new Exception("Queue empty");
 
             return queue[head];
         }

@@ -106,7 +106,7 @@ namespace Valvolio.Collections
             {
                 CurNode.Visited = true;
                 for (int j = 0; j < NumberOfVertices; j++)
-                    if (AdjacencyMatrix[index1, j] != null && AdjacencyMatrix[index1, j].ValidPath)
+                    if (AdjacencyMatrix[index1, j] != null && AdjacencyMatrix[index1, j].ValidPath && Vertices[j] != null)
                     {
                         resultStack.Push(Vertices[j].Value);
                         if (FindPathDfs(j, index2, resultStack))

@@ -249,9 +249,8 @@ namespace Valvolio.Imaging
                     {       // Only loop through 'active' zones
                         ColorMorphImageZone zone = Zones[zoneIndex];
                         short zoneEndY = (short)(zone.Y + zone.Height - 1);
-                        // Only bands whose first or last row lies inside the zone are processed; a
-                        // zone lying wholly inside a band matches neither test and is skipped.
-                        if ((startY >= zone.Y && startY <= zoneEndY) || (endY >= zone.Y && endY <= zoneEndY))
+                        // Only bands that overlap the zone's rows are processed.
+                        if (startY <= zoneEndY && endY >= zone.Y)
                         {
                             Color result;
                             short hue;

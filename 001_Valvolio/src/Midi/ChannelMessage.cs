@@ -253,7 +253,6 @@ namespace Valvolio.Midi
             displayVal.Append(", ");
             switch (Command)
             {
-                case ChannelCommand.Controller:
                 case ChannelCommand.PitchBend:
                     displayVal.Append(this.Data1_2);
                     break;

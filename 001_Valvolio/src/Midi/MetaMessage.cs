@@ -113,11 +113,11 @@ namespace Valvolio.Midi
 
             public TimeSignature(byte[] msgBytes)
             {
-                // The loop doubles from 2, so exponent 3 gives 8 (x/8); exponents 0 and 1 both
-                // give 2, and a byte result wraps to 0 from exponent 8 up.
+                // The loop doubles from 1, so exponent 3 gives 8 (x/8); a byte result wraps to 0
+                // from exponent 8 up.
                 numerator = msgBytes[0];
-                denominator = 2;
-                for (byte i = 1; i < msgBytes[1]; i++)
+                denominator = 1;
+                for (byte i = 0; i < msgBytes[1]; i++)
                     denominator *= 2;
                 clocksPerMetronomeClick = msgBytes[2];
                 thirysecondNotesPerQuarterNote = msgBytes[3];

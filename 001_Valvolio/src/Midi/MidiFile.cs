@@ -143,9 +143,8 @@ namespace Valvolio.Midi {
 							case (ChannelMessage.ChannelCommand.NoteOn):
 							case (ChannelMessage.ChannelCommand.Controller):
 							case (ChannelMessage.ChannelCommand.ProgramChange):
-                                // Only the first nonzero channel seen is kept. A track whose
-                                // events all use channel 0 gets no inserted program.
-                                if (maxChannel < 0 && ch.Channel > 0) maxChannel = ch.Channel;
+                                // Only the first channel seen is kept.
+                                if (maxChannel < 0 && ch.Channel >= 0) maxChannel = ch.Channel;
 								break;
 						}
 						if(ch.Command == ChannelMessage.ChannelCommand.ProgramChange) {
@@ -437,21 +436,25 @@ namespace Valvolio.Midi {
 			}
 
 			else if(status == 0xF0) {
-				// The SysEx payload is skipped and not stored, and null is returned.
+				// The SysEx payload is skipped and not stored, and null is returned. The length is
+				// read first, since reading it moves trackIndex past the length bytes.
 				runningStatus = 0;
-				trackIndex += readDataLength();
+				int sysexLength = readDataLength();
+				trackIndex += sysexLength;
 			}
 
 			else if(status == 0xF7) {
-				if(++trackIndex >= trackData.Length) throw new Exception("Invalid MIDI file (track).");
+				// An escape packet: its length, then either a status byte whose message is parsed,
+				// or data that is skipped.
+				int escapeLength = readDataLength();
 
 				runningStatus = 0;
-				if((trackData[trackIndex] & 0x80) == 0x80) {
+				if(escapeLength > 0 && (trackData[trackIndex] & 0x80) == 0x80) {
 					status = trackData[trackIndex++];
 					parseMessage(track);
 				}
 				else {
-					trackIndex += readDataLength();
+					trackIndex += escapeLength;
 				}
 			}
 

@@ -1,5 +1,6 @@
 using System;
 using System.Collections.Generic;
+using System.Globalization;
 using System.IO;
 using Valvolio;
 
@@ -129,7 +130,7 @@ namespace Valvolio.Misc
             try
             {
                 txtData = new StringWriter();
-                txtData.WriteLine(this.DeploymentTime.ToString("MM/dd/yyyy HH:mm:ss"));
+                txtData.WriteLine(this.DeploymentTime.ToString("MM/dd/yyyy HH:mm:ss", CultureInfo.InvariantCulture));
                 txtData.WriteLine(this.RunCount.ToString("0000000000"));
                 txtData.WriteLine(this.TrialCount.ToString("0000000000"));
                 txtData.WriteLine(this.DeploymentFiles.Count);
@@ -179,7 +180,7 @@ namespace Valvolio.Misc
                 StringReader txtRdr = new StringReader(txtData);
                 try
                 {
-                    this.DeploymentTime = DateTime.Parse(txtRdr.ReadLine());
+                    this.DeploymentTime = DateTime.Parse(txtRdr.ReadLine(), CultureInfo.InvariantCulture);
                 }
                 catch
                 {

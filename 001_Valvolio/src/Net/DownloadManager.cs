@@ -67,11 +67,10 @@ namespace Valvolio.Net
             string fExt = "";
             try
             {
-                // these are optional
+                // these are optional; a path-only URL keeps its leading '/', so "dlm" is at
+                // index 1 there as it is after a host
                 if (url.StartsWith("http://"))
                     url = url.Substring(7);
-                else if (url.StartsWith("/"))
-                    url = url.Substring(1);
 
                 int parsedProductId;
                 int parsedVersion;

@@ -295,18 +295,20 @@ namespace Valvolio.Net
             bool isComment = false;
             int i;
             int commentEnd = 0;
-		    // Scanning stops 4 characters before the end so that Substring(i, 4) stays in range.
-		    // As a result, a "<!--" or "-->" within the last 4 characters is not detected.
-		    int l = PageText.Length - 4;
+		    // Scanning runs while a "-->" still fits; "<!--" is only tested where 4 characters are
+		    // left.
+		    int l = PageText.Length - 2;
             // commentEnd marks where the current run of kept text starts: 0 at first, and just
             // past each "-->" after that.
             for (i = 0; i < l; )
 			{
-				if (!isComment && PageText.Substring(i, 4).Equals("<!--"))
+				if (!isComment && i + 4 <= PageText.Length && PageText.Substring(i, 4).Equals("<!--"))
 				{
 					isComment = true;
-					// Copies the kept text from the end of the last comment up to this "<!--".
+					// Copies the kept text from the end of the last comment up to this "<!--", which
+					// then starts the run kept if the comment is never closed.
 					strippedHTML.Append(PageText.Substring(commentEnd, i - commentEnd));
+					commentEnd = i;
 					i += 4;
 				}
 				else if (isComment && PageText.Substring(i, 3).Equals("-->"))
@@ -364,13 +366,12 @@ namespace Valvolio.Net
 				a = a.Substring(j + 4);
 
 				i = txt.IndexOf("href=");
-				// An anchor with no href= ends the whole scan, not just this link. The same
-				// applies to a missing opening quote.
-				if (i < 0) break;
+				// An anchor with no href= is skipped, as is one without an opening quote.
+				if (i < 0) continue;
 
 				// Only double-quoted href values are recognised.
 				i = txt.IndexOf("\"", i + 5);
-				if (i < 0) break;
+				if (i < 0) continue;
 				j = txt.IndexOf("\"", i + 1);
 				
 				url = txt.Substring(i + 1, j - (i + 1));

@@ -15,8 +15,8 @@ namespace Valvolio.Midi.Instruments
         {
             string[] keySigNames = {"C", "Db", "D", "Eb", "E", "F", "Gb", "G", "Ab", "A", "Bb", "B"};
             
-            // Builds numbers 0 to 126; 127 is left out by the loop bound.
-            for (int i = 0; i < 127; i++)
+            // Builds numbers 0 to 127.
+            for (int i = 0; i < 128; i++)
                 this.Add (new MidiNote (i, i/12, keySigNames[i%12]));
         }
     }
