@@ -3,6 +3,7 @@
 set -u
 cd "$(dirname "$0")"
 export MONO_IOMAP=all
+make -s -C stubs/native || { echo "0 passed, 1 failed"; exit 1; }
 dotnet build TaxSuite.sln -c Release -nologo -v q || { echo "0 passed, 1 failed"; exit 1; }
 passed=0; failed=0
 runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe)
