@@ -148,7 +148,7 @@ namespace ValvolioExample
                 + "; AssembleURL: " + Funcs.AssembleURL(protocol, domain, dir, page, query));
             Console.WriteLine("Strip: [" + Funcs.Strip("42 \t\r\n") + "], IsNumeric(\"12.5\") " + Funcs.IsNumeric("12.5")
                 + ", IsNumeric(\"x1\") " + Funcs.IsNumeric("x1") + ", Val(\"7.25\") " + Funcs.Val("7.25") + ", Val(\"n/a\") " + Funcs.Val("n/a"));
-            Console.WriteLine("SplitCsv: " + string.Join(" | ", Funcs.SplitCsv("1001, \"Smith, J\" ,\"say \"\"hi\"\"\",12.50")));
+            Console.WriteLine("SplitCsv: " + string.Join(" | ", Funcs.SplitCsv("1001,\"Smith, J\" ,\"say \"\"hi\"\"\",12.50")));
 
             string wave = Path.Combine(work, "chime.wav");
             WriteWave(wave);

@@ -1,0 +1,132 @@
+using System;
+using System.IO;
+using System.Linq;
+using System.Net;
+using Valvolio;
+using Valvolio.Misc;
+using Valvolio.Net;
+using Xunit;
+
+public class NetTests
+{
+    static FetchWebPage Fetched(string body)
+    {
+        string url;
+        FetchWebPage page = new FetchWebPage();
+        using (TestSupport.Serve(body, out url))
+            page.Fetch(url + "/boro/index.html");
+        return page;
+    }
+
+    [Fact]
+    public void FetchReadsTheServedPageAndItsLinks()
+    {
+        FetchWebPage page = Fetched("<a href=\"/bills.html\">Bills</a> <a href=\"http://other.example/x\"><img src=\"x.png\"></a>");
+        Assert.StartsWith("<a href", page.PageText);
+        Assert.Equal(new[] { "/bills.html:Bills", "http://other.example/x:<img src=\"x.png\">" },
+            page.ExtractLinks(FetchWebPage.LinkType.AllDomains | FetchWebPage.LinkType.AllLinks).Select(l => l.Key + ":" + l.Value));
+        Assert.Single(page.ExtractLinks(FetchWebPage.LinkType.RelativeDomain | FetchWebPage.LinkType.TextLinks));
+    }
+
+    [Fact]
+    public void ExtractLinksSkipsAnchorsWithoutHref()
+    {
+        FetchWebPage page = Fetched("<a href=\"/1\">one</a> <a name=\"top\"></a> <a href=/bare>bare</a> <a href=\"/2\">two</a>");
+        Assert.Equal(new[] { "/1", "/2" }, page.ExtractLinks(FetchWebPage.LinkType.AllDomains | FetchWebPage.LinkType.AllLinks).Select(l => l.Key));
+    }
+
+    [Theory]
+    [InlineData("keep<!-- drop -->", "keep")]
+    [InlineData("a<!-- x -->b<!--y-->c", "abc")]
+    [InlineData("a<!-- never closed", "a<!-- never closed")]
+    public void StripCommentsKeepsEachRunOfTextOnce(string html, string stripped)
+    {
+        FetchWebPage page = Fetched(html);
+        page.StripComments();
+        Assert.Equal(stripped, page.PageText);
+    }
+
+    [Fact]
+    public void WebSearchKeepsResultLinksFromTheEnginePage()
+    {
+        string url;
+        IWebProxy old = WebRequest.DefaultWebProxy;
+        using (TestSupport.Serve("<a href=\"http://www.bing.com/a\">b</a><a href=\"http://tax.example/pay\">p</a><a href=\"https://s.example/\">s</a>", out url))
+        {
+            // The engine address is fixed in the library; the proxy setting brings it here.
+            WebRequest.DefaultWebProxy = new WebProxy(url);
+            try { Assert.Equal(new[] { "http://tax.example/pay" }, new WebSearch(WebSearch.SearchEngine.Bing).Search("tax bill")); }
+            finally { WebRequest.DefaultWebProxy = old; }
+        }
+    }
+
+    [Fact]
+    public void DownloadUrlRoundTripsInFullAndPathOnlyForm()
+    {
+        DownloadManager manager = new DownloadManager();
+        string url = manager.BuildURL(17, 3, "TaxSuite", 4242, "zip", true);
+        foreach (string form in new[] { url, url.Substring("http://www.downloads.example".Length) })
+        {
+            int productId = 0, version = 0, contactId = 0;
+            string name = "", extension = "";
+            bool live = false;
+            manager.ParseURL(form, ref productId, ref version, ref name, ref contactId, ref extension, ref live);
+            Assert.Equal("17 3 TaxSuite 4242 zip True", productId + " " + version + " " + name + " " + contactId + " " + extension + " " + live);
+        }
+    }
+
+    [Fact]
+    public void ParseUrlRejectsOtherPathsAndForgedTokens()
+    {
+        DownloadManager manager = new DownloadManager();
+        int i = 0;
+        string s = "";
+        bool b = false;
+        foreach (string url in new[] { "http://www.downloads.example/files/x/TaxSuite.zip", "http://www.downloads.example/dlm/Zm9yZ2Vk/TaxSuite.zip" })
+            Assert.Throws<Exception>(() => manager.ParseURL(url, ref i, ref i, ref s, ref i, ref s, ref b));
+    }
+
+    [Fact]
+    public void EncryptionRoundTripsAndItsBase64StaysOneUrlSegment()
+    {
+        Encryption first = new Encryption("secret");
+        Assert.Equal("tax bill", new Encryption("secret").Decrypt(first.Encrypt("tax bill")));
+        Assert.NotEqual("tax bill", System.Text.Encoding.UTF8.GetString(first.Encrypt("tax bill")));
+        for (int n = 0; n < 200; n++)
+        {
+            string text = "zip-" + n.ToString("00000") + "-00003-04242-live";
+            string token = first.EncryptToBase64(text);
+            Assert.DoesNotContain('/', token);
+            Assert.DoesNotContain('+', token);
+            Assert.Equal(text, new Encryption("secret").DecryptFromBase64(token));
+        }
+        Assert.ThrowsAny<Exception>(() => new Encryption("other").DecryptFromBase64(first.EncryptToBase64("tax bill")));
+    }
+
+    [Fact]
+    public void TrialFileRoundTripsAndTheTrialRunsOut()
+    {
+        string shipped = Path.GetDirectoryName(TestSupport.TempFile("shipped/x"));
+        Directory.CreateDirectory(shipped);
+        File.WriteAllText(Path.Combine(shipped, "Sample.tax"), "");
+        TrialDeployment trial = new TrialDeployment("ValvolioTestsTrial");
+        trial.DeploymentTime = new DateTime(2024, 3, 4, 9, 30, 0);
+        trial.InitializeDeploymentFiles(shipped);
+        trial.IncrementRunCount();
+        Assert.True(trial.IsTrialFile(Path.Combine(shipped, "SAMPLE.TAX")));
+        for (int n = 0; n < trial.MaxTrialFiles; n++) trial.AddTrialFile("bill" + n + ".tax");
+        trial.AddTrialFile("bill0.tax");
+        Assert.Equal("Trial expired.", Assert.Throws<Exception>(() => trial.AddTrialFile("bill10.tax")).Message);
+        trial.Save();
+        try
+        {
+            TrialDeployment reopened = new TrialDeployment("ValvolioTestsTrial");
+            reopened.Open();
+            Assert.Equal(trial.DeploymentTime, reopened.DeploymentTime);
+            Assert.Equal(1, reopened.RunCount);
+            Assert.Equal(trial.DeploymentFiles, reopened.DeploymentFiles);
+            Assert.Equal(trial.TrialFiles, reopened.TrialFiles);
+        }
+        finally { File.Delete(trial.DeploymentFileName); }
+    }
+}
