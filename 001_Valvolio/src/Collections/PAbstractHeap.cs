@@ -110,8 +110,8 @@ namespace Valvolio.Collections
             if (Count == 0)
                 throw new Exception("Heap empty");
             T value = heap[0];
-            // The last item moves to the root and its old slot is cleared before trickleDown
-            // restores heap order from the top.
+            // The last item moves to the root (taking the bottom mark along if it held it) and its
+            // old slot is cleared before trickleDown restores heap order from the top.
             heap[0] = heap[--Count];
             heap[Count] = default(T);
             if (BottomIndex == Count)
