@@ -92,10 +92,10 @@ namespace Valvolio.Collections
         {
             while (Count > 0)
             {
-                // Clearing slots releases references so the garbage collector can reclaim them;
-                // BottomIndex is not reset here.
+                // Clearing slots releases references so the garbage collector can reclaim them.
                 heap[--Count] = default(T);
             }
+            BottomIndex = 0;
         }
 
         public T Peek()
@@ -110,10 +110,12 @@ namespace Valvolio.Collections
             if (Count == 0)
                 throw new Exception("Heap empty");
             T value = heap[0];
-            // The last item moves to the root and its old slot is cleared before trickleDown
-            // restores heap order from the top.
+            // The last item moves to the root (taking the bottom mark along if it held it) and its
+            // old slot is cleared before trickleDown restores heap order from the top.
             heap[0] = heap[--Count];
             heap[Count] = default(T);
+            if (BottomIndex == Count)
+                BottomIndex = 0;
             trickleDown(0);
             return value;
         }
