@@ -1,0 +1,28 @@
+-- Coupon dates and form text for the sample bills (district 12, school tax S; P and I as the scripts also load).
+INSERT INTO taxrates (mcode, taxtype, c1by, c2by, c3by, c4by, c5by, c6by, c1after, c2after, c3after, c4after, c5after, c6after)
+    VALUES ('12', 'S', '08/31/2024', '09/30/2024', '10/31/2024', '11/30/2024', '12/31/2024', '01/31/2025', '09/01/2024', '10/01/2024', '11/01/2024', '12/01/2024', '01/01/2025', '02/01/2025');
+INSERT INTO formbox (FormID, mcode, taxtype, boxid, line, font, fonttype, fontsize, align, bullet, `text`) VALUES ('TaxFormA', '12', 'S', '1', 1, 'ArialNarrowBold', '', 10, 'C', NULL, 'SCHOOL TAX NOTICE');
+INSERT INTO formbox (FormID, mcode, taxtype, boxid, line, font, fonttype, fontsize, align, bullet, `text`) VALUES ('TaxFormA', '12', 'P', '1', 1, 'ArialNarrowBold', '', 10, 'C', NULL, 'SCHOOL TAX NOTICE');
+INSERT INTO formbox (FormID, mcode, taxtype, boxid, line, font, fonttype, fontsize, align, bullet, `text`) VALUES ('TaxFormA', '12', 'I', '1', 1, 'ArialNarrowBold', '', 10, 'C', NULL, 'SCHOOL TAX NOTICE');
+INSERT INTO formbox (FormID, mcode, taxtype, boxid, line, font, fonttype, fontsize, align, bullet, `text`) VALUES ('TaxFormA', '12', 'S', '2', 1, 'ArialNarrowBold', '', 9, 'C', NULL, 'SPRINGTOWN AREA');
+INSERT INTO formbox (FormID, mcode, taxtype, boxid, line, font, fonttype, fontsize, align, bullet, `text`) VALUES ('TaxFormA', '12', 'S', '2', 2, 'ArialNarrowBold', '', 9, 'C', NULL, 'SCHOOL DISTRICT');
+INSERT INTO formbox (FormID, mcode, taxtype, boxid, line, font, fonttype, fontsize, align, bullet, `text`) VALUES ('TaxFormA', '12', 'S', '3', 1, 'ArialNarrow', '', 8, 'L', NULL, 'Tax Collector: Pat Collector');
+INSERT INTO formbox (FormID, mcode, taxtype, boxid, line, font, fonttype, fontsize, align, bullet, `text`) VALUES ('TaxFormA', '12', 'S', '3', 2, 'ArialNarrow', '', 8, 'L', NULL, 'Hours: Mon-Fri 9am-4pm');
+INSERT INTO formbox (FormID, mcode, taxtype, boxid, line, font, fonttype, fontsize, align, bullet, `text`) VALUES ('TaxFormA', '12', 'S', '3H', 1, 'ArialNarrowBold', '', 8, 'L', NULL, 'MAKE CHECKS PAYABLE TO:');
+INSERT INTO formbox (FormID, mcode, taxtype, boxid, line, font, fonttype, fontsize, align, bullet, `text`) VALUES ('TaxFormA', '12', 'S', '4', 1, 'ArialNarrow', '', 8, 'L', NULL, 'Taxes are due as shown.');
+INSERT INTO formbox (FormID, mcode, taxtype, boxid, line, font, fonttype, fontsize, align, bullet, `text`) VALUES ('TaxFormA', '12', 'S', '5', 1, 'ArialNarrowBold', '', 8, 'C', NULL, 'Pay by mail to:');
+INSERT INTO formbox (FormID, mcode, taxtype, boxid, line, font, fonttype, fontsize, align, bullet, `text`) VALUES ('TaxFormA', '12', 'S', '5', 2, 'ArialNarrow', '', 8, 'C', NULL, 'Springtown Tax Office');
+INSERT INTO formbox (FormID, mcode, taxtype, boxid, line, font, fonttype, fontsize, align, bullet, `text`) VALUES ('TaxFormA', '12', 'S', '5', 3, 'ArialNarrow', '', 8, 'C', NULL, 'PO Box 1, Springtown PA 17000');
+INSERT INTO formbox (FormID, mcode, taxtype, boxid, line, font, fonttype, fontsize, align, bullet, `text`) VALUES ('TaxFormA', '12', 'S', '6', 1, 'ArialNarrow', '', 8, 'L', NULL, 'Keep this copy for your records.');
+INSERT INTO formbox (FormID, mcode, taxtype, boxid, line, font, fonttype, fontsize, align, bullet, `text`) VALUES ('TaxFormA', '12', 'S', '7', 1, 'ArialNarrow', '', 8, 'L', NULL, 'Receipt valid when payment clears.');
+INSERT INTO formbox (FormID, mcode, taxtype, boxid, line, font, fonttype, fontsize, align, bullet, `text`) VALUES ('TaxFormA', '12', 'S', 'dates', 1, 'ArialNarrow', '', 8, 'L', NULL, 'Discount until Aug 31');
+INSERT INTO formbox (FormID, mcode, taxtype, boxid, line, font, fonttype, fontsize, align, bullet, `text`) VALUES ('TaxFormA', '12', 'S', 'dates', 2, 'ArialNarrow', '', 8, 'L', NULL, 'Face until Oct 31');
+INSERT INTO formbox (FormID, mcode, taxtype, boxid, line, font, fonttype, fontsize, align, bullet, `text`) VALUES ('TaxFormA', '12', 'S', 'dates', 3, 'ArialNarrow', '', 8, 'L', NULL, 'Penalty after Oct 31');
+INSERT INTO formbox (FormID, mcode, taxtype, boxid, line, font, fonttype, fontsize, align, bullet, `text`) VALUES ('TaxFormA', '12', 'S', 'dates', 4, 'ArialNarrow', '', 8, 'L', NULL, '');
+INSERT INTO formbox (FormID, mcode, taxtype, boxid, line, font, fonttype, fontsize, align, bullet, `text`) VALUES ('TaxFormA', '12', 'S', 'dates', 5, 'ArialNarrow', '', 8, 'L', NULL, '');
+INSERT INTO formbox (FormID, mcode, taxtype, boxid, line, font, fonttype, fontsize, align, bullet, `text`) VALUES ('TaxFormA', '12', 'S', 'dates', 6, 'ArialNarrow', '', 8, 'L', NULL, '');
+INSERT INTO formbox (FormID, mcode, taxtype, boxid, line, font, fonttype, fontsize, align, bullet, `text`) VALUES ('TaxFormA', '12', 'S', 'R', 1, 'ArialNarrow', '', 9, 'L', '-', 'Payment terms: discount and penalty periods are shown on the front.');
+INSERT INTO formbox (FormID, mcode, taxtype, boxid, line, font, fonttype, fontsize, align, bullet, `text`, fontA, fonttypeA, fontsizeA, textA) VALUES ('TaxFormA', '12', 'S', 'R', 2, 'ArialNarrowBold', '', 9, 'L', NULL, 'Partial payments:', 'ArialNarrow', '', 9, ' are not accepted.');
+INSERT INTO formbox (FormID, mcode, taxtype, boxid, line, font, fonttype, fontsize, align, bullet, `text`) VALUES ('TaxFormA', '12', 'I', 'R', 1, 'ArialNarrow', '', 9, 'L', NULL, 'Interim bill: taxes for the part of the year since the change.');
+INSERT INTO formbox (FormID, mcode, taxtype, boxid, line, font, fonttype, fontsize, align, bullet, `text`) VALUES ('TaxFormA', '12', 'S', 'RA', 1, 'ArialNarrowBold', '', 9, 'L', NULL, 'Springtown Tax Office');
+INSERT INTO formbox (FormID, mcode, taxtype, boxid, line, font, fonttype, fontsize, align, bullet, `text`) VALUES ('TaxFormA', '12', 'S', 'RA', 2, 'ArialNarrow', '', 8, 'L', NULL, 'PO Box 1, Springtown PA 17000');
