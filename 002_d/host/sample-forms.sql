@@ -13,8 +13,8 @@ INSERT INTO formbox (FormID, mcode, taxtype, boxid, line, font, fonttype, fontsi
 INSERT INTO formbox (FormID, mcode, taxtype, boxid, line, font, fonttype, fontsize, align, bullet, `text`) VALUES ('TaxFormA', '12', 'S', '5', 1, 'ArialNarrowBold', '', 8, 'C', NULL, 'Pay by mail to:');
 INSERT INTO formbox (FormID, mcode, taxtype, boxid, line, font, fonttype, fontsize, align, bullet, `text`) VALUES ('TaxFormA', '12', 'S', '5', 2, 'ArialNarrow', '', 8, 'C', NULL, 'Springtown Tax Office');
 INSERT INTO formbox (FormID, mcode, taxtype, boxid, line, font, fonttype, fontsize, align, bullet, `text`) VALUES ('TaxFormA', '12', 'S', '5', 3, 'ArialNarrow', '', 8, 'C', NULL, 'PO Box 1, Springtown PA 17000');
-INSERT INTO formbox (FormID, mcode, taxtype, boxid, line, font, fonttype, fontsize, align, bullet, `text`) VALUES ('TaxFormA', '12', 'S', '6', 1, 'ArialNarrow', '', 8, 'L', NULL, 'Keep this copy for your records.');
-INSERT INTO formbox (FormID, mcode, taxtype, boxid, line, font, fonttype, fontsize, align, bullet, `text`) VALUES ('TaxFormA', '12', 'S', '7', 1, 'ArialNarrow', '', 8, 'L', NULL, 'Receipt valid when payment clears.');
+INSERT INTO formbox (FormID, mcode, taxtype, boxid, line, font, fonttype, fontsize, align, bullet, `text`) VALUES ('TaxFormA', '12', 'S', '6', 1, 'ArialNarrow', '', 8, 'L', NULL, 'Keep this copy.');
+INSERT INTO formbox (FormID, mcode, taxtype, boxid, line, font, fonttype, fontsize, align, bullet, `text`) VALUES ('TaxFormA', '12', 'S', '7', 1, 'ArialNarrow', '', 8, 'L', NULL, 'Valid when paid.');
 INSERT INTO formbox (FormID, mcode, taxtype, boxid, line, font, fonttype, fontsize, align, bullet, `text`) VALUES ('TaxFormA', '12', 'S', 'dates', 1, 'ArialNarrow', '', 8, 'L', NULL, 'Discount until Aug 31');
 INSERT INTO formbox (FormID, mcode, taxtype, boxid, line, font, fonttype, fontsize, align, bullet, `text`) VALUES ('TaxFormA', '12', 'S', 'dates', 2, 'ArialNarrow', '', 8, 'L', NULL, 'Face until Oct 31');
 INSERT INTO formbox (FormID, mcode, taxtype, boxid, line, font, fonttype, fontsize, align, bullet, `text`) VALUES ('TaxFormA', '12', 'S', 'dates', 3, 'ArialNarrow', '', 8, 'L', NULL, 'Penalty after Oct 31');

@@ -14,6 +14,8 @@ using System.IO;
 using System.Text;
 using Pchp.Core;
 
+// fpdf.php only declares this class: requiring it (dash.php does) declares FPDF.
+[Script("fpdf/fpdf.php", 0)]
 public class FPDF
 {
     // Helvetica and Helvetica-Bold widths of cp1252 codes 32..255 (codes 0..31 are 278).
@@ -142,8 +144,8 @@ public class FPDF
 
     public void SetFont(string family, string style = "", double size = 0)
     {
-        family = family == "" ? fontFamily : family.ToLowerInvariant();
-        style = style.ToUpperInvariant();
+        family = string.IsNullOrEmpty(family) ? fontFamily : family.ToLowerInvariant();
+        style = (style ?? "").ToUpperInvariant();
         underline = style.Contains('U');
         style = style.Replace("U", "");
         if (style == "IB") style = "BI";
@@ -182,6 +184,7 @@ public class FPDF
 
     public void Cell(double w, double h = 0, string txt = "", string border = "0", long ln = 0, string align = "", bool fill = false)
     {
+        border ??= "0";
         if (autoPageBreak && y + h > pageBreakTrigger)
         {
             double x0 = x;
@@ -199,7 +202,7 @@ public class FPDF
             if (border.Contains('R')) s.Append($"{F((x + w) * k)} {F((this.h - y) * k)} m {F((x + w) * k)} {F((this.h - (y + h)) * k)} l S ");
             if (border.Contains('B')) s.Append($"{F(x * k)} {F((this.h - (y + h)) * k)} m {F((x + w) * k)} {F((this.h - (y + h)) * k)} l S ");
         }
-        if (txt != "")
+        if (!string.IsNullOrEmpty(txt))
         {
             if (currentFont == null) throw Error("No font has been set");
             double dx = align == "R" ? w - cMargin - GetStringWidth(txt) : align == "C" ? (w - GetStringWidth(txt)) / 2 : cMargin;
@@ -278,7 +281,7 @@ public class FPDF
     public void Output(string dest = "", string name = "")
     {
         buffer ??= Build();
-        if (dest == "") dest = "I";
+        if (string.IsNullOrEmpty(dest)) dest = "I";
         if (string.IsNullOrEmpty(name)) name = "doc.pdf";
         switch (dest.ToUpperInvariant())
         {
@@ -324,7 +327,7 @@ public class FPDF
         {
             int fn = NewObj();
             fontObjs.Append($"/F{font.I} {fn} 0 R ");
-            string widths = font.Core ? "" : $"/FirstChar 32 /LastChar 255 /Widths [{string.Join(" ", font.Cw, 32, 224)}] ";
+            string widths = font.Core ? "" : $"/FirstChar 32 /LastChar 255 /Widths [{string.Join(" ", new ArraySegment<int>(font.Cw, 32, 224))}] ";
             Put($"<</Type /Font /BaseFont /{font.BaseFont} /Subtype /Type1 {widths}/Encoding /WinAnsiEncoding>>\nendobj");
         }
         var imageObjs = new StringBuilder();

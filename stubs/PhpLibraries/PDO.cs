@@ -47,7 +47,7 @@ namespace Peachpie.Library.PDO
         {
             rows.Clear();
             using var command = connection.CreateCommand();
-            command.CommandText = query;
+            command.CommandText = Numbered(query);
             if (input_parameters != null)
             {
                 int n = 0;
@@ -69,6 +69,22 @@ namespace Peachpie.Library.PDO
                 rows.Enqueue(row);
             }
             return true;
+        }
+
+        // SQLite's "?" placeholders as "?1", "?2"..., the names Microsoft.Data.Sqlite binds by (quoted text is kept).
+        static string Numbered(string sql)
+        {
+            var text = new System.Text.StringBuilder();
+            char quote = '\0';
+            int n = 0;
+            foreach (char c in sql)
+            {
+                if (quote != '\0') { if (c == quote) quote = '\0'; }
+                else if (c == '\'' || c == '"' || c == '`') quote = c;
+                else if (c == '?') { text.Append('?').Append(++n); continue; }
+                text.Append(c);
+            }
+            return text.ToString();
         }
 
         public PhpValue fetch() => rows.Count > 0 ? (PhpValue)rows.Dequeue() : PhpValue.False;
