@@ -99,6 +99,10 @@ namespace CompiledScripts
                 new Pchp.Core.Dynamic.CallerTypeParam(self), @"ConsolasBold", @"", @"consolab.php");
 
             locals.SetItemValue(new Pchp.Core.IntStringKey(@"formid"), (PhpValue)@"TaxFormA");
+            // The form text is read as program.php reads it: from forms2print.db, for its default district and tax type.
+            locals.SetItemValue(new Pchp.Core.IntStringKey(@"mcode"), (PhpValue)@"97");
+            locals.SetItemValue(new Pchp.Core.IntStringKey(@"taxtype"), (PhpValue)@"S");
+            locals.SetItemValue(new Pchp.Core.IntStringKey(@"boxconn"), PhpValue.FromClass(new Peachpie.Library.PDO.PDO(ctx, @"sqlite:forms2print.db")));
 
             locals.SetItemValue(new Pchp.Core.IntStringKey(@"conn"), PhpValue.FromClass(
                 new Peachpie.Library.MySql.MySqli.mysqli(ctx, @"192.168.1.90", @"root", @"", @"taxdatabase", -1, null, 0)));

@@ -69,6 +69,10 @@ e.dash_php.IncludeDash(@ctx, @locals, @this, @self);
      AddFontConsolasSite.Target(AddFontConsolasSite, ((PhpHashtable)@locals)["pdf"], @ctx, new CallerTypeParam(@self), "Consolas", "", "consola.php");
      AddFontConsolasBoldSite.Target(AddFontConsolasBoldSite, ((PhpHashtable)@locals)["pdf"], @ctx, new CallerTypeParam(@self), "ConsolasBold", "", "consolab.php");
             @locals.SetItemValue(new IntStringKey("formid"), (PhpValue)"TaxFormA");
+            // The form text is read as program.php reads it: from forms2print.db, for its default district and tax type.
+            @locals.SetItemValue(new IntStringKey("mcode"), (PhpValue)"97");
+            @locals.SetItemValue(new IntStringKey("taxtype"), (PhpValue)"S");
+            @locals.SetItemValue(new IntStringKey("boxconn"), PhpValue.FromClass(new Peachpie.Library.PDO.PDO(@ctx, "sqlite:forms2print.db")));
             var connection = new Peachpie.Library.MySql.MySqli.mysqli(@ctx, "192.168.1.90", "root", "", "taxdatabase", -1, (string)null, 0);
             @locals.SetItemValue(new IntStringKey("conn"), PhpValue.FromClass(connection));
             // The config row is fetched before FillBoxData runs, so anything that script reads
