@@ -6,7 +6,8 @@
 // drawn with a standard PDF font (Helvetica, or Courier for fixed-pitch ones, bold when the name says Bold)
 // that keeps the script's widths; the barcode fonts (3of9, IMb) therefore show letters, not bars. The core font
 // metrics FPDF ships (helvetica.php, helveticab.php) are the standard Helvetica widths below. Content streams are
-// left uncompressed.
+// left uncompressed. Output "I" writes to the Context's OutputStream (the response), "F" to a file in its
+// working folder.
 using System;
 using System.Collections.Generic;
 using System.Globalization;
@@ -23,14 +24,14 @@ public class FPDF
     const string HelveticaBoldWidths = "278,333,474,556,556,889,722,238,333,333,389,584,278,333,278,278,556,556,556,556,556,556,556,556,556,556,333,333,584,584,584,611,975,722,722,722,722,667,611,778,722,278,556,722,611,833,722,778,667,778,722,667,611,722,667,944,667,667,611,333,278,333,584,556,333,556,611,556,611,556,333,611,611,278,278,556,278,889,611,611,611,611,389,556,333,611,556,778,556,556,500,389,280,389,584,350,556,350,278,556,500,1000,556,556,333,1000,667,333,1000,350,611,350,350,278,278,500,500,350,556,1000,333,1000,556,333,944,350,500,667,278,333,556,556,556,556,280,556,333,737,370,556,584,333,737,333,400,584,333,333,333,611,556,278,333,333,365,556,834,834,834,611,722,722,722,722,722,722,1000,722,667,667,667,667,278,278,278,278,722,722,778,778,778,778,778,584,778,722,722,722,722,667,667,611,556,556,556,556,556,556,889,556,556,556,556,556,278,278,278,278,611,611,611,611,611,611,611,584,611,611,611,611,611,556,611,556";
 
     class Font { public int I; public string BaseFont; public int[] Cw; public bool Core; public int Up, Ut; }
-    class Img { public int I, N; public int W, H; public string Cs; public byte[] Data; }
+    class Img { public int I, W, H; public string Cs; public byte[] Data; }
 
     protected readonly Context ctx;
     protected readonly double k;
     readonly double w, h, lMargin, tMargin, rMargin, cMargin;
     double x, y, lineWidth, fontSizePt, fontSize, pageBreakTrigger;
     bool autoPageBreak = true, colorFlag, underline;
-    string fontFamily = "", fontStyle = "", drawColor = "0 G", fillColor = "0 g", textColor = "0 g";
+    string fontFamily = "", fontStyle = "", fillColor = "0 g", textColor = "0 g";
     Font currentFont;
     readonly Dictionary<string, Font> fonts = new Dictionary<string, Font>();
     readonly Dictionary<string, Img> images = new Dictionary<string, Img>();
@@ -76,14 +77,13 @@ public class FPDF
     {
         string family = fontFamily, style = fontStyle + (underline ? "U" : "");
         double lw = lineWidth;
-        string dc = drawColor, fc = fillColor, tc = textColor;
+        string fc = fillColor, tc = textColor;
         bool cf = colorFlag;
         pages.Add(new StringBuilder());
         x = lMargin; y = tMargin; fontFamily = "";
         Out("2 J");
         Out(F(lw * k) + " w");
         if (family != "") SetFont(family, style, fontSizePt);
-        if (dc != "0 G") Out(dc);
         if (fc != "0 g") Out(fc);
         textColor = tc; colorFlag = cf;
     }
@@ -333,8 +333,7 @@ public class FPDF
         var imageObjs = new StringBuilder();
         foreach (var img in images.Values)
         {
-            img.N = NewObj();
-            imageObjs.Append($"/I{img.I} {img.N} 0 R ");
+            imageObjs.Append($"/I{img.I} {NewObj()} 0 R ");
             string decode = img.Cs == "DeviceCMYK" ? "/Decode [1 0 1 0 1 0 1 0] " : "";
             Put($"<</Type /XObject /Subtype /Image /Width {img.W} /Height {img.H} /ColorSpace /{img.Cs} {decode}/BitsPerComponent 8 /Filter /DCTDecode /Length {img.Data.Length}>>\nstream");
             PutBytes(img.Data);
