@@ -32,7 +32,7 @@ Partial Class CreditPaidTaxBill
         Me.p5 = New Valvolio.Forms.PTextBox()
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
         Me.Label8 = New System.Windows.Forms.Label()
-        Me.owner = New System.Windows.Forms.Label()
+        Me.ownerName = New System.Windows.Forms.Label()
         Me.Label11 = New System.Windows.Forms.Label()
         Me.addr1 = New System.Windows.Forms.Label()
         Me.addr2 = New System.Windows.Forms.Label()
@@ -127,7 +127,7 @@ Partial Class CreditPaidTaxBill
         '
         Me.GroupBox1.BackColor = System.Drawing.Color.Transparent
         Me.GroupBox1.Controls.Add(Me.Label8)
-        Me.GroupBox1.Controls.Add(Me.owner)
+        Me.GroupBox1.Controls.Add(Me.ownerName)
         Me.GroupBox1.Controls.Add(Me.Label11)
         Me.GroupBox1.Controls.Add(Me.addr1)
         Me.GroupBox1.Controls.Add(Me.addr2)
@@ -152,14 +152,14 @@ Partial Class CreditPaidTaxBill
         Me.Label8.TabIndex = 207
         Me.Label8.Text = "Name:"
         '
-        'owner
+        'ownerName
         '
-        Me.owner.BackColor = System.Drawing.Color.Transparent
-        Me.owner.ForeColor = System.Drawing.Color.Maroon
-        Me.owner.Location = New System.Drawing.Point(104, 24)
-        Me.owner.Name = "owner"
-        Me.owner.Size = New System.Drawing.Size(300, 20)
-        Me.owner.TabIndex = 208
+        Me.ownerName.BackColor = System.Drawing.Color.Transparent
+        Me.ownerName.ForeColor = System.Drawing.Color.Maroon
+        Me.ownerName.Location = New System.Drawing.Point(104, 24)
+        Me.ownerName.Name = "ownerName"
+        Me.ownerName.Size = New System.Drawing.Size(300, 20)
+        Me.ownerName.TabIndex = 208
         '
         'Label11
         '
@@ -379,7 +379,7 @@ Partial Class CreditPaidTaxBill
     Friend WithEvents p5 As Valvolio.Forms.PTextBox
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
     Friend WithEvents Label8 As System.Windows.Forms.Label
-    Friend WithEvents owner As System.Windows.Forms.Label
+    Friend WithEvents ownerName As System.Windows.Forms.Label
     Friend WithEvents Label11 As System.Windows.Forms.Label
     Friend WithEvents addr1 As System.Windows.Forms.Label
     Friend WithEvents addr2 As System.Windows.Forms.Label

@@ -25,7 +25,7 @@ Public Class CreditPaidTaxBill
     End Sub
 
     Private Sub clearForm()
-        owner.Text = ""
+        ownerName.Text = ""
         addr1.Text = ""
         addr2.Text = ""
         addr3.Text = ""
@@ -126,7 +126,7 @@ Public Class CreditPaidTaxBill
         taxMaster = tm
 
         ok.Enabled = Not TaxMenu.readOnlyDatabase
-        owner.Text = tm(0)
+        ownerName.Text = tm(0)
         addr1.Text = tm.Address(0)
         addr2.Text = tm.Address(1)
         addr3.Text = tm.Address(2)

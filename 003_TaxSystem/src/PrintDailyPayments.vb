@@ -423,21 +423,12 @@ Public Class PrintDailyPayments
     ''' with it when the school taxes are left off the cert.
     ''' </summary>
     Friend Function recordCert(c As dbo.TaxCerts, tm As dbo.TaxMaster) As Boolean
-        If certDates(tm).OmitCertSchoolTaxes.Equals("Y") Then
+        If TaxMenu.getTaxDates().OmitCertSchoolTaxes.Equals("Y") Then
             c.CertSchoolText = TaxMenu.getFirstTaxCollectorInfo().CertSchoolText
         End If
         If Not c.Insert() Then Return False
         c.CertNo = CStr(c.ID)
         Return c.Update()
-    End Function
-
-    ''' <summary>
-    ''' The TaxDates record of the county the cert is for: the second county when ParcelDataEdit
-    ''' chose it for a dual county.
-    ''' </summary>
-    Private Function certDates(tm As dbo.TaxMaster) As dbo.TaxDates
-        If TaxMenu.isDualCounty() AndAlso TaxMenu.currentCounty = 1 Then Return TaxMenu.taxDates2
-        Return TaxMenu.taxDates
     End Function
 
     ''' <summary>
@@ -467,7 +458,8 @@ Public Class PrintDailyPayments
     Friend Function certText(c As dbo.TaxCerts, tm As dbo.TaxMaster) As List(Of String)
         Dim lines As New List(Of String)
         Dim po As New PrintObject(False, "")
-        Dim td As dbo.TaxDates = certDates(tm)
+        ' ParcelDataEdit chooses the county of a dual county through currentCounty.
+        Dim td As dbo.TaxDates = TaxMenu.getTaxDates()
         Dim tc As dbo.TaxCollectorInfo = TaxMenu.getFirstTaxCollectorInfo()
         Dim disc(1), face(1), pena(1) As Decimal
 
