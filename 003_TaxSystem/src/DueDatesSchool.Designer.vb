@@ -284,7 +284,7 @@ Partial Class DueDatesSchool
         'millage
         '
         DataGridViewCellStyle1.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        DataGridViewCellStyle1.Format = "N4"
+        DataGridViewCellStyle1.Format = "N8"
         DataGridViewCellStyle1.NullValue = Nothing
         Me.millage.DefaultCellStyle = DataGridViewCellStyle1
         Me.millage.HeaderText = "Millage"

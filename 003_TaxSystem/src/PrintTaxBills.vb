@@ -149,12 +149,13 @@ Public Class PrintTaxBills
         b.Add("")
         b.Add(po.formatLeftText("DESCRIPTION", 24) & po.formatLeftText("MILLS", 10) &
               "     DISCOUNT         FACE      PENALTY")
+        ' Millages are kept as the rate per dollar times 10000, so a tenth of them is the mills.
         If school Then
             b.Add(po.formatLeftText("", 34) & "  BY " & Format(td.SchDiscountDate, "MM/dd/yy") &
                   "  BY " & Format(td.SchFaceDate, "MM/dd/yy") & "  BY " & Format(td.SchPenaltyDate, "MM/dd/yy"))
             For i = 0 To 3
                 If Not td.SchDesc(i).Trim.Equals("") Then
-                    b.Add(amountLine(po, td.SchDesc(i), Format(td.SchMillage(i) / 10000, "0.0000"), TaxMenu.sDiscRate(i), TaxMenu.sFaceRate(i), TaxMenu.sPenaRate(i)))
+                    b.Add(amountLine(po, td.SchDesc(i), Format(td.SchMillage(i) / 10, "0.0000"), TaxMenu.sDiscRate(i), TaxMenu.sFaceRate(i), TaxMenu.sPenaRate(i)))
                 End If
             Next
             If TaxMenu.sFacePerCapita <> 0 Then
@@ -165,7 +166,7 @@ Public Class PrintTaxBills
                   "  BY " & Format(td.ReFaceDate, "MM/dd/yy") & "  BY " & Format(td.RePenaltyDate, "MM/dd/yy"))
             For i = 0 To 7
                 If Not td(i).Trim.Equals("") Then
-                    b.Add(amountLine(po, td(i), Format(td.CtyMillage(i) / 10000, "0.0000"), TaxMenu.discRate(i), TaxMenu.faceRate(i), TaxMenu.penaRate(i)))
+                    b.Add(amountLine(po, td(i), Format(td.CtyMillage(i) / 10, "0.0000"), TaxMenu.discRate(i), TaxMenu.faceRate(i), TaxMenu.penaRate(i)))
                 End If
             Next
             For i = 0 To 2
