@@ -1,6 +1,5 @@
 Imports System.Text
 Imports Valvolio
-Imports Valvolio.MDIParent
 Imports Valvolio.Forms
 
 
@@ -220,9 +219,9 @@ Partial Class LienFile
 
                         ' These fixed-width text fields follow the amounts in this order. Changing
                         ' any width or the order shifts every later column in the record.
-                        data.Append(printObj.formatLeftText(tm.Name(0), 35))
-                        data.Append(printObj.formatLeftText(tm.Name(1), 25))
-                        data.Append(printObj.formatLeftText(tm.Name(2), 25))
+                        data.Append(printObj.formatLeftText(tm.OwnerName(0), 35))
+                        data.Append(printObj.formatLeftText(tm.OwnerName(1), 25))
+                        data.Append(printObj.formatLeftText(tm.OwnerName(2), 25))
                         data.Append(printObj.formatLeftText(tm.Address(0), 25))
                         data.Append(printObj.formatLeftText(tm.ZipCode, 5))
                         data.Append(printObj.formatLeftText(tm.PropDesc(0), 35))
@@ -379,7 +378,7 @@ Partial Class LienFile
             ' though its lines are not printed.
             If Not totalsOnly.Checked Then printObj.printTextLine(line.ToString)
             line = New StringBuilder
-            line.Append(printObj.formatLeftText(tm.Name(0), 41))
+            line.Append(printObj.formatLeftText(tm.OwnerName(0), 41))
             line.Append(printObj.formatLeftText(tm.PropDesc(1), 41))
             ' ctyFace and ctyPena hold this parcel's total across all columns. They are used for
             ' the TOTAL column, not for the county column.
@@ -407,7 +406,7 @@ Partial Class LienFile
             line.Append(printObj.formatNum(ctyFace, 13, True) & "  ")
             If Not totalsOnly.Checked Then printObj.printTextLine(line.ToString)
             line = New StringBuilder
-            line.Append(printObj.formatLeftText(tm.Name(1), 41))
+            line.Append(printObj.formatLeftText(tm.OwnerName(1), 41))
             line.Append(printObj.formatLeftText(tm.PropDesc(2), 41))
             ctyPena = 0
             If cbt.Checked And Not tm.PaidBoro.Equals("X") Then
@@ -436,7 +435,7 @@ Partial Class LienFile
             line.Append(printObj.formatNum(ctyPena, 13, True) & "  ")
             If Not totalsOnly.Checked Then printObj.printTextLine(line.ToString)
             line = New StringBuilder
-            line.Append(printObj.formatLeftText(tm.Name(2), 41))
+            line.Append(printObj.formatLeftText(tm.OwnerName(2), 41))
             line.Append(printObj.formatLeftText(tm.PropDesc(3), 41))
             ' The third row shows face plus penalty for each column, and prop is that row's total.
             prop = 0

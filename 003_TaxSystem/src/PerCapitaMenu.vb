@@ -27,6 +27,12 @@ Public Class PerCapitaMenu
         dlg.Dispose()
     End Sub
 
+    Private Sub printPayments_Click(sender As Object, e As EventArgs) Handles printPayments.Click
+        Dim dlg As New PrintPerCapPayments
+        dlg.ShowDialog(Me)
+        dlg.Dispose()
+    End Sub
+
     ''' <summary>
     ''' Opens the account typed in acctNo, of the chosen type.
     ''' </summary>
