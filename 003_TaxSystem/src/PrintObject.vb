@@ -70,10 +70,15 @@ Public Class PrintObject
 
     ''' <summary>
     ''' Runs the handlers on a letter-size page at 100 dots per inch (no printer need be installed)
-    ''' with doc's margins, until a page asks for no more.
+    ''' with doc's margins, until a page asks for no more. Where the margins cannot be read without
+    ''' a valid printer (Mono), the default margins are used.
     ''' </summary>
     Private Sub printFile(doc As PrintDocument)
-        Dim m As Margins = doc.DefaultPageSettings.Margins
+        Dim m As New Margins()
+        Try
+            m = doc.DefaultPageSettings.Margins
+        Catch ex As InvalidPrinterException
+        End Try
         Dim page As New Rectangle(0, 0, 850, 1100)
         Dim marginBounds As New Rectangle(m.Left, m.Top, page.Width - m.Left - m.Right, page.Height - m.Top - m.Bottom)
         Dim bmp As New Bitmap(page.Width, page.Height)
