@@ -180,4 +180,123 @@ Public Class CashFormsTests
         Assert.Single(open)
         Assert.Equal(1, open(0).InstallmentNo)
     End Sub
+    Private Shared Function Rec(parcelNo As String, code As String, cents As Integer) As String
+        Return parcelNo.PadRight(19) & Space(5) & code & Space(5) & cents.ToString.PadLeft(9)
+    End Function
+
+    <Fact>
+    Public Sub MortgageFilePostsTheRecordsThatMatchAndListsWhyTheOthersWereNot()
+        AddParcel("22222-33-4", "JONES MARY")
+        Dim file As String = IO.Path.Combine(Folder, "SpCash.dat")
+        IO.File.WriteAllLines(file, {Rec(Parcel, "D", 4900), Rec("22222-33-4", "F", 4000), Rec("99999-99-9", "F", 5000), "", "12345-67-8  F"})
+        Dim f As New SpCashUpdate
+        Dim recs = f.postFile(file, False, #4/1/2025#, #4/2/2025#, "9001", "M1")
+        Assert.Equal({"POSTED", "AMOUNT DIFFERS FROM AMOUNT DUE", "PARCEL NOT FOUND", "UNREADABLE RECORD"}, recs.Select(Function(r) r.Status))
+        Assert.Equal(50D, recs(1).Due)
+
+        Dim tm As New dbo.TaxMaster(TaxMenu.conn, Parcel)
+        Assert.Equal("X", tm.PaidBoro)
+        Assert.Equal(49D, tm.TotPaidBoro)
+        Assert.Equal("9001", tm.CountyCheckNo)
+        Assert.Equal(#4/1/2025#, tm.DatePaidBoro.Date)
+        Dim cash = CashRows().Single()
+        Assert.Equal(50D, cash.CtyFace(0))
+        Assert.Equal(1D, cash.CtyDiscount(0))
+        Assert.Equal("M1", cash.BatchNo)
+        Assert.Equal(#4/2/2025#, cash.DatePosted.Date)
+
+        Assert.Equal("ALREADY PAID", f.postFile(file, False, #4/1/2025#, #4/2/2025#, "9001", "M1")(0).Status)
+        IO.File.WriteAllLines(file, {Rec(Parcel, "P", 22000)})
+        Assert.True(f.postFile(file, True, #4/1/2025#, #4/2/2025#, "9002", "M2")(0).Posted)
+        tm = New dbo.TaxMaster(TaxMenu.conn, Parcel)
+        Assert.Equal(220D, tm.TotPaidSchool)
+        cash = CashRows().Last()
+        Assert.Equal(200D, cash.SchFace(0))
+        Assert.Equal(20D, cash.SchPenalty(0))
+        Assert.Equal("100", cash.BillNo)
+    End Sub
+
+    <Fact>
+    Public Sub DailyPaymentsTotalEachLineAndTheCertShowsWhatIsStillOwed()
+        AddParcel("22222-33-4", "JONES MARY")
+        Dim file As String = IO.Path.Combine(Folder, "SpCash.dat")
+        Dim sp As New SpCashUpdate
+        IO.File.WriteAllLines(file, {Rec(Parcel, "D", 4900)})
+        sp.postFile(file, False, #4/1/2025#, #4/1/2025#, "1", "A")
+        IO.File.WriteAllLines(file, {Rec("22222-33-4", "F", 20000)})
+        sp.postFile(file, True, #4/1/2025#, #4/1/2025#, "2", "A")
+        IO.File.WriteAllLines(file, {Rec(Parcel, "F", 20000)})
+        sp.postFile(file, True, #4/3/2025#, #4/3/2025#, "3", "B")
+        Dim credit As New CreditPaidTaxBill
+        Assert.True(credit.creditPayment(New dbo.TaxMaster(TaxMenu.conn, Parcel), CashRows()(0), "A"))
+
+        Dim f As New PrintDailyPayments
+        f.Show()
+        f.fromDate.Value = #4/1/2025#
+        f.toDate.Value = #4/1/2025#
+        Dim dt As DataTable = f.selectPayments()
+        Assert.Equal(3, dt.Rows.Count)
+        Assert.Equal("SMITH JOHN", dt.Rows(0)("OwnerName1"))
+        Dim face, disc, pena As Decimal
+        For Each r As DataRow In dt.Rows
+            f.addToTotals(r, face, disc, pena)
+        Next
+        Assert.Equal(0D, f.totFace(0))
+        Assert.Equal(0D, f.totDisc(0))
+        Assert.Equal(200D, f.totFace(12))
+
+        Dim tm As New dbo.TaxMaster(TaxMenu.conn, "22222-33-4")
+        Dim c As New dbo.TaxCerts(TaxMenu.conn)
+        c.ParcelNo = tm.ParcelNo
+        c.ReqName = "TITLE CO"
+        Assert.True(f.recordCert(c, tm), c.LastError)
+        Assert.Equal(CStr(c.ID), New dbo.TaxCerts(TaxMenu.conn, c.ID).CertNo)
+        Dim lines = f.certText(c, tm)
+        Assert.Contains(lines, Function(l) l.StartsWith("    DISCOUNT") AndAlso l.EndsWith("49.00"))
+        Assert.Contains(lines, Function(l) l.StartsWith("    PENALTY") AndAlso l.EndsWith("55.00"))
+        Assert.Contains(lines, Function(l) l.StartsWith("    PAID 04/01/2025") AndAlso l.EndsWith("200.00"))
+
+        TaxMenu.taxDates.OmitCertSchoolTaxes = "Y"
+        Dim tc As dbo.TaxCollectorInfo = TaxMenu.getFirstTaxCollectorInfo()
+        tc.CertSchoolText = "SCHOOL TAXES ARE CERTIFIED BY THE DISTRICT"
+        Assert.True(tc.Insert(), tc.LastError)
+        c = New dbo.TaxCerts(TaxMenu.conn)
+        Assert.True(f.recordCert(c, tm), c.LastError)
+        Assert.Equal(tc.CertSchoolText, New dbo.TaxCerts(TaxMenu.conn, c.ID).CertSchoolText)
+        lines = f.certText(c, tm)
+        Assert.Contains(tc.CertSchoolText, String.Join("|", lines))
+        Assert.DoesNotContain(lines, Function(l) l.Contains("200.00"))
+        f.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub BillShowsEachMillageLineTheTotalAndTheCoupons()
+        Dim bh As New dbo.TaxBillHeadings(TaxMenu.conn)
+        bh.CountySchool = "S"
+        bh.Address(0) = "PO BOX 1"
+        bh.DueDate(1) = #9/30/2025#
+        bh.AfterDate(1) = #10/1/2025#
+        Assert.True(bh.Insert(), bh.LastError)
+        Dim tm As New dbo.TaxMaster(TaxMenu.conn, Parcel)
+        tm.PayInstallments = "X"
+        Assert.True(tm.Update(), tm.LastError)
+        Dim coupons As New dbo.TaxCoupons(TaxMenu.conn)
+        coupons.ParcelNo = Parcel
+        coupons.FaceAmount2_(0) = 60
+        coupons.FaceAmount2_(1) = 5
+        coupons.PenaltyAmount2_(0) = 6.5D
+        Assert.True(coupons.Insert(), coupons.LastError)
+
+        Dim f As New PrintTaxBills(Parcel)
+        f.Show()
+        Assert.Equal("8", f.pt5.Text)
+        Dim lines = f.billText(tm, True)
+        Assert.Contains(lines, Function(l) l.StartsWith("SCHOOL RE") AndAlso l.Contains("20.0000") AndAlso l.EndsWith("196.00       200.00       220.00"))
+        Assert.Contains(lines, Function(l) l.StartsWith("TOTAL DUE") AndAlso l.EndsWith("196.00       200.00       220.00"))
+        Assert.Contains(lines, Function(l) l.StartsWith("PO BOX 1"))
+        Assert.Contains(lines, Function(l) l.StartsWith("  2 ") AndAlso l.Contains("09/30/25") AndAlso l.Contains("65.00") AndAlso l.EndsWith("71.50"))
+        lines = f.billText(tm, False)
+        Assert.Contains(lines, Function(l) l.StartsWith("COUNTY") AndAlso l.Contains("5.0000") AndAlso l.EndsWith("49.00        50.00        55.00"))
+        f.Dispose()
+    End Sub
 End Class
