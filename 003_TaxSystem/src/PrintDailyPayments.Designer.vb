@@ -52,9 +52,9 @@ Partial Class PrintDailyPayments
         'Label3
         '
         Me.Label3.BackColor = System.Drawing.Color.Transparent
-        Me.Label3.Location = New System.Drawing.Point(33, 32)
+        Me.Label3.Location = New System.Drawing.Point(12, 32)
         Me.Label3.Name = "Label3"
-        Me.Label3.Size = New System.Drawing.Size(204, 20)
+        Me.Label3.Size = New System.Drawing.Size(228, 20)
         Me.Label3.TabIndex = 200
         Me.Label3.Text = "Select Daily Payments Listing:"
         '

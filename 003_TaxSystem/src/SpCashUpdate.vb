@@ -222,8 +222,8 @@ Public Class SpCashUpdate
         printObj.printTextCenteredLine("==========================================")
         printObj.printTextLine("")
         printObj.printFont = TaxMenu.getRegularFont(7.2)
-        printObj.printTextLine("PARCEL               NAME                            CODE         AMOUNT     AMOUNT DUE   STATUS")
-        printObj.printTextLine("------               ----                            ----         ------     ----------   ------")
+        printObj.printTextLine(printObj.formatLeftText("PARCEL", 21) & printObj.formatLeftText("NAME", 33) & "CODE " &
+                               "AMOUNT".PadLeft(13) & "  " & "AMOUNT DUE".PadLeft(13) & "   STATUS")
 
         While rowIdx < records.Count
             If printObj.atBottom(8) Then Exit While
