@@ -1,0 +1,176 @@
+Imports System.Windows.Forms
+
+''' <summary>
+''' The Interim-menu jobs on a fresh database opened as the program opens it (TaxMenu.openDatabase):
+''' paying a bill, the unpaid and bill-range selections and the school millage header.
+''' </summary>
+Public Class InterimTests
+    Implements IDisposable
+    Private ReadOnly Folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "TaxInterim" & Guid.NewGuid().ToString("N"))
+
+    Public Sub New()
+        Assert.Equal("", TaxMenu.openDatabase(Folder))
+        Dim td As New dbo.TaxDates(TaxMenu.conn)
+        td.CountyNo = "0101"
+        td.TwpName = "TEST TWP"
+        Assert.True(td.Insert(), td.LastError)
+        TaxMenu.loadTaxDates()
+        ' One county line of 25 mills (stored x10000 as 250) and one school line of 50 mills.
+        Dim head As New dbo.TaxInterimHead(TaxMenu.conn)
+        head.CountyNo = "0101"
+        head.CurYear = 2024
+        head.NextBillNo = 1
+        head(0) = "COUNTY"
+        head.County(0) = "Y"
+        head.CtyMillage(0) = 250
+        head.SchDesc(0) = "SCHOOL"
+        head.SchMillage(0) = 500
+        Assert.True(head.Insert(), head.LastError)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        TaxMenu.conn.Close()
+        IO.Directory.Delete(Folder, True)
+    End Sub
+
+    ''' <summary>
+    ''' A bill of the given type for an assessment change of diff, billed 15 Jan 2024 for a full
+    ''' year: from January for a township bill, from July for a school bill (the school year ends
+    ''' in June).
+    ''' </summary>
+    Private Function AddBill(billNo As Integer, type As String, diff As Decimal, Optional fire As Decimal = 0) As dbo.TaxInterim
+        Dim ti As New dbo.TaxInterim(TaxMenu.conn)
+        ti.BillNo = billNo
+        ti.Year = 24
+        ti.Type = type
+        ti.CurPrev = "C"
+        ti.ParcelNo = "12345-67-" & billNo
+        ti.OwnerName = "OWNER " & billNo
+        ti.AssessmentDiff = diff
+        ti.FireFace = fire
+        ti.EffectiveDate = If(type = "S", #7/1/2023#, #1/1/2024#)
+        ti.BillDate = #1/15/2024#
+        ti.DiscountDate = #3/15/2024#
+        ti.FaceDate = #5/15/2024#
+        ti.PenaltyDate = #5/16/2024#
+        ti.DatePaid = TaxMenu.minDate
+        ti.SingleRound = "X"
+        Assert.True(ti.Insert(), ti.LastError)
+        Return New dbo.TaxInterim(TaxMenu.conn, billNo)
+    End Function
+
+    <Fact>
+    Public Sub PayingABillStoresThePeriodAndTheAmountsTheReceiptsRegisterReads()
+        ' Township: 10000 * 0.025 = 250.00 face, 245.00 in the discount period, 275.00 with
+        ' penalty; the fire charge 10.00 gives 0.20 discount.
+        Dim ti As dbo.TaxInterim = AddBill(1, "T", 10000, 10)
+        Assert.True(EnterPaidInterims.postPayment(ti, "2", #3/1/2024#, #3/2/2024#, "101"), ti.LastError)
+        ti = New dbo.TaxInterim(TaxMenu.conn, 1)
+        Assert.Equal("X", ti.Paid)
+        Assert.Equal("2", ti.PaidPeriod)
+        Assert.Equal(#3/1/2024#, ti.DatePaid)
+        Assert.Equal(#3/2/2024#, ti.DatePosted)
+        Assert.Equal("101", ti.CheckNo)
+        Assert.Equal(254.8D, ti.TotalPaid)
+        Assert.Equal(250D, ti.CtyFace(0))
+        Assert.Equal(5D, ti.CtyDiscount(0))
+        Assert.Equal(0D, ti.CtyPenalty(0))
+        Assert.Equal(10D, ti.FireFace)
+        Assert.Equal(0.2D, ti.FireDiscount)
+
+        ' School, paid late: 10000 * 0.05 = 500.00 face and 50.00 penalty, no discount.
+        ti = AddBill(2, "S", 10000)
+        Assert.True(EnterPaidInterims.postPayment(ti, "3", #6/1/2024#, #6/1/2024#, ""), ti.LastError)
+        ti = New dbo.TaxInterim(TaxMenu.conn, 2)
+        Assert.Equal("3", ti.PaidPeriod)
+        Assert.Equal(550D, ti.TotalPaid)
+        Assert.Equal(500D, ti.SchFace(0))
+        Assert.Equal(0D, ti.SchDiscount(0))
+        Assert.Equal(50D, ti.SchPenalty(0))
+    End Sub
+
+    <Fact>
+    Public Sub ThePaymentDateChoosesThePeriodByTheBillsDates()
+        Dim ti As dbo.TaxInterim = AddBill(1, "T", 10000)
+        Assert.Equal("2", EnterPaidInterims.periodFor(ti, #3/15/2024 4:00:00 PM#))
+        Assert.Equal("1", EnterPaidInterims.periodFor(ti, #3/16/2024#))
+        Assert.Equal("1", EnterPaidInterims.periodFor(ti, #5/15/2024#))
+        Assert.Equal("3", EnterPaidInterims.periodFor(ti, #5/16/2024#))
+    End Sub
+
+    <Fact>
+    Public Sub UnpaidLettersGoToBillsOwingOnTheRunDateAndAPaymentTakesABillOff()
+        AddBill(1, "T", 10000)                     ' unpaid
+        Dim paidEarly = AddBill(2, "T", 10000)
+        EnterPaidInterims.postPayment(paidEarly, "2", #2/1/2024#, #2/1/2024#, "")
+        Dim paidLate = AddBill(3, "S", 10000)       ' unpaid on the run date, paid after it
+        EnterPaidInterims.postPayment(paidLate, "3", #7/1/2024#, #7/1/2024#, "")
+        Dim liened = AddBill(4, "T", 10000)
+        liened.LienCode = "L"
+        liened.Update()
+        Dim later = AddBill(5, "T", 10000)
+        later.BillDate = #7/1/2024#
+        later.Update()
+        AddBill(6, "T", -10000)                    ' a credit gets no letter
+        AddBill(7, "T", 0)                         ' no assessment change
+
+        Dim billNos = PrintUnpaidInterimLetters.selectUnpaid(#6/1/2024#, False).Select(Function(b) b.BillNo).ToArray()
+        Assert.Equal(New Integer() {1, 3}, billNos)
+
+        EnterPaidInterims.postPayment(New dbo.TaxInterim(TaxMenu.conn, 1), "1", #5/1/2024#, #5/1/2024#, "")
+        billNos = PrintUnpaidInterimLetters.selectUnpaid(#6/1/2024#, False).Select(Function(b) b.BillNo).ToArray()
+        Assert.Equal(New Integer() {3}, billNos)
+    End Sub
+
+    <Fact>
+    Public Sub BillsArePickedFromBillNumberToBillNumber()
+        For n = 1 To 4
+            AddBill(n, "T", 1000)
+        Next
+        Dim nos = Function(t As DataTable) t.Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0))).ToArray()
+        Assert.Equal(New Integer() {2, 3}, nos(PrintInterimBills.selectBills("2", "3")))
+        Assert.Equal(New Integer() {3, 4}, nos(PrintInterimBills.selectBills("3", "")))
+        Assert.Equal(New Integer() {4}, nos(PrintInterimBills.selectBills("4", "4")))
+    End Sub
+
+    <Fact>
+    Public Sub SchoolMillagesSavedOnTheFormAreTheOnesCalcRatesUses()
+        Dim f As New DueDatesIntSchool
+        f.Show()
+        Dim grid = CType(f.Controls.Find("dgvMillage", True)(0), DataGridView)
+        Assert.Equal("SCHOOL", grid.Rows(0).Cells(0).Value)
+        Assert.Equal(0.05D, CDec(grid.Rows(0).Cells(1).Value))
+        f.Controls.Find("curYear", True)(0).Text = "2025"
+        f.Controls.Find("priorYear", True)(0).Text = "2022"
+        grid.Rows(0).Cells(1).Value = 0.0501D         ' 10000 * 0.0501 = 501.00
+        grid.Rows(0).Cells(2).Value = True            ' round the current year to whole dollars
+        grid.Rows(0).Cells(3).Value = 0.04D
+        grid.Rows(0).Cells(5).Value = 0.03D
+        f.Controls.Find("factor1", True)(0).Text = "0.5"
+        f.Controls.Find("factor2", True)(0).Text = "1"
+        CType(f.Controls.Find("ok", True)(0), Button).PerformClick()
+        f.Dispose()
+
+        Dim head = TaxMenu.getFirstInterimHead()
+        Dim prior = TaxMenu.getPriorYearInterimHead()
+        Assert.True(prior.Valid)
+        Assert.Equal(2025, head.SchCurrentYear)
+        Assert.Equal(2022, prior.SchPrevYear)
+        Assert.Equal(501D, head.SchMillage(0))
+        Assert.Equal(400D, head.SchPrevMillage(0))
+        Assert.Equal(300D, prior.SchPrevMillage(0))
+        Assert.Equal(5000D, head.Factor(0))
+        Assert.Equal("COUNTY", head(0))
+
+        ' 1234 / 0.5 * 1 = 2468 at 0.0501 is 123.65, rounded to 124; the previous year has no
+        ' factors of its own, so 1234 * 0.04 = 49.36, not rounded.
+        Dim ti = AddBill(1, "S", 1234)
+        Dim disc, face, pen As Decimal
+        ti.SingleRound = ""
+        InterimMenu.calcRates(ti, disc, face, pen)
+        Assert.Equal(124D, face)
+        ti.CurPrev = "P"
+        InterimMenu.calcRates(ti, disc, face, pen)
+        Assert.Equal(49.36D, face)
+    End Sub
+End Class
