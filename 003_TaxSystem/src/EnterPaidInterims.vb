@@ -45,24 +45,24 @@ Public Class EnterPaidInterims
         If ti.Type.Equals("T") Then
             For i = 0 To 7
                 ti.CtyFace(i) = InterimMenu.faceRate(i)
-                ti.CtyDiscount(i) = IIf(paidPeriod = "2", InterimMenu.faceRate(i) - InterimMenu.discRate(i), 0)
-                ti.CtyPenalty(i) = IIf(paidPeriod = "3", InterimMenu.penaRate(i) - InterimMenu.faceRate(i), 0)
+                ti.CtyDiscount(i) = If(paidPeriod = "2", InterimMenu.faceRate(i) - InterimMenu.discRate(i), 0D)
+                ti.CtyPenalty(i) = If(paidPeriod = "3", InterimMenu.penaRate(i) - InterimMenu.faceRate(i), 0D)
             Next
             ' calcRates keeps the fixed charges in the order fire, street, third charge.
             ti.FireFace = InterimMenu.fixedFace(0)
-            ti.FireDiscount = IIf(paidPeriod = "2", InterimMenu.fixedFace(0) - InterimMenu.fixedDisc(0), 0)
-            ti.FirePenalty = IIf(paidPeriod = "3", InterimMenu.fixedPena(0) - InterimMenu.fixedFace(0), 0)
+            ti.FireDiscount = If(paidPeriod = "2", InterimMenu.fixedFace(0) - InterimMenu.fixedDisc(0), 0D)
+            ti.FirePenalty = If(paidPeriod = "3", InterimMenu.fixedPena(0) - InterimMenu.fixedFace(0), 0D)
             ti.StreetFace = InterimMenu.fixedFace(1)
-            ti.StreetDiscount = IIf(paidPeriod = "2", InterimMenu.fixedFace(1) - InterimMenu.fixedDisc(1), 0)
-            ti.StreetPenalty = IIf(paidPeriod = "3", InterimMenu.fixedPena(1) - InterimMenu.fixedFace(1), 0)
+            ti.StreetDiscount = If(paidPeriod = "2", InterimMenu.fixedFace(1) - InterimMenu.fixedDisc(1), 0D)
+            ti.StreetPenalty = If(paidPeriod = "3", InterimMenu.fixedPena(1) - InterimMenu.fixedFace(1), 0D)
             ti.FixedFace3 = InterimMenu.fixedFace(2)
-            ti.FixedDiscount3 = IIf(paidPeriod = "2", InterimMenu.fixedFace(2) - InterimMenu.fixedDisc(2), 0)
-            ti.FixedPenalty3 = IIf(paidPeriod = "3", InterimMenu.fixedPena(2) - InterimMenu.fixedFace(2), 0)
+            ti.FixedDiscount3 = If(paidPeriod = "2", InterimMenu.fixedFace(2) - InterimMenu.fixedDisc(2), 0D)
+            ti.FixedPenalty3 = If(paidPeriod = "3", InterimMenu.fixedPena(2) - InterimMenu.fixedFace(2), 0D)
         Else
             For i = 0 To 3
                 ti.SchFace(i) = InterimMenu.faceRate(i)
-                ti.SchDiscount(i) = IIf(paidPeriod = "2", InterimMenu.faceRate(i) - InterimMenu.discRate(i), 0)
-                ti.SchPenalty(i) = IIf(paidPeriod = "3", InterimMenu.penaRate(i) - InterimMenu.faceRate(i), 0)
+                ti.SchDiscount(i) = If(paidPeriod = "2", InterimMenu.faceRate(i) - InterimMenu.discRate(i), 0D)
+                ti.SchPenalty(i) = If(paidPeriod = "3", InterimMenu.penaRate(i) - InterimMenu.faceRate(i), 0D)
             Next
         End If
 
@@ -88,12 +88,15 @@ Public Class EnterPaidInterims
         If Not taxInterim.Valid Then
             taxInterim = Nothing
             MsgBox("Invalid bill no.")
+            ' The box is cleared so that leaving it again does not repeat the message.
+            billNo.Text = ""
             billNo.Focus()
             Return
         End If
         If taxInterim.Paid.Equals("X") Then
             MsgBox("Bill #" & taxInterim.BillNo & " was already paid on " & Format(taxInterim.DatePaid, "MM/dd/yyyy") & ".")
             taxInterim = Nothing
+            billNo.Text = ""
             billNo.Focus()
             Return
         End If

@@ -127,8 +127,8 @@ Public Class PrintInterimBills
         printObj.setCursor(7, -1)
         printObj.printTextLine("PAGE: " & printObj.pageNo)
         printObj.printTextLine("")
-        printObj.printTextLine("T  BILL #    OWNER NAME                      PARCEL#      ASSESSMENT          FACE      DISCOUNT       PENALTY")
-        printObj.printTextLine("-  ------    ----------                      -------      ----------          ----      --------       -------")
+        printObj.printTextLine("T  BILL #  OWNER NAME                      PARCEL#       ASSESSMENT          FACE      DISCOUNT       PENALTY")
+        printObj.printTextLine("-  ------  ----------                      -------       ----------          ----      --------       -------")
 
         Do While rowIdx < dt.Rows.Count
             ' The row is not consumed here, so it prints at the top of the next page.
@@ -140,7 +140,7 @@ Public Class PrintInterimBills
             ln.Append(ti.Type & "  " & Format(ti.Year, "00") & Format(ti.BillNo, "00000") & " ")
             ln.Append(printObj.formatLeftText(ti.OwnerName, 30) & "  ")
             ln.Append(printObj.formatLeftText(ti.ParcelNo, 10) & " ")
-            ln.Append(printObj.formatNum(ti.AssessmentDiff, 13, True) & " ")
+            ln.Append(printObj.formatInt(ti.AssessmentDiff, 13, True) & " ")
             ln.Append(printObj.formatNum(face, 13, True) & " ")
             ln.Append(printObj.formatNum(disc, 13, True) & " ")
             ln.Append(printObj.formatNum(pen, 13, True))
@@ -160,7 +160,7 @@ Public Class PrintInterimBills
             printObj.printTextLine("")
             Dim ln As New StringBuilder
             ln.Append(printObj.formatLeftText("INTERIMS LISTED  " & totBills, 56))
-            ln.Append(printObj.formatNum(totAssessment, 13, True) & " ")
+            ln.Append(printObj.formatInt(totAssessment, 13, True) & " ")
             ln.Append(printObj.formatNum(totFace, 13, True) & " ")
             ln.Append(printObj.formatNum(totDiscount, 13, True) & " ")
             ln.Append(printObj.formatNum(totPenalty, 13, True))
@@ -188,17 +188,17 @@ Public Class PrintInterimBills
         ' year, X the prior-year header's previous year.
         Select Case ti.CurPrev
             Case "P"
-                taxYear = IIf(school, head.SchPrevYear, head.PrevYear)
+                taxYear = If(school, head.SchPrevYear, head.PrevYear)
             Case "X"
-                taxYear = IIf(school, prior.SchPrevYear, prior.PrevYear)
+                taxYear = If(school, prior.SchPrevYear, prior.PrevYear)
             Case Else
-                taxYear = IIf(school, head.SchCurrentYear, head.CurYear)
+                taxYear = If(school, head.SchCurrentYear, head.CurYear)
         End Select
 
         printObj.newPage(ev.Graphics, ev.MarginBounds)
         printObj.printFont = TaxMenu.getBoldFont(10)
         printObj.printTextCenteredLine(IIf(head.TwpName.Equals(""), TaxMenu.taxDates.TwpName, head.TwpName).ToString)
-        For Each hl As String In IIf(school, head.SchMessage, head.CtyMessage).ToString.Split(Chr(10))
+        For Each hl As String In If(school, head.SchMessage, head.CtyMessage).Split(Chr(10))
             If Not hl.Trim.Equals("") Then printObj.printTextCenteredLine(hl.TrimEnd(Chr(13)))
         Next
         printObj.printTextCenteredLine(IIf(school, "SCHOOL", "COUNTY/TWP/BORO").ToString & " INTERIM TAX BILL " & taxYear)
@@ -220,16 +220,16 @@ Public Class PrintInterimBills
             If Not ti.PropDesc(i).Trim.Equals("") Then printObj.printTextLine(IIf(i = 0, "PROPERTY: ", "          ").ToString & ti.PropDesc(i))
         Next
         printObj.printTextLine("")
-        printObj.printTextLine("OLD ASSESSMENT  " & printObj.formatNum(ti.OldAssessment, 13, True) &
-            "     NEW ASSESSMENT  " & printObj.formatNum(ti.NewAssessment, 13, True))
-        printObj.printTextLine("CHANGE          " & printObj.formatNum(ti.AssessmentDiff, 13, True) &
+        printObj.printTextLine("OLD ASSESSMENT  " & printObj.formatInt(ti.OldAssessment, 13, True) &
+            "     NEW ASSESSMENT  " & printObj.formatInt(ti.NewAssessment, 13, True))
+        printObj.printTextLine("CHANGE          " & printObj.formatInt(ti.AssessmentDiff, 13, True) &
             "     HOMESTEAD       " & printObj.formatNum(ti.Homestead, 13, True))
         printObj.printTextLine("")
 
         printObj.printTextLine(printObj.formatLeftText("TAX", 30) & "     DISCOUNT          FACE       PENALTY")
         printObj.printTextLine(printObj.formatLeftText("---", 30) & "     --------          ----       -------")
-        For i = 0 To IIf(school, 3, 7)
-            Dim taxName As String = IIf(school, head.SchDesc(i), InterimMenu.intName(i)).ToString
+        For i = 0 To If(school, 3, 7)
+            Dim taxName As String = If(school, head.SchDesc(i), InterimMenu.intName(i))
             If Not taxName.Trim.Equals("") OrElse InterimMenu.faceRate(i) <> 0 Then
                 printObj.printTextLine(printObj.formatLeftText(taxName, 30) &
                     printObj.formatNum(InterimMenu.discRate(i), 13, True) & " " &
