@@ -219,9 +219,9 @@ Partial Class DueDatesIntSchool
         'Label6
         '
         Me.Label6.BackColor = System.Drawing.Color.Transparent
-        Me.Label6.Location = New System.Drawing.Point(16, 280)
+        Me.Label6.Location = New System.Drawing.Point(16, 292)
         Me.Label6.Name = "Label6"
-        Me.Label6.Size = New System.Drawing.Size(100, 36)
+        Me.Label6.Size = New System.Drawing.Size(200, 20)
         Me.Label6.TabIndex = 140
         Me.Label6.Text = "Cur. Yr. Factors:"
         '
@@ -244,9 +244,9 @@ Partial Class DueDatesIntSchool
         'Label7
         '
         Me.Label7.BackColor = System.Drawing.Color.Transparent
-        Me.Label7.Location = New System.Drawing.Point(240, 280)
+        Me.Label7.Location = New System.Drawing.Point(240, 292)
         Me.Label7.Name = "Label7"
-        Me.Label7.Size = New System.Drawing.Size(120, 36)
+        Me.Label7.Size = New System.Drawing.Size(200, 20)
         Me.Label7.TabIndex = 143
         Me.Label7.Text = "Prev. Yr. Factors:"
         '
@@ -269,9 +269,9 @@ Partial Class DueDatesIntSchool
         'Label8
         '
         Me.Label8.BackColor = System.Drawing.Color.Transparent
-        Me.Label8.Location = New System.Drawing.Point(464, 280)
+        Me.Label8.Location = New System.Drawing.Point(464, 292)
         Me.Label8.Name = "Label8"
-        Me.Label8.Size = New System.Drawing.Size(120, 36)
+        Me.Label8.Size = New System.Drawing.Size(200, 20)
         Me.Label8.TabIndex = 146
         Me.Label8.Text = "Prior Yr. Factors:"
         '
