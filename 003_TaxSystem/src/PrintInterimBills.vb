@@ -11,7 +11,6 @@ Public Class PrintInterimBills
     ''' bills themselves, one to a page.
     ''' </summary>
     Private register As Boolean
-    Private billNo As String
 
     Dim dt As DataTable
     ''' <summary>
@@ -32,7 +31,6 @@ Public Class PrintInterimBills
 
         ' Add any initialization after the InitializeComponent() call.
         Me.register = register
-        Me.billNo = billNo
         If register Then Me.Text = "Print Interim Register"
         ' A bill number from InterimDataEdit prints that one bill.
         If billNo IsNot Nothing Then
