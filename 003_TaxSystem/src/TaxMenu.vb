@@ -349,6 +349,18 @@ Public Class TaxMenu
         Next
     End Sub
 
+    ''' <summary>
+    ''' CashMenu's Interim Menu button closes it with gotoInterimMenu set; the interim button then
+    ''' takes over.
+    ''' </summary>
+    Private Sub menuCash_Click(sender As Object, e As EventArgs) Handles menuCash.Click
+        Dim dlg As New CashMenu
+        dlg.ShowDialog(Me)
+        Dim toInterim As Boolean = dlg.gotoInterimMenu
+        dlg.Dispose()
+        If toInterim Then menuInterim.PerformClick()
+    End Sub
+
     Private Sub menuTaxBillHeadings_Click(sender As Object, e As EventArgs) Handles menuTaxBillHeadings.Click
         Dim dlg As New TaxBillHeadings
         dlg.ShowDialog(Me)
