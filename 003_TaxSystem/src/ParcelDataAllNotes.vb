@@ -22,7 +22,7 @@ Public Class ParcelDataAllNotes
     ''' <summary>
     ''' The parcel's notes of this form's type, newest first.
     ''' </summary>
-    Public Function loadNotes() As DataTable
+    Friend Function loadNotes() As DataTable
         Dim da As New OleDbDataAdapter("select Id, DateCreated, Notes from TaxMasterNotes where ParcelNo = ? and NoteType = ? order by DateCreated desc, Id desc;", TaxMenu.conn)
         ' OLE DB binds the ? markers by position, so the order of these two lines matters.
         da.SelectCommand.Parameters.AddWithValue("@ParcelNo", If(parcelNo, ""))

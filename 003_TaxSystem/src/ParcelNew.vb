@@ -21,14 +21,14 @@ Public Class ParcelNew
     ''' The parcel key as the other forms build it from the three parts, each part padded with
     ''' leading zeros to its box width: "123", "6", "" gives "00123-06-0".
     ''' </summary>
-    Public Shared Function formatParcelNo(part3 As String, part4 As String, part5 As String) As String
+    Friend Shared Function formatParcelNo(part3 As String, part4 As String, part5 As String) As String
         Return part3.Trim.PadLeft(5, "0"c) & "-" & part4.Trim.PadLeft(2, "0"c) & "-" & part5.Trim.PadLeft(1, "0"c)
     End Function
 
     ''' <summary>
     ''' Returns why the number cannot be added, or "" when it can.
     ''' </summary>
-    Public Shared Function checkParcelNo(part3 As String, newParcelNo As String) As String
+    Friend Shared Function checkParcelNo(part3 As String, newParcelNo As String) As String
         If Val(part3) = 0 Then Return "Please enter the parcel number."
         If New dbo.TaxMaster(TaxMenu.conn, newParcelNo).Valid Then Return "Parcel #" & newParcelNo & " already exists."
         Return ""

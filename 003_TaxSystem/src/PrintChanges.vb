@@ -27,7 +27,7 @@ Public Class PrintChanges
     ''' <summary>
     ''' The unprocessed changes, by parcel and then in the order they were made.
     ''' </summary>
-    Public Function loadChanges() As List(Of dbo.TaxMasterChangeLog)
+    Friend Function loadChanges() As List(Of dbo.TaxMasterChangeLog)
         changes = New dbo.TaxMasterChangeLog(TaxMenu.conn).GetRecords("not Processed order by ParcelNo, ChangeDate, Id")
         Return changes
     End Function
@@ -35,7 +35,7 @@ Public Class PrintChanges
     ''' <summary>
     ''' Marks every listed change Processed and returns how many were saved.
     ''' </summary>
-    Public Function clearChanges() As Integer
+    Friend Function clearChanges() As Integer
         Dim n As Integer = 0
         For Each c As dbo.TaxMasterChangeLog In changes
             c.Processed = True
@@ -73,7 +73,7 @@ Public Class PrintChanges
         End If
     End Sub
 
-    Public Sub printReport(toFile As Boolean, fileName As String)
+    Friend Sub printReport(toFile As Boolean, fileName As String)
         Dim pd As New PrintDocument()
         pd.PrinterSettings.PrinterName = TaxMenu.printerName
         pd.DefaultPageSettings.Margins = New Margins(0 + TaxMenu.printAdjX, 25, 50, 25)

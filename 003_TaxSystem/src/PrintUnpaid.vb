@@ -1,5 +1,4 @@
 Imports System.Drawing.Printing
-Imports StringBuilder = System.Text.StringBuilder
 
 ''' <summary>
 ''' Lists the parcels whose county/boro/twp or school tax is still unpaid, with the discount, face
