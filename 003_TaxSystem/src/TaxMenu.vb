@@ -349,6 +349,30 @@ Public Class TaxMenu
         Next
     End Sub
 
+    ''' <summary>
+    ''' CashMenu's Interim Menu button closes it with gotoInterimMenu set; the interim button then
+    ''' takes over.
+    ''' </summary>
+    Private Sub menuCash_Click(sender As Object, e As EventArgs) Handles menuCash.Click
+        Dim dlg As New CashMenu
+        dlg.ShowDialog(Me)
+        Dim toInterim As Boolean = dlg.gotoInterimMenu
+        dlg.Dispose()
+        If toInterim Then menuInterim.PerformClick()
+    End Sub
+
+    ''' <summary>
+    ''' InterimMenu's Cash Menu button closes it with gotoCashMenu set; the cash button then takes
+    ''' over.
+    ''' </summary>
+    Private Sub menuInterim_Click(sender As Object, e As EventArgs) Handles menuInterim.Click
+        Dim dlg As New InterimMenu
+        dlg.ShowDialog(Me)
+        Dim toCash As Boolean = dlg.gotoCashMenu
+        dlg.Dispose()
+        If toCash Then menuCash.PerformClick()
+    End Sub
+
     Private Sub menuTaxBillHeadings_Click(sender As Object, e As EventArgs) Handles menuTaxBillHeadings.Click
         Dim dlg As New TaxBillHeadings
         dlg.ShowDialog(Me)
