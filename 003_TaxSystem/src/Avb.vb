@@ -108,7 +108,7 @@ Public Class Avb
     Declare Function AVBljust Lib "avb7.dll" (ByVal Lstr As String, ByVal Fl As String) As Integer
     Declare Function AVBpicture Lib "avb7.dll" (ByVal src As String, ByVal Ustr As String, ByVal Rjust As Short) As Integer
     Declare Function AVBrjust Lib "avb7.dll" (ByVal Lstr As String, ByVal Fl As String) As Integer
-    Declare Function AVBroundstub Lib "avb7.dll" (ByVal Num As String, ByVal Rby As Short) As Integer
+    Declare Function AVBroundstub Lib "avb7.dll" (ByVal Num As String, ByVal Rby As Short) As IntPtr
     Declare Function AVBunedit Lib "avb7.dll" (ByVal Dstr As String) As Integer
     Declare Function AVBimpages Lib "avb7.dll" () As Integer
 
@@ -116,7 +116,8 @@ Public Class Avb
         Dim s As String
         ' The engine gets plain decimal text and never exponent notation.
         s = AVBstr(N)
-        Return Val(AVBroundstub(s, b))
+        ' The engine hands back a pointer to the rounded text, as AVBfiditemstub does.
+        Return Val(Marshal.PtrToStringAnsi(AVBroundstub(s, b)))
     End Function
 
 

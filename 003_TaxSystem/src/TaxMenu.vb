@@ -54,6 +54,10 @@ Public Class TaxMenu
     ''' </summary>
     Public Shared minDate As Date = #1/1/1900#
     Public Shared myDocsPath As String = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
+    ''' <summary>
+    ''' The database file openDatabase opened; Backup copies it and restores over it.
+    ''' </summary>
+    Public Shared dbPath As String
 
     Private Sub TaxMenu_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         GradientColor1 = menuColor1
@@ -78,7 +82,7 @@ Public Class TaxMenu
     ''' </summary>
     Public Shared Function openDatabase(folder As String) As String
         IO.Directory.CreateDirectory(folder)
-        Dim dbPath As String = IO.Path.Combine(folder, "TaxSystem.mdb")
+        dbPath = IO.Path.Combine(folder, "TaxSystem.mdb")
         Dim connStr As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & dbPath
         readOnlyDatabase = IO.File.Exists(dbPath) AndAlso (IO.File.GetAttributes(dbPath) And IO.FileAttributes.ReadOnly) <> 0
         If Not IO.File.Exists(dbPath) Then
@@ -347,6 +351,18 @@ Public Class TaxMenu
         For k = 0 To 5
             face(1) += sFaceRate(k) : discount(1) += sDiscRate(k) : penalty(1) += sPenaRate(k)
         Next
+    End Sub
+
+    Private Sub menuYearBegin_Click(sender As Object, e As EventArgs) Handles menuYearBegin.Click
+        Dim dlg As New YearBegin
+        dlg.ShowDialog(Me)
+        dlg.Dispose()
+    End Sub
+
+    Private Sub menuYearMid_Click(sender As Object, e As EventArgs) Handles menuYearMid.Click
+        Dim dlg As New YearMid
+        dlg.ShowDialog(Me)
+        dlg.Dispose()
     End Sub
 
     Private Sub menuTaxBillHeadings_Click(sender As Object, e As EventArgs) Handles menuTaxBillHeadings.Click

@@ -111,7 +111,7 @@ Public Class YearBegin
                 ' With no school payment date, the latest non-empty date among the four coupon
                 ' dates is used instead, scanning from the last one back.
                 If lastDate = DateTime.MinValue Then
-                    cpn = New dbo.TaxCoupons(TaxMenu.conn, tmas.ParcelNo)
+                    cpn = New dbo.TaxCoupons(TaxMenu.conn, TransUser, tmas.ParcelNo)
                     If cpn.Valid Then
                         For t = 3 To 0 Step -1
                             If cpn.DatePaid(t) > DateTime.MinValue Then
