@@ -44,16 +44,13 @@ Namespace My
             End Get
         End Property
 
-        <Global.System.Configuration.UserScopedSettingAttribute(), _
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
          Global.System.Configuration.DefaultSettingValueAttribute("")> _
-        Public Property DataFolder() As String
+        Public ReadOnly Property DataFolder() As String
             Get
                 Return CType(Me("DataFolder"), String)
             End Get
-            Set(value As String)
-                Me("DataFolder") = value
-            End Set
         End Property
     End Class
 End Namespace
