@@ -24,6 +24,8 @@ Public Class PrintObject
     Private g As Graphics, bounds As Rectangle
     Private curX As Single, curY As Single
     Private lineText As New StringBuilder
+    Private textFormat As New StringFormat(StringFormat.GenericTypographic) With {
+        .FormatFlags = StringFormat.GenericTypographic.FormatFlags Or StringFormatFlags.MeasureTrailingSpaces}
 
     Public Sub New(printToFile As Boolean, printToFileName As String)
         toFile = printToFile
@@ -146,7 +148,7 @@ Public Class PrintObject
     End Sub
 
     Private Function textWidth(s As String) As Single
-        Return g.MeasureString(s, printFont, PointF.Empty, StringFormat.GenericTypographic).Width
+        Return g.MeasureString(s, printFont, PointF.Empty, textFormat).Width
     End Function
 
     ''' <summary>
@@ -154,7 +156,7 @@ Public Class PrintObject
     ''' becomes a column in characters of printFont (the report fonts are fixed pitch).
     ''' </summary>
     Private Sub drawText(x As Single, s As String)
-        g.DrawString(s, printFont, Brushes.Black, x, curY, StringFormat.GenericTypographic)
+        g.DrawString(s, printFont, Brushes.Black, x, curY, textFormat)
         If writer IsNot Nothing Then
             Dim col As Integer = CInt(Math.Round((x - bounds.Left) / textWidth("0")))
             If lineText.Length < col Then lineText.Append(" "c, col - lineText.Length)
