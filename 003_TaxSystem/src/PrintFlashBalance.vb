@@ -42,8 +42,15 @@ Public Class PrintFlashBalance
     ''' discount allowed and the penalty of the millage lines, fixed charges and per capita.
     ''' </summary>
     Friend Shared Sub collections(fromDate As Date, toDate As Date, face As Decimal(), discount As Decimal(), penalty As Decimal())
-        Dim sel As String = "DatePaid >= #" & Format(fromDate, "yyyy-MM-dd") & "# and DatePaid <= #" & Format(toDate, "yyyy-MM-dd") & " 23:59:59#"
-        For Each dc As dbo.TaxDailyCash In New dbo.TaxDailyCash(TaxMenu.conn).GetRecords(sel)
+        ' The end date runs to the last second of the day, so later payments that day count.
+        Dim adp As New OleDb.OleDbDataAdapter("select Id from TaxDailyCash where DatePaid >= ? and DatePaid <= ?;", TaxMenu.conn)
+        adp.SelectCommand.Parameters.Add("?", OleDb.OleDbType.Date).Value = fromDate.Date
+        adp.SelectCommand.Parameters.Add("?", OleDb.OleDbType.Date).Value = toDate.Date.AddDays(1).AddSeconds(-1)
+        Dim ids As New DataTable
+        adp.Fill(ids)
+        adp.Dispose()
+        For Each row As DataRow In ids.Rows
+            Dim dc As New dbo.TaxDailyCash(TaxMenu.conn, CInt(row("Id")))
             For i As Integer = 0 To 7
                 face(0) += dc.CtyFace(i) : discount(0) += dc.CtyDiscount(i) : penalty(0) += dc.CtyPenalty(i)
             Next
