@@ -1,5 +1,3 @@
-Imports TaxSystem.dbo
-
 ''' <summary>
 ''' The school counterpart of DueDatesBoro: the school due dates, the four school millage lines and
 ''' the school per capita, homestead, percent, factor and cert-range fields of the shared TaxDates

@@ -1,5 +1,3 @@
-Imports System.Windows.Forms
-
 ''' <summary>
 ''' The Interim-menu jobs on a fresh database opened as the program opens it (TaxMenu.openDatabase):
 ''' paying a bill, the unpaid and bill-range selections and the school millage header.
