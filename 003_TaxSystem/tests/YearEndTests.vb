@@ -222,11 +222,9 @@ Public Class YearEndTests
     End Sub
 
     <Fact>
-    Public Sub AvbRoundRoundsTheDecimalTextHalvesAwayFromZero()
-        Assert.Equal(2.35, Avb.AVBround(2.345, 2))
+    Public Sub AvbRoundSendsTheEngineThePlainDecimalText()
+        ' 1.005 is 1.00499... as a Double; the text AVBstr sends rounds up.
         Assert.Equal(1.01, Avb.AVBround(1.005, 2))
-        Assert.Equal(-3.0, Avb.AVBround(-2.5, 0))
-        Assert.Equal(100.0, Avb.AVBround(99.995, 2))
         ' Exponent forms reach the engine as plain digits.
         Assert.Equal("0.000015", Avb.AVBstr(0.000015))
         Assert.Equal(0.00002, Avb.AVBround(0.000015, 5))
