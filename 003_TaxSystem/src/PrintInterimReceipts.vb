@@ -298,24 +298,24 @@ Public Class PrintInterimReceipts
                                     End Select
                                 Next i
 
-                                twpFixedFace(0) += ta.StreetFace
-                                twpFixedFace(1) += ta.FireFace
+                                twpFixedFace(1) += ta.StreetFace
+                                twpFixedFace(0) += ta.FireFace
                                 twpFixedFace(2) += ta.FixedFace3
                                 face += ta.StreetFace
                                 face += ta.FireFace
                                 face += ta.FixedFace3
                                 Select Case pp
                                     Case 2
-                                        twpFixedDisc(0) += ta.StreetDiscount
-                                        twpFixedDisc(1) += ta.FireDiscount
+                                        twpFixedDisc(1) += ta.StreetDiscount
+                                        twpFixedDisc(0) += ta.FireDiscount
                                         twpFixedDisc(2) += ta.FixedDiscount3
 
                                         discount += ta.StreetDiscount
                                         discount += ta.FireDiscount
                                         discount += ta.FixedDiscount3
                                     Case 3
-                                        twpFixedPena(0) += ta.StreetPenalty
-                                        twpFixedPena(1) += ta.FirePenalty
+                                        twpFixedPena(1) += ta.StreetPenalty
+                                        twpFixedPena(0) += ta.FirePenalty
                                         twpFixedPena(2) += ta.FixedPenalty3
 
                                         penalties += ta.StreetPenalty
@@ -365,16 +365,16 @@ Public Class PrintInterimReceipts
                                     twpPena(i - 1) += CDec(.Item("CtyPenalty" + CStr(i)))
                                 Next i
 
-                                twpFixedFace(0) += CDec(.Item("StreetFace"))
-                                twpFixedFace(1) += CDec(.Item("FireFace"))
+                                twpFixedFace(1) += CDec(.Item("StreetFace"))
+                                twpFixedFace(0) += CDec(.Item("FireFace"))
                                 twpFixedFace(2) += GetRowVal(.Item("FixedFace3"))
 
-                                twpFixedDisc(0) += CDec(.Item("StreetDiscount"))
-                                twpFixedDisc(1) += CDec(.Item("FireDiscount"))
+                                twpFixedDisc(1) += CDec(.Item("StreetDiscount"))
+                                twpFixedDisc(0) += CDec(.Item("FireDiscount"))
                                 twpFixedDisc(2) += GetRowVal(.Item("FixedDiscount3"))
 
-                                twpFixedPena(0) += CDec(.Item("StreetPenalty"))
-                                twpFixedPena(1) += CDec(.Item("FirePenalty"))
+                                twpFixedPena(1) += CDec(.Item("StreetPenalty"))
+                                twpFixedPena(0) += CDec(.Item("FirePenalty"))
                                 twpFixedPena(2) += GetRowVal(.Item("FixedPenalty3"))
 
                                 face += CDec(.Item("StreetFace"))

@@ -89,6 +89,52 @@ Public Class InterimTests
         Assert.Equal(50D, ti.SchPenalty(0))
     End Sub
 
+    ''' <summary>
+    ''' Runs a report form's Print button with SelectPrinter answered "print to file" and the message
+    ''' boxes with OK; returns the printed lines.
+    ''' </summary>
+    Private Function PrintToFile(f As Form) As String()
+        Dim file As String = IO.Path.Combine(Folder, "report.txt")
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick,
+            Sub()
+                For Each open As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                    If TypeOf open Is SelectPrinter Then
+                        DirectCast(open, SelectPrinter).printToFile.Checked = True
+                        DirectCast(open, SelectPrinter).printToFileName.Text = file
+                        DirectCast(open, SelectPrinter).ok.PerformClick()
+                    ElseIf open.GetType().Name.Contains("MessageBox") Then
+                        open.Controls.OfType(Of Button)().First().PerformClick()
+                    End If
+                Next
+            End Sub
+        t.Start()
+        f.Show()
+        CType(f.Controls.Find("ok", True)(0), Button).PerformClick()
+        t.Dispose()
+        f.Dispose()
+        Return IO.File.ReadAllLines(file)
+    End Function
+
+    <Fact>
+    Public Sub TheReceiptsRegisterTotalsEachFixedChargeUnderItsOwnName()
+        ' Fix(0) names the charge kept in FireFace, Fix(1) the one in StreetFace (InterimDataEdit,
+        ' InterimDataEditAmounts): fire 10.00 and street 4.00 paid in the discount period.
+        TaxMenu.taxDates.Fix(0) = "FIRE"
+        TaxMenu.taxDates.Fix(1) = "STREET"
+        Dim ti As dbo.TaxInterim = AddBill(1, "T", 10000, 10)
+        ti.StreetFace = 4
+        EnterPaidInterims.postPayment(ti, "2", #3/1/2024#, #3/1/2024#, "")
+
+        Dim f As New PrintInterimReceipts
+        f.beginDate.Value = #3/1/2024#
+        f.endDate.Value = #3/1/2024#
+        Dim lines = PrintToFile(f)
+        Dim amounts = Function(start As String) lines.First(Function(l) l.StartsWith(start)).Split(New Char() {" "c}, StringSplitOptions.RemoveEmptyEntries).Skip(1).ToArray()
+        Assert.Equal({"10.00", "0.20", "0.00", "9.80"}, amounts("FIRE"))
+        Assert.Equal({"4.00", "0.08", "0.00", "3.92"}, amounts("STREET"))
+    End Sub
+
     <Fact>
     Public Sub ThePaymentDateChoosesThePeriodByTheBillsDates()
         Dim ti As dbo.TaxInterim = AddBill(1, "T", 10000)
