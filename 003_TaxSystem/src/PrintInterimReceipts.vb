@@ -276,8 +276,8 @@ Public Class PrintInterimReceipts
 
                     ' When an amount record exists, county amounts come from ta. Its CtyDiscount
                     ' and CtyPenalty hold the period amount due, not the difference. Face 100 with
-                    ' CtyDiscount 98 gives discount 2; CtyPenalty 110 gives penalty 10. Fixed
-                    ' charges from ta are added as they stand.
+                    ' CtyDiscount 98 gives discount 2; CtyPenalty 110 gives penalty 10. The fixed
+                    ' charges' discount and penalty columns hold the amounts due the same way.
                     If ta.GetRecord(CInt(.Item("BillNo"))) Then
                         If .Item("Type").Equals("T") Then
                             ' Credit or debit is decided for the whole bill by the sign of the
@@ -306,21 +306,21 @@ Public Class PrintInterimReceipts
                                 face += ta.FixedFace3
                                 Select Case pp
                                     Case 2
-                                        twpFixedDisc(1) += ta.StreetDiscount
-                                        twpFixedDisc(0) += ta.FireDiscount
-                                        twpFixedDisc(2) += ta.FixedDiscount3
+                                        twpFixedDisc(1) += ta.StreetFace - ta.StreetDiscount
+                                        twpFixedDisc(0) += ta.FireFace - ta.FireDiscount
+                                        twpFixedDisc(2) += ta.FixedFace3 - ta.FixedDiscount3
 
-                                        discount += ta.StreetDiscount
-                                        discount += ta.FireDiscount
-                                        discount += ta.FixedDiscount3
+                                        discount += ta.StreetFace - ta.StreetDiscount
+                                        discount += ta.FireFace - ta.FireDiscount
+                                        discount += ta.FixedFace3 - ta.FixedDiscount3
                                     Case 3
-                                        twpFixedPena(1) += ta.StreetPenalty
-                                        twpFixedPena(0) += ta.FirePenalty
-                                        twpFixedPena(2) += ta.FixedPenalty3
+                                        twpFixedPena(1) += ta.StreetPenalty - ta.StreetFace
+                                        twpFixedPena(0) += ta.FirePenalty - ta.FireFace
+                                        twpFixedPena(2) += ta.FixedPenalty3 - ta.FixedFace3
 
-                                        penalties += ta.StreetPenalty
-                                        penalties += ta.FirePenalty
-                                        penalties += ta.FixedPenalty3
+                                        penalties += ta.StreetPenalty - ta.StreetFace
+                                        penalties += ta.FirePenalty - ta.FireFace
+                                        penalties += ta.FixedPenalty3 - ta.FixedFace3
                                 End Select
 
                             End If

@@ -125,14 +125,22 @@ Public Class InterimTests
         Dim ti As dbo.TaxInterim = AddBill(1, "T", 10000, 10)
         ti.StreetFace = 4
         EnterPaidInterims.postPayment(ti, "2", #3/1/2024#, #3/1/2024#, "")
+        ' A bill with stored amounts (250.00 county, fire 20.00) keeps the amounts due in the
+        ' discount period (245.00, 19.60), as the county lines do: 5.40 discount, 264.60 paid.
+        ti = AddBill(2, "T", 10000, 20)
+        Dim ea As New InterimDataEditAmounts(ti)
+        ea.Show()
+        ea.btUpdate.PerformClick()
+        EnterPaidInterims.postPayment(ti, "2", #3/1/2024#, #3/1/2024#, "")
 
         Dim f As New PrintInterimReceipts
         f.beginDate.Value = #3/1/2024#
         f.endDate.Value = #3/1/2024#
         Dim lines = PrintToFile(f)
         Dim amounts = Function(start As String) lines.First(Function(l) l.StartsWith(start)).Split(New Char() {" "c}, StringSplitOptions.RemoveEmptyEntries).Skip(1).ToArray()
-        Assert.Equal({"10.00", "0.20", "0.00", "9.80"}, amounts("FIRE"))
+        Assert.Equal({"30.00", "0.60", "0.00", "29.40"}, amounts("FIRE"))
         Assert.Equal({"4.00", "0.08", "0.00", "3.92"}, amounts("STREET"))
+        Assert.Equal({"270.00", "5.40", "0.00", "264.60"}, amounts("2400002").Skip(4).Take(4).ToArray())
     End Sub
 
     <Fact>
