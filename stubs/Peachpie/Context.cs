@@ -15,10 +15,9 @@ namespace Pchp.Core
     [AttributeUsage(AttributeTargets.Class, Inherited = false)]
     public sealed class ScriptAttribute : Attribute
     {
-        public ScriptAttribute(string path, long lastWriteTime) { Path = path; LastWriteTime = lastWriteTime; }
+        public ScriptAttribute(string path, long lastWriteTime) { Path = path; }
 
         public string Path { get; }
-        public long LastWriteTime { get; }
     }
 
     /// <summary>PHP's die/exit: ends the script; the host catches it.</summary>
@@ -30,9 +29,6 @@ namespace Pchp.Core
     /// <summary>A PHP resource, such as an open file.</summary>
     public abstract class PhpResource : IDisposable
     {
-        protected PhpResource(string typeName) { TypeName = typeName; }
-
-        public string TypeName { get; }
         public bool IsValid { get; private set; } = true;
 
         protected virtual void FreeManaged() { }
@@ -85,8 +81,6 @@ namespace Pchp.Core
 
         /// <summary>Called first by every script body: the script counts as included from now on.</summary>
         public void OnInclude<TScript>() => _included.Add(typeof(TScript));
-
-        public bool IsIncluded(Type script) => _included.Contains(script);
 
         public void DeclareType<T>() => _declaredTypes.Add(typeof(T));
 

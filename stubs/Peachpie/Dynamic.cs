@@ -36,9 +36,7 @@ namespace Pchp.Core.Dynamic
     /// <summary>The class the call is made from (for visibility); the scripts call from no class.</summary>
     public readonly struct CallerTypeParam
     {
-        public readonly RuntimeTypeHandle Value;
-
-        public CallerTypeParam(RuntimeTypeHandle value) { Value = value; }
+        public CallerTypeParam(RuntimeTypeHandle value) { }
     }
 
     /// <summary>A step applied to a value passed by reference, such as [key].</summary>
@@ -195,8 +193,6 @@ namespace Pchp.Core.Reflection
         }
 
         public static PhpTypeInfo Get(Type type) => s_cache.GetOrAdd(type, t => new PhpTypeInfo(t));
-
-        public string Name => _type.Name;
 
         /// <summary>The method named name that takes argCount PHP arguments: all required ones given, optional ones filled.
         /// Of several, the one whose parameter count is closest to argCount.</summary>

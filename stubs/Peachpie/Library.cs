@@ -185,7 +185,7 @@ namespace Pchp.Library
         /// <summary>An open file.</summary>
         sealed class FileHandle : PhpResource
         {
-            public FileHandle(FileStream stream) : base("stream") { Stream = stream; }
+            public FileHandle(FileStream stream) { Stream = stream; }
 
             public FileStream Stream { get; }
 

@@ -15,7 +15,6 @@ namespace Pchp.Core
 
         public IndirectLocal(PhpArray locals, string name) { _locals = locals; _name = name; }
 
-        public string Name => _name;
         public PhpValue Value => _locals[_name];
     }
 
@@ -64,7 +63,6 @@ namespace Pchp.Core
             public ArrayEnumerator(PhpArray array) { _entries = array == null ? new List<KeyValuePair<IntStringKey, PhpValue>>() : new List<KeyValuePair<IntStringKey, PhpValue>>(array); }
 
             public PhpValue CurrentValue => _entries[_position].Value;
-            public PhpValue CurrentKey => _entries[_position].Key.ToPhpValue();
             public object Current => CurrentValue;
             public bool MoveNext() => ++_position < _entries.Count;
             public void Reset() => _position = -1;
@@ -80,8 +78,6 @@ namespace Pchp.Core
         public static bool Ceq(string a, string b) => Compare(a, b) == 0;
 
         public static int Compare(PhpValue a, long b) => Compare(a, PhpValue.Create(b));
-
-        public static int Compare(long a, PhpValue b) => Compare(PhpValue.Create(a), b);
 
         /// <summary>Two strings compare as numbers when both are numeric ("10" &gt; "9"), else byte by byte.</summary>
         public static int Compare(string a, string b)

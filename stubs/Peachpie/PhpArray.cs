@@ -23,9 +23,7 @@ namespace Pchp.Core
         }
 
         public bool IsInteger => _string == null;
-        public bool IsString => _string != null;
         public long Integer => _int;
-        public string String => _string;
 
         /// <summary>"0", "7", "-3" are int keys; "07", "+3", "1.5", " 1" stay strings.</summary>
         static bool TryParseIntKey(string s, out long value)
@@ -72,8 +70,6 @@ namespace Pchp.Core
         }
 
         public int Count => _entries.Count;
-
-        public bool ContainsKey(IntStringKey key) => _index.ContainsKey(key);
 
         public bool TryGetValue(IntStringKey key, out PhpValue value)
         {
@@ -145,6 +141,5 @@ namespace Pchp.Core
     public interface IPhpEnumerator : IEnumerator, IDisposable
     {
         PhpValue CurrentValue { get; }
-        PhpValue CurrentKey { get; }
     }
 }

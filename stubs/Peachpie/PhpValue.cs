@@ -24,9 +24,6 @@ namespace Pchp.Core
         public bool IsNull => _type == PhpTypeCode.Null;
         public bool IsArray => _type == PhpTypeCode.PhpArray;
         public bool IsString => _type == PhpTypeCode.String;
-        public bool IsBoolean => _type == PhpTypeCode.Boolean;
-        public bool IsLong => _type == PhpTypeCode.Long;
-        public bool IsDouble => _type == PhpTypeCode.Double;
         /// <summary>The CLR object of an object value (also a resource), else null.</summary>
         public object Object => _type == PhpTypeCode.Object ? _obj : null;
         public PhpArray ArrayOrNull() => _type == PhpTypeCode.PhpArray ? (PhpArray)_obj : null;
