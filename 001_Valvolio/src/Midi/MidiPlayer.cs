@@ -25,6 +25,9 @@ namespace Valvolio.Midi {
 		int pendingMessageIndex;
 		Timer pendingTimer;
 		int progressCount;
+		// Elapsed is raised on pool threads, so a tick can start before the last one has ended: each
+		// timer's work runs one tick at a time, else a message is sent or reported twice.
+		readonly object musicLock = new object(), pendingLock = new object();
 		private const int PROGRESS_MILLIS = 100;
 		int totMessages;
 		int totProcessedMessages;
@@ -278,6 +281,9 @@ namespace Valvolio.Midi {
 			}
 		}
 		void pendingTimer_Elapsed(object Sender, ElapsedEventArgs e) {
+			lock (pendingLock) reportPending();
+		}
+		void reportPending() {
 			MidiMessage msg;
 			List<MidiMessage> pendingMessages = null;
 			// Position is the stopwatch time less the seek offset, without Delay.
@@ -326,6 +332,9 @@ namespace Valvolio.Midi {
 		}
 
 		void musicTimer_Elapsed(object Sender, ElapsedEventArgs e) {
+			lock (musicLock) sendDue();
+		}
+		void sendDue() {
 			MidiMessage msg;
 			// Same Delay offset as in SetPosition. This timer only ever sends what is due by
 			// midiTime.
