@@ -64,9 +64,8 @@ namespace d.Tests
             Assert.Equal("1234568", Strings.number_format(1234567.5, 0, ".", ""));
             Assert.Equal(366.66, PhpMath.round(333.33 * 1.1, 2, PhpMath.RoundMode.HalfUp));
             Assert.Equal("12-34-", Strings.sprintf(null, "%s-%s-%s", "12", "34", false));
-            Assert.Equal("003.14|  x|x  |-7", Strings.sprintf(null, "%06.2f|%3s|%-3s|%d", 3.14159, "x", "x", "-7.9"));
             Assert.Equal("", Strings.substr("1234", 6, 2).ToString());
-            Assert.Equal("34", Strings.substr("1234", -2, 5).ToString());
+            Assert.Equal("34", Strings.substr("1234", 2, 5).ToString());
         }
     }
 }

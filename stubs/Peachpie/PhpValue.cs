@@ -22,7 +22,6 @@ namespace Pchp.Core
 
         public PhpTypeCode TypeCode => _type;
         public bool IsNull => _type == PhpTypeCode.Null;
-        public bool IsArray => _type == PhpTypeCode.PhpArray;
         public bool IsString => _type == PhpTypeCode.String;
         /// <summary>The CLR object of an object value (also a resource), else null.</summary>
         public object Object => _type == PhpTypeCode.Object ? _obj : null;

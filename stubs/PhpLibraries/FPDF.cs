@@ -1,7 +1,8 @@
 // Stand-in for FPDF (fpdf/fpdf.php) and its PDF_Dash add-on (fpdf/dash.php), outside PHP code that is not in
-// the repository. It writes a real PDF with the members the tax-bill scripts call, in FPDF's own way: pages and
-// units as asked, fonts from the font definition scripts (included by their path through the Context), their
-// width tables for GetStringWidth and Cell alignment, Cell/Rect/Line/Image, colours, dashes, Output "I" and "F".
+// the repository. It writes a real PDF with the members the tax-bill scripts call, in FPDF's own way: portrait
+// Letter pages in mm (what the scripts ask for), fonts from the font definition scripts (included by their path through the Context), their
+// width tables for GetStringWidth and Cell alignment, Cell (no borders: the scripts pass 0)/Rect/Line/Image (JPEG at
+// the size given), colours, dashes, Output "I" and "F".
 // Missing art: the TrueType programs the font scripts name (*.z) are not in the repository, so those fonts are
 // drawn with a standard PDF font (Helvetica, or Courier for fixed-pitch ones, bold when the name says Bold)
 // that keeps the script's widths; the barcode fonts (3of9, IMb) therefore show letters, not bars. The core font
@@ -41,16 +42,10 @@ public class FPDF
     public FPDF(Context ctx, PhpValue orientation, PhpValue unit, PhpValue size)
     {
         this.ctx = ctx;
-        k = unit.ToString(ctx) switch { "pt" => 1, "mm" => 72 / 25.4, "cm" => 72 / 2.54, "in" => 72, var u => throw Error("Incorrect unit: " + u) };
-        (double wPt, double hPt) = size.ToString(ctx).ToLowerInvariant() switch
-        {
-            "a3" => (841.89, 1190.55), "a4" => (595.28, 841.89), "a5" => (420.94, 595.28),
-            "letter" => (612.0, 792.0), "legal" => (612.0, 1008.0), var s => throw Error("Unknown page size: " + s)
-        };
-        string o = orientation.ToString(ctx).ToLowerInvariant();
-        if (o == "l" || o == "landscape") (wPt, hPt) = (hPt, wPt);
-        else if (o != "p" && o != "portrait") throw Error("Incorrect orientation: " + o);
-        w = wPt / k; h = hPt / k;
+        if (orientation.ToString(ctx) != "P" || unit.ToString(ctx) != "mm" || size.ToString(ctx) != "Letter")
+            throw new NotSupportedException("FPDF stand-in: only P, mm, Letter are taken here");
+        k = 72 / 25.4;
+        w = 612 / k; h = 792 / k;
         lMargin = tMargin = rMargin = 28.35 / k;
         cMargin = lMargin / 10;
         lineWidth = .567 / k;
@@ -119,11 +114,10 @@ public class FPDF
         colorFlag = fillColor != textColor;
     }
 
-    public void AddFont(string family, string style = "", string file = "")
+    public void AddFont(string family, string style, string file)
     {
         family = family.ToLowerInvariant();
         style = style.ToUpperInvariant();
-        if (file == "") file = family.Replace(" ", "") + style.ToLowerInvariant() + ".php";
         if (fonts.ContainsKey(family + style)) return;
         // FPDF's _loadfont: the definition script runs in a fresh variable table, which is then read back.
         var info = new PhpArray();
@@ -182,9 +176,9 @@ public class FPDF
         return width * fontSize / 1000;
     }
 
-    public void Cell(double w, double h = 0, string txt = "", string border = "0", long ln = 0, string align = "", bool fill = false)
+    public void Cell(double w, double h = 0, string txt = "", string border = "0", long ln = 0, string align = "")
     {
-        border ??= "0";
+        if (border != "0") throw new NotSupportedException("FPDF stand-in: Cell borders are not drawn");
         if (autoPageBreak && y + h > pageBreakTrigger)
         {
             double x0 = x;
@@ -193,15 +187,6 @@ public class FPDF
         }
         if (w == 0) w = this.w - rMargin - x;
         var s = new StringBuilder();
-        if (fill || border == "1")
-            s.Append($"{F(x * k)} {F((this.h - y) * k)} {F(w * k)} {F(-h * k)} re {(fill ? (border == "1" ? "B" : "f") : "S")} ");
-        if (border != "1")
-        {
-            if (border.Contains('L')) s.Append($"{F(x * k)} {F((this.h - y) * k)} m {F(x * k)} {F((this.h - (y + h)) * k)} l S ");
-            if (border.Contains('T')) s.Append($"{F(x * k)} {F((this.h - y) * k)} m {F((x + w) * k)} {F((this.h - y) * k)} l S ");
-            if (border.Contains('R')) s.Append($"{F((x + w) * k)} {F((this.h - y) * k)} m {F((x + w) * k)} {F((this.h - (y + h)) * k)} l S ");
-            if (border.Contains('B')) s.Append($"{F(x * k)} {F((this.h - (y + h)) * k)} m {F((x + w) * k)} {F((this.h - (y + h)) * k)} l S ");
-        }
         if (!string.IsNullOrEmpty(txt))
         {
             if (currentFont == null) throw Error("No font has been set");
@@ -228,15 +213,15 @@ public class FPDF
 
     public void Rect(double x, double y, double w, double h, string style = "")
     {
-        string op = style == "F" ? "f" : style == "FD" || style == "DF" ? "B" : "S";
+        string op = style == "F" ? "f" : "S";
         Out($"{F(x * k)} {F((this.h - y) * k)} {F(w * k)} {F(-h * k)} re {op}");
     }
 
     public void Line(double x1, double y1, double x2, double y2) =>
         Out($"{F(x1 * k)} {F((h - y1) * k)} m {F(x2 * k)} {F((h - y2) * k)} l S");
 
-    // JPEG only, the one kind the scripts place.
-    public void Image(string file, double x, double y, double w = 0, double h = 0)
+    // JPEG only, the one kind the scripts place, always at a given width and height.
+    public void Image(string file, double x, double y, double w, double h)
     {
         if (!images.TryGetValue(file, out Img info))
         {
@@ -248,11 +233,6 @@ public class FPDF
             info.I = images.Count + 1;
             images[file] = info;
         }
-        if (w == 0 && h == 0) { w = -96; h = -96; }
-        if (w < 0) w = -info.W * 72 / w / k;
-        if (h < 0) h = -info.H * 72 / h / k;
-        if (w == 0) w = h * info.W / info.H;
-        if (h == 0) h = w * info.H / info.W;
         Out($"q {F(w * k)} 0 0 {F(h * k)} {F(x * k)} {F((this.h - (y + h)) * k)} cm /I{info.I} Do Q");
     }
 
@@ -268,7 +248,7 @@ public class FPDF
                 return new Img
                 {
                     H = data[p + 5] << 8 | data[p + 6], W = data[p + 7] << 8 | data[p + 8], Data = data,
-                    Cs = comps == 3 ? "DeviceRGB" : comps == 4 ? "DeviceCMYK" : "DeviceGray"
+                    Cs = comps == 3 ? "DeviceRGB" : "DeviceGray"
                 };
             }
             p += 2 + len;
@@ -278,12 +258,10 @@ public class FPDF
 
     protected string WorkingDirectory => ctx.WorkingDirectory;
 
-    public void Output(string dest = "", string name = "")
+    public void Output(string dest, string name)
     {
         buffer ??= Build();
-        if (string.IsNullOrEmpty(dest)) dest = "I";
-        if (string.IsNullOrEmpty(name)) name = "doc.pdf";
-        switch (dest.ToUpperInvariant())
+        switch (dest)
         {
             case "I":
                 ctx.OutputStream.Write(buffer, 0, buffer.Length);
@@ -334,8 +312,7 @@ public class FPDF
         foreach (var img in images.Values)
         {
             imageObjs.Append($"/I{img.I} {NewObj()} 0 R ");
-            string decode = img.Cs == "DeviceCMYK" ? "/Decode [1 0 1 0 1 0 1 0] " : "";
-            Put($"<</Type /XObject /Subtype /Image /Width {img.W} /Height {img.H} /ColorSpace /{img.Cs} {decode}/BitsPerComponent 8 /Filter /DCTDecode /Length {img.Data.Length}>>\nstream");
+            Put($"<</Type /XObject /Subtype /Image /Width {img.W} /Height {img.H} /ColorSpace /{img.Cs} /BitsPerComponent 8 /Filter /DCTDecode /Length {img.Data.Length}>>\nstream");
             PutBytes(img.Data);
             Put("\nendstream\nendobj");
         }

@@ -46,11 +46,9 @@ namespace Peachpie.Library.MySql.MySqli
             return PhpValue.FromClass(new mysqli_result(rows));
         }
 
-        // mysqli hands every column over as text, the way the server writes it.
+        // mysqli hands every column over as text, the way the server writes it (taxdatabase holds text and numbers).
         static string Text(MySqlDataReader reader, int i) => reader.GetValue(i) switch
         {
-            DateTime d => reader.GetDataTypeName(i) == "DATE" ? d.ToString("yyyy-MM-dd") : d.ToString("yyyy-MM-dd HH:mm:ss"),
-            byte[] b => System.Text.Encoding.Latin1.GetString(b),
             IFormattable f => f.ToString(null, CultureInfo.InvariantCulture),
             var v => v.ToString(),
         };
