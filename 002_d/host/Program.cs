@@ -24,6 +24,8 @@ static class Program
             else script = args[i];
         }
 
+        // The sample scripts name the server 192.168.1.90; a run from here goes to this machine unless TAXDB_HOST names another.
+        if (Environment.GetEnvironmentVariable("TAXDB_HOST") == null) Environment.SetEnvironmentVariable("TAXDB_HOST", "127.0.0.1");
         // The compiled scripts, so that an include finds them by path.
         System.Reflection.Assembly.Load("d");
         var ctx = new Context { OutputStream = new MemoryStream() };
