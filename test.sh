@@ -6,10 +6,18 @@ export MONO_IOMAP=all
 make -s -C stubs/native || { echo "0 passed, 1 failed"; exit 1; }
 dotnet build TaxSuite.sln -c Release -nologo -v q || { echo "0 passed, 1 failed"; exit 1; }
 passed=0; failed=0
-runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe)
+# xunit's console runner, from the package folder the build restored it into (NUGET_PACKAGES or ~/.nuget/packages).
+runner="$(dotnet nuget locals global-packages -l | sed -n 's/^global-packages: //p')xunit.runner.console/2.9.3/tools/net472/xunit.console.exe"
+[ -f "$runner" ] || { echo "no xunit console runner at $runner"; echo "0 passed, 1 failed"; exit 1; }
 # net48 test assemblies run under Mono (with a display for the WinForms parts).
 for dll in 001_Valvolio/tests/bin/Release/net48/Valvolio.Tests.dll 003_TaxSystem/tests/bin/Release/net48/TaxSystem.Tests.dll; do
-  out=$(xvfb-run -a mono "$runner" "$dll" -noshadow -parallel none 2>&1); echo "$out"
+  for try in 1 2 3; do
+    # The search for a free display starts away from :99, where every other xvfb-run -a starts; a display another
+    # run took at the same moment fails to open, and the run goes again on another one.
+    out=$(xvfb-run -a -n $((100 + ($$ + 7 * try) % 800)) -s "-screen 0 1280x1024x24" mono "$runner" "$dll" -noshadow -parallel none 2>&1)
+    echo "$out" | grep -q "Could not open display" || break
+  done
+  echo "$out"
   line=$(echo "$out" | grep -E "Total: [0-9]+, Errors: [0-9]+, Failed: [0-9]+" | tail -1)
   if [ -z "$line" ]; then failed=$((failed+1)); continue; fi
   t=$(echo "$line" | sed -E 's/.*Total: ([0-9]+).*/\1/'); e=$(echo "$line" | sed -E 's/.*Errors: ([0-9]+).*/\1/')
