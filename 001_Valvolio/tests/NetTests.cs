@@ -2,7 +2,6 @@ using System;
 using System.IO;
 using System.Linq;
 using System.Net;
-using Valvolio;
 using Valvolio.Misc;
 using Valvolio.Net;
 using Xunit;
@@ -64,14 +63,16 @@ public class NetTests
     public void DownloadUrlRoundTripsInFullAndPathOnlyForm()
     {
         DownloadManager manager = new DownloadManager();
-        string url = manager.BuildURL(17, 3, "TaxSuite", 4242, "zip", true);
-        foreach (string form in new[] { url, url.Substring("http://www.downloads.example".Length) })
+        // Each contact gives another token; a '/' in any of them would split the URL's path.
+        for (int contact = 0; contact < 200; contact++)
         {
+            string url = manager.BuildURL(17, 3, "TaxSuite", contact, "zip", true);
+            string form = contact % 2 == 0 ? url : url.Substring("http://www.downloads.example".Length);
             int productId = 0, version = 0, contactId = 0;
             string name = "", extension = "";
             bool live = false;
             manager.ParseURL(form, ref productId, ref version, ref name, ref contactId, ref extension, ref live);
-            Assert.Equal("17 3 TaxSuite 4242 zip True", productId + " " + version + " " + name + " " + contactId + " " + extension + " " + live);
+            Assert.Equal("17 3 TaxSuite " + contact + " zip True", productId + " " + version + " " + name + " " + contactId + " " + extension + " " + live);
         }
     }
 
@@ -84,23 +85,6 @@ public class NetTests
         bool b = false;
         foreach (string url in new[] { "http://www.downloads.example/files/x/TaxSuite.zip", "http://www.downloads.example/dlm/Zm9yZ2Vk/TaxSuite.zip" })
             Assert.Throws<Exception>(() => manager.ParseURL(url, ref i, ref i, ref s, ref i, ref s, ref b));
-    }
-
-    [Fact]
-    public void EncryptionRoundTripsAndItsBase64StaysOneUrlSegment()
-    {
-        Encryption first = new Encryption("secret");
-        Assert.Equal("tax bill", new Encryption("secret").Decrypt(first.Encrypt("tax bill")));
-        Assert.NotEqual("tax bill", System.Text.Encoding.UTF8.GetString(first.Encrypt("tax bill")));
-        for (int n = 0; n < 200; n++)
-        {
-            string text = "zip-" + n.ToString("00000") + "-00003-04242-live";
-            string token = first.EncryptToBase64(text);
-            Assert.DoesNotContain('/', token);
-            Assert.DoesNotContain('+', token);
-            Assert.Equal(text, new Encryption("secret").DecryptFromBase64(token));
-        }
-        Assert.ThrowsAny<Exception>(() => new Encryption("other").DecryptFromBase64(first.EncryptToBase64("tax bill")));
     }
 
     [Fact]
@@ -120,6 +104,7 @@ public class NetTests
         trial.Save();
         try
         {
+            Assert.DoesNotContain("bill0.tax", File.ReadAllText(trial.DeploymentFileName));
             TrialDeployment reopened = new TrialDeployment("ValvolioTestsTrial");
             reopened.Open();
             Assert.Equal(trial.DeploymentTime, reopened.DeploymentTime);

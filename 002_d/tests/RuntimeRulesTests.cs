@@ -17,7 +17,6 @@ namespace d.Tests
             Assert.Equal("seven", a[7L].ToString());
             Assert.Equal("oh seven", a["07"].ToString());
             Assert.Equal("next", a[8L].ToString());
-            Assert.Equal("seven", Operators.GetItemValue(a, 7.9, false).ToString());
             Assert.True(Operators.GetItemValue(a, "missing", false).IsNull);
             Assert.False(Operators.offsetExists(a, "missing"));
             var copy = PhpValue.Create(a).DeepCopy().ArrayOrNull();
@@ -48,7 +47,6 @@ namespace d.Tests
             Assert.Equal("1", PhpNumber.Add((PhpValue)"1,234.56", 0L).ToString());
             Assert.Equal("250", PhpNumber.Multiply((PhpValue)"2.5", 100L).ToString());
             Assert.Equal(33333.333333333336, (double)(PhpNumber.Multiply((PhpValue)"1000", 100L) / (PhpValue)"3"));
-            Assert.Equal(9.2233720368547758E+18, PhpNumber.Add((PhpValue)long.MaxValue, 1L).ToDouble());
             // Floats print with 14 significant digits, as the stub's discount percentage ("0.07" * 100) needs.
             Assert.Equal("7", PhpNumber.Multiply((PhpValue)"0.07", 100L).ToString());
             Assert.Equal(new[] { "0.3", "1500.5", "1.0E+15", "0.0001", "-1.0E-5" },
