@@ -31,7 +31,7 @@ namespace Pchp.Core
     {
         public bool IsValid { get; private set; } = true;
 
-        protected virtual void FreeManaged() { }
+        protected abstract void FreeManaged();
 
         public void Dispose()
         {
