@@ -119,7 +119,7 @@ namespace d.Tests
 
             public void SetFont(string family, string style = "", double size = 0) => Calls.Add($"font {family} {size}");
             public void SetXY(double x, double y) { _x = x; _y = y; }
-            public void Cell(double w, double h = 0, string txt = "", PhpValue border = default, long ln = 0, string align = "") => Calls.Add($"{_x},{_y} {txt}|{align}");
+            public void Cell(double w, double h = 0, string txt = "", string border = "0", long ln = 0, string align = "") => Calls.Add($"{_x},{_y} {txt}|{align}");
         }
 
         [Fact]

@@ -5,10 +5,9 @@
 // A call site's delegate is (CallSite, PhpValue target, Context, CallerTypeParam, args...). The binder reads the
 // arguments as PHP arguments: an IndirectLocal is the local's value at call time, and an IndirectLocal followed
 // by an ArrayItem chain is ONE argument, $local[key]. It then finds the public instance method of the target's
-// CLR type by name, ignoring case, passes the Context to parameters of type Context, converts each PHP argument to
-// its parameter type (PhpValue, double, long, int, string, bool, PhpArray, PhpString, PhpNumber, object or the
-// object's own class; null stays null for reference types), fills missing optional parameters with their
-// defaults, and gives back the result as a PhpValue.
+// CLR type by name, ignoring case, converts each PHP argument to its parameter type (the PDF, PDO and mysqli
+// stand-ins take double, long, bool, string and PhpArray; null stays null for string and PhpArray), fills missing
+// optional parameters with their defaults, and gives back the result as a PhpValue.
 using System;
 using System.Collections.ObjectModel;
 using System.Linq;
@@ -127,8 +126,7 @@ namespace Pchp.Core.Dynamic
             for (int i = 0; i < parameters.Length; i++)
             {
                 var p = parameters[i];
-                if (p.ParameterType == typeof(Context)) clrArgs[i] = ctx;
-                else if (next < values.Length) clrArgs[i] = ToClr(values[next++], p.ParameterType, ctx);
+                if (next < values.Length) clrArgs[i] = ToClr(values[next++], p.ParameterType, ctx);
                 else
                 {
                     var missing = p.HasDefaultValue ? p.DefaultValue : null;
@@ -142,19 +140,12 @@ namespace Pchp.Core.Dynamic
         /// <summary>A PHP argument as the CLR parameter type wants it.</summary>
         static object ToClr(PhpValue value, Type type, Context ctx)
         {
-            if (type == typeof(PhpValue)) return value;
             if (type == typeof(double)) return value.ToDouble();
             if (type == typeof(long)) return value.ToLong();
-            if (type == typeof(int)) return (int)value.ToLong();
             if (type == typeof(bool)) return value.ToBoolean();
             if (type == typeof(string)) return value.IsNull ? null : value.ToString(ctx);
-            if (type == typeof(PhpString)) return value.IsNull ? default : new PhpString(value.ToString(ctx));
-            if (type == typeof(PhpNumber)) return value.ToNumber();
             if (type == typeof(PhpArray)) return value.ArrayOrNull() ?? (value.IsNull ? null : throw new ArgumentException($"Argument must be of type array, {value.TypeCode} given"));
-            if (type == typeof(object)) return value.ToClr();
-            if (value.IsNull && !type.IsValueType) return null;
-            if (type.IsInstanceOfType(value.Object)) return value.Object;
-            throw new ArgumentException($"Argument must be of type {type.Name}, {value.TypeCode} given");
+            throw new NotSupportedException($"Argument of type {type.Name} is not taken here");
         }
     }
 
@@ -162,16 +153,12 @@ namespace Pchp.Core.Dynamic
     {
         public GetFieldBinder(string name) : base(name) { }
 
-        /// <summary>$target->name: a public property or field, found ignoring case; an undefined one reads as null.</summary>
+        /// <summary>$target->name: a public property (mysqli_result's num_rows), found ignoring case; an undefined one reads as null.</summary>
         public override PhpValue Invoke(PhpValue target, Context ctx, object[] args)
         {
             var obj = TargetObject(target, "->" + Name);
-            switch (PhpTypeInfo.Get(obj.GetType()).GetField(Name))
-            {
-                case PropertyInfo p: return PhpValue.FromClr(p.GetValue(obj));
-                case FieldInfo f: return PhpValue.FromClr(f.GetValue(obj));
-                default: return PhpValue.Null;
-            }
+            var property = PhpTypeInfo.Get(obj.GetType()).GetField(Name);
+            return property == null ? PhpValue.Null : PhpValue.FromClr(property.GetValue(obj));
         }
     }
 }
@@ -198,15 +185,14 @@ namespace Pchp.Core.Reflection
         /// Of several, the one whose parameter count is closest to argCount.</summary>
         public MethodInfo GetMethod(string name, int argCount) =>
             _methods[name]
-                .Select(m => (m, p: m.GetParameters().Where(p => p.ParameterType != typeof(Context)).ToArray()))
+                .Select(m => (m, p: m.GetParameters()))
                 .Where(x => x.p.Count(p => !p.IsOptional) <= argCount)
                 .OrderBy(x => x.p.Length >= argCount ? x.p.Length - argCount : 1000 + argCount - x.p.Length)
                 .Select(x => x.m)
                 .FirstOrDefault();
 
-        /// <summary>The public instance property or field named name.</summary>
-        public MemberInfo GetField(string name) =>
-            (MemberInfo)_type.GetProperty(name, BindingFlags.Public | BindingFlags.Instance | BindingFlags.IgnoreCase)
-            ?? _type.GetField(name, BindingFlags.Public | BindingFlags.Instance | BindingFlags.IgnoreCase);
+        /// <summary>The public instance property named name.</summary>
+        public PropertyInfo GetField(string name) =>
+            _type.GetProperty(name, BindingFlags.Public | BindingFlags.Instance | BindingFlags.IgnoreCase);
     }
 }
