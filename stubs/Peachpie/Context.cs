@@ -1,6 +1,6 @@
 // Stands in for Pchp.Core.Context, ScriptAttribute, ScriptDiedException and PhpResource of the Peachpie runtime
 // (package Peachpie.Runtime, not served here): the state of one PHP request. It finds compiled scripts by the
-// path in their [Script] attribute for include/require, keeps which scripts ran and which classes are declared,
+// path in their [Script] attribute for require, keeps which scripts ran and which classes are declared,
 // holds $_GET, and writes echo to its output.
 using System;
 using System.Collections.Generic;
@@ -53,7 +53,6 @@ namespace Pchp.Core
         public Context()
         {
             WorkingDirectory = Directory.GetCurrentDirectory();
-            RootPath = WorkingDirectory;
         }
 
         /// <summary>Where echo goes.</summary>
@@ -67,9 +66,6 @@ namespace Pchp.Core
 
         /// <summary>The folder relative file names are opened in.</summary>
         public string WorkingDirectory { get; set; }
-
-        /// <summary>The folder the scripts' [Script] paths are relative to.</summary>
-        public string RootPath { get; set; }
 
         /// <summary>$_GET.</summary>
         public PhpArray Get { get; set; } = new PhpArray();
@@ -91,20 +87,14 @@ namespace Pchp.Core
         }
 
         /// <summary>
-        /// include/require of path from a script in folder dir. The script's main method runs with the caller's
-        /// locals and its result is the include's value. A script class without a main method only declares
-        /// classes: the class itself counts as declared.
+        /// require of path from a script in folder dir (the scripts' includes all require: a missing script throws).
+        /// The script's main method runs with the caller's locals and its result is the include's value. A script
+        /// class without a main method only declares classes: the class itself counts as declared.
         /// </summary>
         public PhpValue Include(string dir, string path, PhpArray locals, object @this = null, RuntimeTypeHandle self = default, bool once = false, bool throwOnError = false)
         {
-            var script = FindScript(Normalize(string.IsNullOrEmpty(dir) ? path : dir + "/" + path)) ?? FindScript(Normalize(path));
-            if (script == null)
-            {
-                if (throwOnError) throw new FileNotFoundException($"require(): Failed opening required '{path}'");
-                Output.Flush();
-                Console.Error.WriteLine($"Warning: include({path}): Failed to open stream: No such file or directory");
-                return PhpValue.False;
-            }
+            var script = FindScript(string.IsNullOrEmpty(dir) ? path : dir + "/" + path)
+                ?? throw new FileNotFoundException($"require(): Failed opening required '{path}'");
             if (once && _included.Contains(script)) return PhpValue.True;
             var main = script.GetMethods(BindingFlags.Public | BindingFlags.Static | BindingFlags.DeclaredOnly).FirstOrDefault(IsMainMethod);
             if (main == null)
@@ -123,20 +113,6 @@ namespace Pchp.Core
                 && p[1].ParameterType == typeof(PhpArray) && p[2].ParameterType == typeof(object) && p[3].ParameterType == typeof(RuntimeTypeHandle);
         }
 
-        /// <summary>"fpdf/./font/../x.php" and "fpdf\x.php" are "fpdf/x.php"; a full path is taken relative to RootPath.</summary>
-        string Normalize(string path)
-        {
-            if (Path.IsPathRooted(path)) path = Path.GetRelativePath(RootPath, path);
-            var parts = new List<string>();
-            foreach (var part in path.Replace('\\', '/').Split('/'))
-            {
-                if (part == "" || part == ".") continue;
-                if (part == ".." && parts.Count > 0) parts.RemoveAt(parts.Count - 1);
-                else parts.Add(part);
-            }
-            return string.Join("/", parts);
-        }
-
         /// <summary>The script class compiled from path, looked up in every loaded assembly built on this runtime.</summary>
         static Type FindScript(string path)
         {
@@ -151,7 +127,7 @@ namespace Pchp.Core
                     foreach (var t in LoadableTypes(assembly))
                     {
                         var attr = t.GetCustomAttribute<ScriptAttribute>();
-                        if (attr != null) s_scripts[attr.Path.Replace('\\', '/')] = t;
+                        if (attr != null) s_scripts[attr.Path] = t;
                     }
                     // Script assemblies not loaded yet are reached through the references of those that are.
                     foreach (var name in assembly.GetReferencedAssemblies())
