@@ -110,11 +110,11 @@ Public Class YearBegin
                 lastDate = tmas.DatePaidSchool
                 ' With no school payment date, the latest non-empty date among the four coupon
                 ' dates is used instead, scanning from the last one back.
-                If lastDate = DateTime.MinValue Then
+                If lastDate <= TaxMenu.minDate Then
                     cpn = New dbo.TaxCoupons(TaxMenu.conn, TransUser, tmas.ParcelNo)
                     If cpn.Valid Then
                         For t = 3 To 0 Step -1
-                            If cpn.DatePaid(t) > DateTime.MinValue Then
+                            If cpn.DatePaid(t) > TaxMenu.minDate Then
                                 lastDate = cpn.DatePaid(t)
                                 Exit For
                             End If

@@ -171,15 +171,16 @@ Public Class YearEndTests
         Dim tm As New dbo.TaxMaster(TaxMenu.conn, "12345-67-8")
         tm.PaidBoro = "X" : tm.TotPaidBoro = 49 : tm.DatePaidBoro = #4/10/2025#
         tm.PaidSchool = "X" : tm.TotPaidSchool = 196 : tm.PaidCoupon(0) = "X" : tm.CountyBatchNo = "B1"
-        tm.DatePaidSchool = DateTime.MinValue
+        tm.DatePaidSchool = TaxMenu.minDate
         Assert.True(tm.Update(), tm.LastError)
-        ' Without a school payment date the last of the four coupon dates paid is kept.
+        ' Without a school payment date (minDate, never paid) the last of the four coupon dates
+        ' paid is kept.
         Dim c As New dbo.TaxCoupons(TaxMenu.conn)
         c.ParcelNo = "12345-67-8"
         c.DatePaid(0) = #8/1/2025#
         c.DatePaid(1) = #9/1/2025#
-        c.DatePaid(2) = DateTime.MinValue
-        c.DatePaid(3) = DateTime.MinValue
+        c.DatePaid(2) = TaxMenu.minDate
+        c.DatePaid(3) = TaxMenu.minDate
         Assert.True(c.Insert(), c.LastError)
         Dim cash As New dbo.TaxDailyCash(TaxMenu.conn)
         cash.ParcelNo = "12345-67-8"
