@@ -63,7 +63,7 @@ Public Class CertInfo
 		taxCollector.Email = retEmail.Text
 		taxCollector.Website = retWebsite.Text
 		taxCollector.CertTextFile = htmlFooter.Text
-		If tcValid Then
+		If taxCollector.Valid Then
 			taxCollector.Update()
 		Else
 			taxCollector.Insert()

@@ -66,6 +66,19 @@ Public Class TaxMenuTests
     End Sub
 
     <Fact>
+    Public Sub CertInfoUpdatesTheCollectorRecordItInserted()
+        Dim f As New CertInfo
+        Dim update = GetType(CertInfo).GetMethod("update_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        f.retName.Text = "JANE DOE"
+        update.Invoke(f, {f, EventArgs.Empty})
+        f.retName.Text = "JANE ROE"
+        update.Invoke(f, {f, EventArgs.Empty})
+        f.Dispose()
+        Assert.Equal(1, CInt(TaxMenu.SqlSelectScalar("select count(*) from TaxCollectorInfo;", Nothing)))
+        Assert.Equal("JANE ROE", TaxMenu.getFirstTaxCollectorInfo().CollectorName)
+    End Sub
+
+    <Fact>
     Public Sub RoundItRoundsHalvesAwayFromZeroToCentsOrDollars()
         Assert.Equal(2.35D, TaxMenu.roundIt(2.345D, ""))
         Assert.Equal(-2.35D, TaxMenu.roundIt(-2.345D, ""))
