@@ -111,6 +111,8 @@ Public Class Maintenance
                 stat.Text = fields(keyIdx)
                 Application.DoEvents()
                 rec = getRecord(tr, fields(keyIdx))
+                ' A new parcel starts never paid, as ParcelDataEdit adds one, until the file names the dates.
+                If Not rec.Valid AndAlso Not yearMidCoupons Then rec.DataRow("DatePaidBoro") = TaxMenu.minDate : rec.DataRow("DatePaidSchool") = TaxMenu.minDate
                 For i = 0 To columns.Count - 1
                     rec.DataRow(columns(i).ColumnName) = columnValue(columns(i), fields(i))
                 Next

@@ -102,6 +102,9 @@ Public Class YearEndTests
         Assert.Equal("DOE, JOHN", tm.OwnerName(0))
         Assert.Equal(0, tm.SchoolHeadCount)
         Assert.False(tm.BoroExonerated)
+        ' A parcel the file adds is not paid on the load date.
+        Assert.Equal(TaxMenu.minDate, tm.DatePaidBoro)
+        Assert.Equal(TaxMenu.minDate, tm.DatePaidSchool)
         ' Text longer than the column (varchar(40)) is cut.
         Assert.Equal("A VERY LONG PROPERTY DESCRIPTION FOR LOT", tm.PropDesc(0))
     End Sub
