@@ -19,7 +19,7 @@ Public Class DueDatesBoro
             dgvMillage.Rows.Add()
             dgvMillage.Rows(m).Cells(0).Value = ""
             dgvMillage.Rows(m).Cells(1).Value = False
-            dgvMillage.Rows(m).Cells(2).Value = 0
+            dgvMillage.Rows(m).Cells(2).Value = 0D
             dgvMillage.Rows(m).Cells(3).Value = False
         Next
         For m = 0 To 2

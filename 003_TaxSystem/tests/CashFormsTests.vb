@@ -95,6 +95,16 @@ Public Class CashFormsTests
     End Sub
 
     <Fact>
+    Public Sub DueDatesBoroTakesAFractionalMillageBeforeAnyCountyIsSetUp()
+        TaxMenu.taxDates = New dbo.TaxDates(TaxMenu.conn)
+        Dim f As New DueDatesBoro
+        f.Show()
+        Dim cell = f.dgvMillage.Rows(0).Cells(2)
+        Assert.Equal(0.0055D, CDec(cell.ParseFormattedValue("0.0055", cell.InheritedStyle, Nothing, Nothing)))
+        f.Dispose()
+    End Sub
+
+    <Fact>
     Public Sub CreditReversesTheCountyPaymentAndIsNotOfferedTwice()
         Dim pay As New dbo.TaxDailyCash(TaxMenu.conn)
         pay.ParcelNo = Parcel
