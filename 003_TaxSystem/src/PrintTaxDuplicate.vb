@@ -126,6 +126,7 @@ Public Class PrintTaxDuplicate
         While rowIdx < parcels.Count
             If printObj.atBottom(4) Then Exit While
             Dim tm As New dbo.TaxMaster(TaxMenu.conn, parcels(rowIdx))
+            TaxMenu.fillMasterCountyNo(tm)
             TaxMenu.calcRates(tm, disc, face, pena, Nothing)
             Dim assess As Decimal = If(school, tm.SchoolAssessment, tm.BoroAssessment(0))
             totParcels += 1
