@@ -101,7 +101,10 @@ namespace d.Tests
     /// <summary>taxdatabase on the MariaDB of this machine (127.0.0.1, root without a password, as CI sets it up).</summary>
     public sealed class TaxDatabase
     {
-        public readonly string Dir = BillFolder.Create();
+        // District 42's form text beside district 97's.
+        public readonly string Dir = BillFolder.Create(
+            "INSERT INTO formbox (FormID, mcode, taxtype, boxid, line, font, fonttype, fontsize, align, `text`) VALUES ('TaxFormA', '42', 'S', '2', 1, 'ArialNarrowBold', '', 9, 'C', 'NORTHFIELD SCHOOL DISTRICT');",
+            "INSERT INTO formbox (FormID, mcode, taxtype, boxid, line, font, fonttype, fontsize, align, `text`) VALUES ('TaxFormA', '42', 'S', 'dates', 1, 'ArialNarrow', '', 8, 'L', 'Discount until Sep 15');");
 
         public TaxDatabase()
         {
@@ -110,7 +113,11 @@ namespace d.Tests
             connection.Open();
             string sql = "DROP DATABASE IF EXISTS taxdatabase;" + File.ReadAllText(Path.Combine(BillFolder.Root, "002_d/taxdatabase.sql"))
                 + File.ReadAllText(Path.Combine(BillFolder.Root, "002_d/host/sample-bills.sql"))
-                + "UPDATE taxbillstoprint SET batch = IF(coupononly = 'Y', '8', '7');";
+                + "UPDATE taxbillstoprint SET batch = IF(coupononly = 'Y', '8', '7');"
+                // Batch 9: a bill of district 42 without a tax type (H1 gives it).
+                + "CREATE TEMPORARY TABLE district42 AS SELECT * FROM taxbillstoprint WHERE NAME = 'JANE Q TAXPAYER';"
+                + "UPDATE district42 SET batch = '9', parcel = '42-01-00101-00-1', taxtype = NULL;"
+                + "INSERT INTO taxbillstoprint SELECT * FROM district42;";
             new MySqlCommand(sql, connection).ExecuteNonQuery();
         }
     }
@@ -151,6 +158,14 @@ namespace d.Tests
                 "JOHN PLANHOLDER", "Check here for payment plan option", "School Tax Payment Plan Option" })
                 Assert.Contains(bill, text);
             Assert.DoesNotContain("ACME COUPON CO", text);
+            Assert.Contains("Discount until Aug 31", text);
+
+            // The form text is that of the batch's district and tax type: batch 9 holds a bill of district 42.
+            text = BillFolder.Text(Request(script, "9").Pdf);
+            Assert.Contains("42-01-00101-00-1", text);
+            Assert.Contains("NORTHFIELD SCHOOL DISTRICT", text);
+            Assert.Contains("Discount until Sep 15", text);
+            Assert.DoesNotContain("Discount until Aug 31", text);
 
             // The batch is escaped into the procedure call: a quote in it is part of the batch, which has no bills.
             Assert.DoesNotContain("JANE Q TAXPAYER", BillFolder.Text(Request(script, "7'").Pdf));

@@ -391,6 +391,7 @@ Partial Class CashMenu
         'menuMonthlyReport
         '
         Me.menuMonthlyReport.BackColor = System.Drawing.SystemColors.ButtonFace
+        Me.menuMonthlyReport.Enabled = False
         Me.menuMonthlyReport.ForeColor = System.Drawing.SystemColors.ControlText
         Me.menuMonthlyReport.Location = New System.Drawing.Point(16, 68)
         Me.menuMonthlyReport.Name = "menuMonthlyReport"

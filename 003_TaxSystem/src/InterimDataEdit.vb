@@ -262,7 +262,7 @@ Public Class InterimDataEdit
             Dim tx As dbo.TaxMaster = New dbo.TaxMaster(TaxMenu.conn, parcelEditNo)
             If tx.Valid Then
                 If tx.CurrentAssessment <> CDec(Val(assessNew.Text)) Then
-                    TaxMenu.DoChangeLog(parcelNo, tx.CurrentAssessment, assessNew.Text, "TaxMaster", "CurrentAssessment")
+                    TaxMenu.DoChangeLog(parcelEditNo, tx.CurrentAssessment, assessNew.Text, "TaxMaster", "CurrentAssessment")
                     tx.CurrentAssessment = Val(assessNew.Text)
                     tx.Update()
                 End If

@@ -111,8 +111,13 @@ Public Class Maintenance
                 stat.Text = fields(keyIdx)
                 Application.DoEvents()
                 rec = getRecord(tr, fields(keyIdx))
-                ' A new parcel starts never paid, as ParcelDataEdit adds one, until the file names the dates.
+                ' A new parcel, or its coupons, starts never paid, as ParcelDataEdit adds one, until the file names the dates.
                 If Not rec.Valid AndAlso Not yearMidCoupons Then rec.DataRow("DatePaidBoro") = TaxMenu.minDate : rec.DataRow("DatePaidSchool") = TaxMenu.minDate
+                If Not rec.Valid AndAlso yearMidCoupons Then
+                    For i = 1 To 6
+                        rec.DataRow("DatePaid" & i) = TaxMenu.minDate : rec.DataRow("DatePosted" & i) = TaxMenu.minDate
+                    Next
+                End If
                 For i = 0 To columns.Count - 1
                     rec.DataRow(columns(i).ColumnName) = columnValue(columns(i), fields(i))
                 Next

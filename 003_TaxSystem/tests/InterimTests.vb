@@ -142,6 +142,42 @@ Public Class InterimTests
     End Sub
 
     <Fact>
+    Public Sub AddingABillTakesTheNextNumberAndLogsTheParcelsNewAssessment()
+        Dim tm As New dbo.TaxMaster(TaxMenu.conn)
+        tm.ParcelNo = "12345-67-8"
+        tm.OwnerName(0) = "OWNER"
+        tm.CurrentAssessment = 10000
+        Assert.True(tm.Insert(), tm.LastError)
+
+        ' As the Interim menu opens it: no parcel filter.
+        Dim f As New InterimDataEdit("", "0") With {.adding = True}
+        f.Show()
+        f.p3.Text = "12345" : f.p4.Text = "67" : f.p5.Text = "8"
+        GetType(InterimDataEdit).GetMethod("p5_Leave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f, EventArgs.Empty})
+        f.assessNew.Text = "15000"
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick,
+            Sub()
+                For Each open As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                    If open.GetType().Name.Contains("MessageBox") Then open.Controls.OfType(Of Button)().First().PerformClick()
+                Next
+            End Sub
+        t.Start()
+        f.ok.PerformClick()
+        t.Dispose()
+        f.Dispose()
+
+        Dim ti As New dbo.TaxInterim(TaxMenu.conn, 1)
+        Assert.Equal("12345-67-8", ti.ParcelNo)
+        Assert.Equal("OWNER", ti.OwnerName)
+        Assert.Equal(2, TaxMenu.getFirstInterimHead().NextBillNo)
+        Assert.Equal(15000D, New dbo.TaxMaster(TaxMenu.conn, "12345-67-8").CurrentAssessment)
+        Dim log As DataTable = TaxMenu.SqlSelect("select ParcelNo, OldValue, NewValue from TaxRateChangeLog;", Nothing)
+        Assert.Equal(1, log.Rows.Count)
+        Assert.Equal({"12345-67-8", "10000", "15000"}, log.Rows(0).ItemArray.Select(Function(v) v.ToString()).ToArray())
+    End Sub
+
+    <Fact>
     Public Sub ThePaymentDateChoosesThePeriodByTheBillsDates()
         Dim ti As dbo.TaxInterim = AddBill(1, "T", 10000)
         Assert.Equal("2", EnterPaidInterims.periodFor(ti, #3/15/2024 4:00:00 PM#))

@@ -32,9 +32,10 @@ Public Class TaxMenuTests
         Assert.False(TaxMenu.taxDates.Valid)
         Assert.False(TaxMenu.taxDates2.Valid)
 
-        ' An older file whose change log lacks columns gets them on the next start.
+        ' An older file whose change log lacks a column gets it on the next start. (The columns it has
+        ' stand in CreateTable's order, as the insert that is built once per process expects.)
         Exec("drop table TaxRateChangeLog;")
-        Exec("create table TaxRateChangeLog (ID integer primary key autoincrement, ParcelNo varchar(20));")
+        Exec("create table TaxRateChangeLog (ID integer primary key autoincrement, ChangeDate datetime, ParcelNo varchar(20), ChangeType varchar(20), DbTableName varchar(20), DbColumnName varchar(20), OldValue varchar(255));")
         Assert.Equal("", TaxMenu.openDatabase(Folder))
         TaxMenu.DoChangeLog("12345-67-890", 1000D, "1000.00", "TaxMaster", "BoroAssessment")
         TaxMenu.DoChangeLog("12345-67-890", "X", "X", "TaxMaster", "Homestead")

@@ -118,6 +118,11 @@ Public Class YearEndTests
         Assert.True(c.Valid)
         Assert.Equal(70.5D, c(0))
         Assert.Equal(3.25D, c.PenaltyAmount2_(0))
+        ' The coupons the file adds are not paid or posted on the load date.
+        For i = 0 To 5
+            Assert.Equal(TaxMenu.minDate, c.DatePaid(i))
+            Assert.Equal(TaxMenu.minDate, c.DatePosted(i))
+        Next
     End Sub
 
     <Fact>

@@ -1,4 +1,4 @@
-// Stand-in for PHP's mysqli extension (Peachpie.Library.MySql.MySqli): the connection with query and
+// Stand-in for PHP's mysqli extension (Peachpie.Library.MySql.MySqli): the connection with query, execute_query and
 // real_escape_string, and the result with num_rows and fetch_assoc. It hands the work on to MySqlConnector.
 // The host the code names is replaced by the TAXDB_HOST environment variable when that is set.
 using System;
@@ -27,10 +27,20 @@ namespace Peachpie.Library.MySql.MySqli
             connection.Open();
         }
 
-        // The first result set is read whole (as mysqli's buffered query does); a statement without rows gives true.
-        public PhpValue query(string query)
+        public PhpValue query(string query) => Run(new MySqlCommand(query, connection));
+
+        // PHP 8.2's execute_query: the statement with its ? placeholders bound, in order, to the values as strings.
+        public PhpValue execute_query(string query, PhpArray @params)
         {
-            using var command = new MySqlCommand(query, connection);
+            var command = new MySqlCommand(query, connection);
+            foreach (var entry in @params) command.Parameters.Add(new MySqlParameter { Value = entry.Value.IsNull ? DBNull.Value : entry.Value.ToString() });
+            return Run(command);
+        }
+
+        // The first result set is read whole (as mysqli's buffered query does); a statement without rows gives true.
+        PhpValue Run(MySqlCommand command)
+        {
+            using var _ = command;
             using var reader = command.ExecuteReader();
             if (reader.FieldCount == 0) return PhpValue.True;
             var rows = new List<PhpArray>();

@@ -99,7 +99,8 @@ namespace CompiledScripts
                 new Pchp.Core.Dynamic.CallerTypeParam(self), @"ConsolasBold", @"", @"consolab.php");
 
             locals.SetItemValue(new Pchp.Core.IntStringKey(@"formid"), (PhpValue)@"TaxFormA");
-            // The form text is read as program.php reads it: from forms2print.db, for its default district and tax type.
+            // The form text is read as program.php reads it: from forms2print.db, for these defaults until the
+            // batch's first bill gives its district and tax type below.
             locals.SetItemValue(new Pchp.Core.IntStringKey(@"mcode"), (PhpValue)@"97");
             locals.SetItemValue(new Pchp.Core.IntStringKey(@"taxtype"), (PhpValue)@"S");
             locals.SetItemValue(new Pchp.Core.IntStringKey(@"boxconn"), PhpValue.FromClass(new Peachpie.Library.PDO.PDO(ctx, @"sqlite:forms2print.db")));
@@ -115,6 +116,25 @@ namespace CompiledScripts
 
             locals.SetItemValue(new Pchp.Core.IntStringKey(@"crow"), ConfigFetchSite.Target(ConfigFetchSite,
                 ((PhpHashtable)locals)["cresult"], ctx, new Pchp.Core.Dynamic.CallerTypeParam(self)));
+
+            // As program.php does from its first bill row: the district is the first two characters of the parcel,
+            // and a null tax type, or one sorting below "!", falls back to the first character of H1. A batch
+            // with no bill keeps the defaults.
+            locals.SetItemValue(new Pchp.Core.IntStringKey(@"firstbill"), FirstBillFetchSite.Target(FirstBillFetchSite,
+                FirstBillQuerySite.Target(FirstBillQuerySite, ((PhpHashtable)locals)["conn"], ctx, new Pchp.Core.Dynamic.CallerTypeParam(self),
+                    @"select substr(parcel,1,2) as mcode, taxtype, H1 from taxbillstoprint where batch=? limit 1;",
+                    new PhpArray { ((PhpHashtable)locals)["batch"] }),
+                ctx, new Pchp.Core.Dynamic.CallerTypeParam(self)));
+            if (((PhpHashtable)locals)["firstbill"].ToBoolean())
+            {
+                locals.SetItemValue(new Pchp.Core.IntStringKey(@"mcode"), Operators.GetItemValue(((PhpHashtable)locals)["firstbill"], (PhpValue)@"mcode", false).DeepCopy());
+                locals.SetItemValue(new Pchp.Core.IntStringKey(@"taxtype"), Operators.GetItemValue(((PhpHashtable)locals)["firstbill"], (PhpValue)@"taxtype", false).DeepCopy());
+                if (StrictComparison.CeqNull(((PhpHashtable)locals)["taxtype"]) || Comparison.Compare(((PhpHashtable)locals)["taxtype"], (PhpValue)@"!") < 0)
+                {
+                    locals.SetItemValue(new Pchp.Core.IntStringKey(@"taxtype"), (PhpValue)Pchp.Library.Strings.substr(Pchp.Core.Convert.ToPhpString(
+                        Operators.GetItemValue(((PhpHashtable)locals)["firstbill"], (PhpValue)@"H1", false), ctx), 0, 1));
+                }
+            }
 
             // Runs with the same locals array, so it can see the open connection, the config row
             // and formid set above.
@@ -381,6 +401,30 @@ namespace CompiledScripts
             System.Func<
                 System.Runtime.CompilerServices.CallSite, Pchp.Core.PhpValue, Pchp.Core.Context, Pchp.Core.Dynamic
                     .CallerTypeParam, Pchp.Core.PhpValue>> ConfigFetchSite =
+            System.Runtime.CompilerServices.CallSite<
+                    System.Func<
+                        System.Runtime.CompilerServices.CallSite, Pchp.Core.PhpValue, Pchp.Core.Context, Pchp.Core.Dynamic
+                            .CallerTypeParam, Pchp.Core.PhpValue>>.Create(
+                    Pchp.Core.Dynamic.BinderFactory.InstanceFunction(
+                        @"fetch_assoc", Pchp.Core.Utilities.Helpers.EmptyRuntimeTypeHandle, typeof(Pchp.Core.PhpValue).TypeHandle))
+                ;
+
+        private static readonly System.Runtime.CompilerServices.CallSite<
+            System.Func<
+                System.Runtime.CompilerServices.CallSite, Pchp.Core.PhpValue, Pchp.Core.Context, Pchp.Core.Dynamic
+                    .CallerTypeParam, string, Pchp.Core.PhpArray, Pchp.Core.PhpValue>> FirstBillQuerySite =
+            System.Runtime.CompilerServices.CallSite<
+                    System.Func<
+                        System.Runtime.CompilerServices.CallSite, Pchp.Core.PhpValue, Pchp.Core.Context, Pchp.Core.Dynamic
+                            .CallerTypeParam, string, Pchp.Core.PhpArray, Pchp.Core.PhpValue>>.Create(
+                    Pchp.Core.Dynamic.BinderFactory.InstanceFunction(
+                        @"execute_query", Pchp.Core.Utilities.Helpers.EmptyRuntimeTypeHandle, typeof(Pchp.Core.PhpValue).TypeHandle))
+                ;
+
+        private static readonly System.Runtime.CompilerServices.CallSite<
+            System.Func<
+                System.Runtime.CompilerServices.CallSite, Pchp.Core.PhpValue, Pchp.Core.Context, Pchp.Core.Dynamic
+                    .CallerTypeParam, Pchp.Core.PhpValue>> FirstBillFetchSite =
             System.Runtime.CompilerServices.CallSite<
                     System.Func<
                         System.Runtime.CompilerServices.CallSite, Pchp.Core.PhpValue, Pchp.Core.Context, Pchp.Core.Dynamic
