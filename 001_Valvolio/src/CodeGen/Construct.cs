@@ -114,17 +114,17 @@ namespace Valvolio.CodeGen
                 case AbstractStatement.Languages.VB:
                     // A null or empty ReturnType both count as no return value and produce a Sub.
                     if(this.ReturnType == null || this.ReturnType.Equals(""))
-                        outputStream.WriteLine("Sub " + this.Name + "()");
+                        outputStream.WriteLine("Sub " + this.Name + "(" + (this.Arguments == null ? "" : String.Join(", ", this.Arguments)) + ")");
                     else
-                        outputStream.WriteLine("Function " + this.Name + "() As " + this.ReturnType);
+                        outputStream.WriteLine("Function " + this.Name + "(" + (this.Arguments == null ? "" : String.Join(", ", this.Arguments)) + ") As " + this.ReturnType);
                     break;
                 case AbstractStatement.Languages.CSharp:
                 case AbstractStatement.Languages.Java:
                     // A missing or empty return type is written as void.
                     if (this.ReturnType == null || this.ReturnType.Equals(""))
-                        outputStream.WriteLine("void " + this.Name + "() {");
+                        outputStream.WriteLine("void " + this.Name + "(" + (this.Arguments == null ? "" : String.Join(", ", this.Arguments)) + ") {");
                     else
-                        outputStream.WriteLine(this.ReturnType + " " + this.Name + "() {");
+                        outputStream.WriteLine(this.ReturnType + " " + this.Name + "(" + (this.Arguments == null ? "" : String.Join(", ", this.Arguments)) + ") {");
                     break;
                 // This throws after the indentation and protection level have already been written
                 // to the stream.
