@@ -110,6 +110,7 @@ public class CollectionsTests
         tree.Dispose();
         Assert.Null(root.LeftNode);
         Assert.Equal(0, tree.Count);
+        tree.Dispose();
     }
 
     [Fact]

@@ -154,8 +154,9 @@ namespace Valvolio.Collections
 
         public void Dispose()
         {
-            // Throws on an empty tree because RootNode is null then.
-            RootNode.Dispose();
+            // An empty tree has no RootNode, so there is nothing to dispose then.
+            if (RootNode != null)
+                RootNode.Dispose();
             RootNode = null;
             Count = 0;
         }
