@@ -17,6 +17,7 @@ namespace Valvolio.Comm {
         
         private SerialPort port;
         private StringBuilder bytes;
+        private readonly object sync = new object();
         
         public event EventHandler DataReady;
 
@@ -48,15 +49,14 @@ namespace Valvolio.Comm {
         public string GetData() {
             string s;
             // lock 
-            StringBuilder lockObj = bytes;
-            Monitor.Enter(lockObj);
+            Monitor.Enter(sync);
             try {
                 s = bytes.ToString();
                 bytes = new StringBuilder();
                 return s;
             }
             finally {
-                Monitor.Exit(lockObj);
+                Monitor.Exit(sync);
             }
         }
 
@@ -70,8 +70,7 @@ namespace Valvolio.Comm {
         void recv(object sender, SerialDataReceivedEventArgs e) {
             string s = port.ReadExisting();
             if (s.Length > 0) {     // We received some data, so add it to our string builder
-                StringBuilder lockObj = bytes;
-                Monitor.Enter(lockObj);
+                Monitor.Enter(sync);
                 try {
                     bytes.Append(s);
                     // Raised while the lock is held, so a handler calling GetData on this thread
@@ -79,7 +78,7 @@ namespace Valvolio.Comm {
                     OnDataReady(new EventArgs());
                 }
                 finally {
-                    Monitor.Exit(lockObj);
+                    Monitor.Exit(sync);
                 }
             }
         }
