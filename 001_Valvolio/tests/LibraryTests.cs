@@ -89,7 +89,7 @@ public class LibraryTests
         PTextBox parcel = new PTextBox { MaxLength = 5, FillCharacter = "0", TextAlign = HorizontalAlignment.Right };
         PTextBox owner = new PTextBox { MaxLength = 4, FillCharacter = ".", Top = 30 };
         PCheckBox paid = new PCheckBox { ReadOnly = true, Top = 60 };
-        Button ok = new Button { Top = 90 };
+        Button ok = new Button { Top = 90, Tag = 42 };
         form.Controls.AddRange(new Control[] { parcel, owner, paid, ok });
         bool okAtLoad = true;
         form.Load += (s, e) => okAtLoad = ok.Enabled;
@@ -109,6 +109,7 @@ public class LibraryTests
             for (int i = 0; i < 40 && !ok.Enabled; i++) { Thread.Sleep(25); Application.DoEvents(); }
             Assert.False(okAtLoad);
             Assert.True(ok.Enabled);
+            Assert.Equal(42, ok.Tag);
         }
         finally { form.Close(); }
     }

@@ -1,4 +1,5 @@
 using System;
+using System.Collections.Generic;
 using System.Drawing;
 using System.Drawing.Drawing2D;
 using System.ComponentModel;
@@ -18,6 +19,7 @@ namespace Valvolio.Forms
 		private Color _gradientColor2;
 		private LinearGradientMode _gradientMode;
 		private bool _dampenButtons;
+		private readonly Dictionary<Control, object> _savedTags = new Dictionary<Control, object>();
 
 		/// <summary>
 		/// Required designer variable.
@@ -86,7 +88,11 @@ namespace Valvolio.Forms
 							if(c.Tag==null)
 								c.Tag="QQ";
 							else
+							{
+								if(!(c.Tag is string))
+									_savedTags[c]=c.Tag;
 								c.Tag="QQ"+c.Tag.ToString();
+							}
                         }
 					}
 					else
@@ -94,7 +100,11 @@ namespace Valvolio.Forms
 						if(c.Tag!=null && c.Tag.ToString().StartsWith("QQ"))
 						{
 							c.Enabled=true;
-							c.Tag=c.Tag.ToString().Substring(2);
+							object saved;
+							if(_savedTags.TryGetValue(c, out saved) && _savedTags.Remove(c))
+								c.Tag=saved;
+							else
+								c.Tag=c.Tag.ToString().Substring(2);
 						}
 							
 					}
