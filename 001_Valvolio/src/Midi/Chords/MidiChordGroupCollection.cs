@@ -292,8 +292,8 @@ namespace Valvolio.Midi.Chords
             iter ++;
             if (chordGrp.FirstInUniqueGroupList)
             {
-                // The loop bound of 1 tries only the first location of each unique group.
-                for (int i = 0; i < 1; i++)
+                // Every location of the unique group is tried at its first occurrence.
+                for (int i = 0; i < chordGrp.GroupLocations.Count; i++)
                 {
                     pg = chordGrp.GroupLocations[i];
                     if (prevPg != null)
