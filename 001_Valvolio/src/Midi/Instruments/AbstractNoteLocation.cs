@@ -63,9 +63,8 @@ namespace Valvolio.Midi.Instruments
         //=============================================================
         public int CompareTo(AbstractNoteLocation other)
         {
-            // The result is a distance that is never negative, not an ordering, so sorting by this
-            // comparer gives no consistent order.
-            return Math.Abs(this.CostMajor - other.CostMajor) + Math.Abs(this.CostMinor - other.CostMinor);
+            // Orders locations by total cost, cheapest first.
+            return this.Cost.CompareTo(other.Cost);
         }
         //=============================================================
 
