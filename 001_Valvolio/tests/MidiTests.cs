@@ -59,6 +59,9 @@ public class MidiTests
         MidiFile piano = new MidiFile();
         piano.Load(TestSupport.Midi("piano.mid", Notes(60)));
         Assert.Equal("AcousticGrandPiano", piano.GetInstrumentList().Single().InstrumentName);
+        // A second load replaces the tracks of the first.
+        piano.Load(TestSupport.Midi("piano.mid", Notes(60)));
+        Assert.Equal(1, piano.Tracks.Count);
     }
 
     [Fact]

@@ -91,6 +91,7 @@ namespace Valvolio.Midi {
 			FileStream fileStream = null;
 			FileName = fileName;
 			Division = 0;
+			Tracks = new MidiTrackCollection();
 			try {
 				fileStream = new FileStream(fileName, FileMode.Open, FileAccess.Read, FileShare.Read);
 				skipHeader(fileStream);
