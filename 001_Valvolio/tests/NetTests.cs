@@ -50,11 +50,11 @@ public class NetTests
     {
         string url;
         IWebProxy old = WebRequest.DefaultWebProxy;
-        using (TestSupport.Serve("<a href=\"http://www.bing.com/a\">b</a><a href=\"http://tax.example/pay\">p</a><a href=\"https://s.example/\">s</a>", out url))
+        using (TestSupport.Serve("<a href=\"http://www.bing.com/a\">b</a><a href=\"http://tax.example/pay\">p</a><a href=\"https://s.example/\">s</a><a href=\"http://cut.example", out url))
         {
             // The engine address is fixed in the library; the proxy setting brings it here.
             WebRequest.DefaultWebProxy = new WebProxy(url);
-            try { Assert.Equal(new[] { "http://tax.example/pay" }, new WebSearch(WebSearch.SearchEngine.Bing).Search("tax bill")); }
+            try { Assert.Equal(new[] { "http://tax.example/pay", "https://s.example/" }, new WebSearch(WebSearch.SearchEngine.Bing).Search("tax bill")); }
             finally { WebRequest.DefaultWebProxy = old; }
         }
     }

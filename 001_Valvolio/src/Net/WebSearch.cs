@@ -207,6 +207,7 @@ namespace Valvolio.Net
 				i = searchRes.IndexOf("\"", i + 5);
 				if (i < 0) break;
 				int j = searchRes.IndexOf("\"", i + 1);
+				if (j < 0) break;
 				string sub = searchRes.Substring(i + 1, j - (i + 1));
 				string subUp = sub.ToLower();
 
@@ -221,7 +222,7 @@ namespace Valvolio.Net
 					}
 				}
 
-				if (subUp.StartsWith("http://") && !subUp.Contains("google.") && !subUp.Contains("bing.") && !subUp.Contains("youtube."))
+				if ((subUp.StartsWith("http://") || subUp.StartsWith("https://")) && !subUp.Contains("google.") && !subUp.Contains("bing.") && !subUp.Contains("youtube."))
 				{
 					// Remove the web cache site proxy
 					if (sub.Contains("webcache.google"))
