@@ -99,9 +99,10 @@ namespace Valvolio.Sql
             }
             catch (Exception ex)
             {
-                // Exceptions are swallowed here, so FillCompleted reports Error as null even when
-                // the fill failed. Result then stays at its old value.
+                // Exceptions are logged and rethrown, so FillCompleted reports them in Error.
+                // Result then stays at its old value.
                 System.Diagnostics.Debug.WriteLine(ex.Message);
+                throw;
             }
 
             System.Diagnostics.Debug.WriteLine("Done work");
