@@ -1,3 +1,4 @@
+using System;
 using System.Data;
 using System.Data.OleDb;
 using System.Windows.Forms;
@@ -22,10 +23,10 @@ namespace Valvolio.Sql
             // not by name.
             if (parameters != null)
             {
-                // An OleDbParameter can belong to only one collection, so the given parameters
-                // must not already be attached to another command.
+                // An OleDbParameter can belong to only one collection, so copies of the given
+                // parameters are added to the command.
                 foreach (OleDbParameter p in parameters)
-                    da.SelectCommand.Parameters.Add(p);
+                    da.SelectCommand.Parameters.Add((OleDbParameter)((ICloneable)p).Clone());
             }
 
             da.Fill(dt);
