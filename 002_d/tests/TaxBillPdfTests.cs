@@ -117,6 +117,9 @@ namespace d.Tests
                 // Batch 9: a bill of district 42 without a tax type (H1 gives it).
                 + "CREATE TEMPORARY TABLE district42 AS SELECT * FROM taxbillstoprint WHERE NAME = 'JANE Q TAXPAYER';"
                 + "UPDATE district42 SET batch = '9', parcel = '42-01-00101-00-1', taxtype = NULL;"
+                + "INSERT INTO taxbillstoprint SELECT * FROM district42;"
+                // Batch 10: JANE's bill in four payments.
+                + "UPDATE district42 SET batch = '10', parcel = '97-01-00101-00-1', taxtype = 'S', payments = 4;"
                 + "INSERT INTO taxbillstoprint SELECT * FROM district42;";
             new MySqlCommand(sql, connection).ExecuteNonQuery();
         }
@@ -169,6 +172,14 @@ namespace d.Tests
 
             // The batch is escaped into the procedure call: a quote in it is part of the batch, which has no bills.
             Assert.DoesNotContain("JANE Q TAXPAYER", BillFolder.Text(Request(script, "7'").Pdf));
+        }
+
+        [Fact]
+        public void FourPaymentCouponsLeaveTheirFreeSlotToThePayInFullInstruction()
+        {
+            string text = BillFolder.Text(Request("taxbill-sample-5.php", "10").Pdf);
+            Assert.Contains("Payment Coupon # 4", text);
+            Assert.Contains("Pay in Full Using the \"Tax Collector Copy\" above", text);
         }
 
         [Theory]

@@ -220,7 +220,7 @@ namespace CompiledScripts
 			{
 				locals.SetItemValue(new Pchp.Core.IntStringKey("by"), Pchp.Core.Operators.GetItemValue(((Pchp.Core.PhpHashtable)locals)["row"], (Pchp.Core.PhpValue)"c4by", false).GetValue().DeepCopy());
 				locals.SetItemValue(new Pchp.Core.IntStringKey("after"), Pchp.Core.Operators.GetItemValue(((Pchp.Core.PhpHashtable)locals)["row"], (Pchp.Core.PhpValue)"c4after", false).GetValue().DeepCopy());
-				if (((Pchp.Core.PhpHashtable)locals)["payments"] == (Pchp.Core.PhpValue)3L)
+				if (((Pchp.Core.PhpHashtable)locals)["payments"] == (Pchp.Core.PhpValue)4L)
 				{
 					locals.SetItemValue(new Pchp.Core.IntStringKey("x"), (Pchp.Core.PhpValue)6L);
 					locals.SetItemValue(new Pchp.Core.IntStringKey("y"), (Pchp.Core.PhpValue)52L);
