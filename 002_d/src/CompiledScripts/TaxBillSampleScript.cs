@@ -21,7 +21,7 @@ namespace CompiledScripts
             {
                 value = Operators.GetItemValue(((PhpHashtable)locals)["argv"], (PhpValue)1L, false);
                 value = value.GetValue();
-                locals.SetItemValue(new Pchp.Core.IntStringKey(@"Filepath"), value.DeepCopy());
+                locals.SetItemValue(new Pchp.Core.IntStringKey(@"batch"), value.DeepCopy());
             }
             else
             {
