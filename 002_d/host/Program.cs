@@ -2,10 +2,11 @@
 // Context in the working folder, runs the script's main method and prints what the script echoes; a PDF that the
 // script sends inline (Output "I") is written to a file.
 //
-//   taxbill-host [--sql FILE]... [SCRIPT[?QUERY]] [--out FILE]
+//   taxbill-host [--sql FILE]... [SCRIPT[?QUERY] [ARG]...] [--out FILE]
 //     --sql FILE  runs the SQL file on forms2print.db in the working folder first (the schema, sample data)
 //     SCRIPT      program.php (the default), taxbill-sample.php or taxbill-sample-5.php; with ?QUERY it is a web
 //                 request and QUERY fills $_GET (e.g. taxbill-sample.php?batchno=7), else a command-line run
+//                 with the ARGs after the script in $argv (e.g. taxbill-sample.php 7)
 //     --out FILE  where the inline PDF goes (default doc.pdf, FPDF's name for it)
 using System;
 using System.IO;
@@ -16,13 +17,16 @@ static class Program
 {
     static int Main(string[] args)
     {
-        string script = "program.php", outFile = "doc.pdf";
+        string script = null, outFile = "doc.pdf";
+        var argv = new PhpArray();
         for (int i = 0; i < args.Length; i++)
         {
             if (args[i] == "--sql") ApplySql(args[++i]);
             else if (args[i] == "--out") outFile = args[++i];
-            else script = args[i];
+            else if (script == null) argv.Add(script = args[i]);
+            else argv.Add(args[i]);
         }
+        if (script == null) argv.Add(script = "program.php");
 
         // The sample scripts name the server 192.168.1.90; a run from here goes to this machine unless TAXDB_HOST names another.
         if (Environment.GetEnvironmentVariable("TAXDB_HOST") == null) Environment.SetEnvironmentVariable("TAXDB_HOST", "127.0.0.1");
@@ -44,7 +48,7 @@ static class Program
         }
         else
         {
-            locals.SetItemValue(new IntStringKey("argv"), new PhpArray { script });
+            locals.SetItemValue(new IntStringKey("argv"), argv);
         }
 
         try

@@ -131,16 +131,22 @@ namespace d.Tests
 
         public SampleScriptTests(TaxDatabase db) => this.db = db;
 
-        /// <summary>A web request for the script; what it sends inline and what it echoes.</summary>
-        (byte[] Pdf, string Echo) Request(string script, string batchno)
+        /// <summary>A web request for the script (or a command-line run with the batch as its argument); what it sends
+        /// inline and what it echoes.</summary>
+        (byte[] Pdf, string Echo) Request(string script, string batchno, bool commandLine = false)
         {
             var ctx = BillFolder.NewContext(db.Dir);
-            ctx.ServerApi = "cgi-fcgi";
-            if (batchno != null) ctx.Get.SetItemValue("batchno", batchno);
+            var locals = new PhpArray();
+            if (commandLine) locals.SetItemValue(new IntStringKey("argv"), new PhpArray { script, batchno });
+            else
+            {
+                ctx.ServerApi = "cgi-fcgi";
+                if (batchno != null) ctx.Get.SetItemValue("batchno", batchno);
+            }
             try
             {
-                if (script == "taxbill-sample-5.php") d.TaxBillGenerator.BuildTaxBill(ctx, new PhpArray(), null, default);
-                else CompiledScripts.TaxBillSampleScript.RenderSampleBill(ctx, new PhpArray(), null, default);
+                if (script == "taxbill-sample-5.php") d.TaxBillGenerator.BuildTaxBill(ctx, locals, null, default);
+                else CompiledScripts.TaxBillSampleScript.RenderSampleBill(ctx, locals, null, default);
             }
             catch (ScriptDiedException)
             {
@@ -162,6 +168,7 @@ namespace d.Tests
                 Assert.Contains(bill, text);
             Assert.DoesNotContain("ACME COUPON CO", text);
             Assert.Contains("Discount until Aug 31", text);
+            Assert.Equal(text, BillFolder.Text(Request(script, "7", commandLine: true).Pdf));
 
             // The form text is that of the batch's district and tax type: batch 9 holds a bill of district 42.
             text = BillFolder.Text(Request(script, "9").Pdf);

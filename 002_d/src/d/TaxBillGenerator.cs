@@ -19,11 +19,10 @@ BuildTaxBill(Context @ctx, PhpArray @locals, object @this, System.RuntimeTypeHan
 ctx.OnInclude<TaxBillGenerator>();
 {
 PhpValue r;
-            // A first command-line argument is stored as Filepath, not as batch. Only the batchno
-            // GET parameter fills batch.
+            // A first command-line argument fills batch. Otherwise the batchno GET parameter does.
             if (Operators.offsetExists(((PhpHashtable)@locals)["argv"], (PhpValue)1L))
             {
-@locals.SetItemValue(new IntStringKey("Filepath"), ((r = Operators.GetItemValue(((PhpHashtable)@locals)["argv"], (PhpValue)1L, false))).GetValue().DeepCopy());
+@locals.SetItemValue(new IntStringKey("batch"), ((r = Operators.GetItemValue(((PhpHashtable)@locals)["argv"], (PhpValue)1L, false))).GetValue().DeepCopy());
             }
             else
             {
