@@ -161,10 +161,10 @@ namespace d
             // otherwise the default boxR stays.
             if (Var("interim") == "I")
             {
-                if (Pchp.Library.Variables.count(Var("IterimboxR")) > 0L)
+                if (Pchp.Library.Variables.count(Var("InterimboxR")) > 0L)
                 {
                     Log((PhpString)"\nSwapping Interim Text\n");
-                    Set("boxR", Copy(Var("IterimboxR")));
+                    Set("boxR", Copy(Var("InterimboxR")));
                 }
             }
             Log(Pchp.Library.PhpSerialization.serialize(ctx, callerType, Var("boxR")));

@@ -54,7 +54,7 @@ namespace d
                 LoadBox(ctx, locals, caller, "boxresults", "boxrow", "box7", taxtype, "7");
                 LoadBox(ctx, locals, caller, "boxresults", "boxrow", "boxR", taxtype, "R");
                 // interim bills use the remittance box of tax type I
-                LoadBox(ctx, locals, caller, "boxresults", "boxrow", "IterimboxR", "I", "R");
+                LoadBox(ctx, locals, caller, "boxresults", "boxrow", "InterimboxR", "I", "R");
                 LoadBox(ctx, locals, caller, "boxresults", "boxrow", "boxRA", taxtype, "RA");
                 LoadBox(ctx, locals, caller, "boxresults", "boxrow", "dates", taxtype, "dates");
 
