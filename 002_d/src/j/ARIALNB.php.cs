@@ -203,7 +203,7 @@ widths.Add((Pchp.Core.IntStringKey)Pchp.Library.Strings.chr(156), 774L);
 widths.Add((Pchp.Core.IntStringKey)Pchp.Library.Strings.chr(157), 228L);
 widths.Add((Pchp.Core.IntStringKey)Pchp.Library.Strings.chr(158), 410L);
 widths.Add((Pchp.Core.IntStringKey)Pchp.Library.Strings.chr(159), 547L);
-widths.Add((Pchp.Core.IntStringKey)Pchp.Library.Strings.chr(160), 456L);
+widths.Add((Pchp.Core.IntStringKey)Pchp.Library.Strings.chr(160), 228L);
 widths.Add((Pchp.Core.IntStringKey)Pchp.Library.Strings.chr(161), 273L);
 widths.Add((Pchp.Core.IntStringKey)Pchp.Library.Strings.chr(162), 456L);
 widths.Add((Pchp.Core.IntStringKey)Pchp.Library.Strings.chr(163), 456L);
