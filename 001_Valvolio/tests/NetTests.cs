@@ -30,7 +30,7 @@ public class NetTests
     [Fact]
     public void ExtractLinksSkipsAnchorsWithoutHref()
     {
-        FetchWebPage page = Fetched("<a href=\"/1\">one</a> <a name=\"top\"></a> <a href=/bare>bare</a> <a href=\"/2\">two</a>");
+        FetchWebPage page = Fetched("<a href=\"/1\">one</a> <a name=\"top\"></a> <a href=/bare>bare</a> <a href=\"/open>open</a> <a href=\"/2\">two</a>");
         Assert.Equal(new[] { "/1", "/2" }, page.ExtractLinks(FetchWebPage.LinkType.AllDomains | FetchWebPage.LinkType.AllLinks).Select(l => l.Key));
     }
 

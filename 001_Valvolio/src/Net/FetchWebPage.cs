@@ -366,13 +366,14 @@ namespace Valvolio.Net
 				a = a.Substring(j + 4);
 
 				i = txt.IndexOf("href=");
-				// An anchor with no href= is skipped, as is one without an opening quote.
+				// An anchor with no href= is skipped, as is one without an opening or closing quote.
 				if (i < 0) continue;
 
 				// Only double-quoted href values are recognised.
 				i = txt.IndexOf("\"", i + 5);
 				if (i < 0) continue;
 				j = txt.IndexOf("\"", i + 1);
+				if (j < 0) continue;
 				
 				url = txt.Substring(i + 1, j - (i + 1));
 				urlL = url.ToLower();
