@@ -11,9 +11,9 @@ namespace Valvolio.Imaging
     /// </summary>
     public class MemoryImage
     {
-        private IntPtr m_strImage;
-        private int m_strHeight;
-        private int m_strWidth;
+        private IntPtr m_imageData;
+        private int m_height;
+        private int m_width;
 
         public MemoryImage() { }
 
@@ -34,29 +34,29 @@ namespace Valvolio.Imaging
         public IntPtr ImageData
         {
             get {
-                return m_strImage;
+                return m_imageData;
             }
             set {
-                m_strImage = value;
+                m_imageData = value;
             }
         }
         public int Height
         {
             get {
-                return m_strHeight;
+                return m_height;
             }
             set {
-                m_strHeight = value;
+                m_height = value;
             }
         }
 
         public int Width
         {
             get {
-                return m_strWidth;
+                return m_width;
             }
             set {
-                m_strWidth = value;
+                m_width = value;
             }
         }
     }

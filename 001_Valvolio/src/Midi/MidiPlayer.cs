@@ -367,7 +367,7 @@ namespace Valvolio.Midi {
 		}
 
 		public void Normalize() {
-			int msgIndex, indexAdjust;
+			int trackOrdinal, messageIndex;
 			MidiMessage msg;
 			int[] trackIndex = new int[MidiFile.Tracks.Count];
 
@@ -378,19 +378,19 @@ namespace Valvolio.Midi {
 			bool eof = false;
 
 			int TimeSigTn;
-			int MidiMode, msgMilli, lastMetaMillis;
+			int microsPerQuarter, msgMilli, lastMetaMillis;
 			msgMilli = lastMetaMillis = 0;
 			TimeSigTn = 4;
-			MidiMode = 600000; // default microseconds per 1/4 note
-			int quarterTicks, measureTicks, beatTicks;
-			quarterTicks = (int)(MidiFile.Division / 16);
+			microsPerQuarter = 600000; // default microseconds per 1/4 note
+			int sixtyfourthTicks, measureTicks, beatTicks;
+			sixtyfourthTicks = (int)(MidiFile.Division / 16);
 			measureTicks = (int)((double)MidiFile.Division * TimeSigTn / 1);
 			beatTicks = measureTicks / TimeSigTn;
 			// Milliseconds per tick. With 600000 µs per quarter, Division 480 and SpeedPercent
 			// 100, this is 600 / 480 = 1.25 ms. At SpeedPercent 50 it becomes 2.5 ms, so playback
 			// is half speed.
-			double tickMillis = ((double)MidiMode / 1000) / (MidiFile.Division * (SpeedPercent / 100.0));
-			this.SixtyfourthNoteMillis = (int)(quarterTicks * tickMillis);
+			double tickMillis = ((double)microsPerQuarter / 1000) / (MidiFile.Division * (SpeedPercent / 100.0));
+			this.SixtyfourthNoteMillis = (int)(sixtyfourthTicks * tickMillis);
 			int measureTicksPosition, beatTicksPosition;
 			int measure, beat;
 			measureTicksPosition = beatTicksPosition = 0;
@@ -403,8 +403,8 @@ namespace Valvolio.Midi {
 				eof = true;
 				// this loop goes as long as needed (very often taking several
 				//  loops until all messages are processed
-				msgIndex = 0;
-				if (tick == 0 || measureTicksPosition == measureTicks - quarterTicks) {
+				trackOrdinal = 0;
+				if (tick == 0 || measureTicksPosition == measureTicks - sixtyfourthTicks) {
 					msgMilli = lastMetaMillis + (int)((tick - lastTempoTick) * tickMillis);
 					addNormalized(new BeatMessage(0, 0, tick, msgMilli, beat++));
 					addNormalized(new MeasureMessage(0, 0, tick, msgMilli, measure));
@@ -426,13 +426,13 @@ namespace Valvolio.Midi {
 				// multiple times (because tracks have different message streams)
 				foreach (MidiTrack track in MidiFile.Tracks) {
 					// trackIndex resumes each track where the previous tick stopped, so each
-					// message is read once. msgIndex counts tracks in enumeration order and is
+					// message is read once. trackOrdinal counts tracks in enumeration order and is
 					// reset every tick.
-					for (indexAdjust = trackIndex[msgIndex]; indexAdjust < track.Messages.Count; indexAdjust++) {
+					for (messageIndex = trackIndex[trackOrdinal]; messageIndex < track.Messages.Count; messageIndex++) {
 						// there is another message to process
 						// so the end of file flag should be false
 						eof = false;
-						msg = track.Messages[indexAdjust];
+						msg = track.Messages[messageIndex];
 						msgTick = msg.AbsoluteTicks;
 						// if this is still the last tick, then get out of the messages for
 						// this track and go to the next track
@@ -473,8 +473,8 @@ namespace Valvolio.Midi {
 										// plus the ticks since lastTempoTick.
 										lastMetaMillis += (int)((msgTick - lastTempoTick) * tickMillis);
 										lastTempoTick = msgTick;
-										MidiMode = meta.getTempo();
-										tickMillis = ((double)MidiMode / 1000) / (MidiFile.Division * (SpeedPercent / 100.0));
+										microsPerQuarter = meta.getTempo();
+										tickMillis = ((double)microsPerQuarter / 1000) / (MidiFile.Division * (SpeedPercent / 100.0));
 									}
 									catch (Exception ex) {
 										Debug.WriteLine("exTempo: " + ex.Message);
@@ -523,14 +523,14 @@ namespace Valvolio.Midi {
 						else if (msg.GetType() == typeof(ChannelMessage)) {
 							ChannelMessage chMsg = (ChannelMessage)msg;
 							if (chMsg.Command == ChannelMessage.ChannelCommand.NoteOn) {
-								if (VolumePercent != PROGRESS_MILLIS && WatchChannel >= 0) {
+								if (VolumePercent != 100 && WatchChannel >= 0) {
 									// point the midi volume at the watching guitar everything else is a percent of it
 									if (chMsg.Channel != WatchChannel && chMsg.Data2 != 0) {
 										// Other channels are scaled against the watched one.
 										// Example: velocity 80 at VolumePercent 200 gives 40.
 										// Clamping to 1..127 keeps a sounding note from turning
 										// into velocity 0, which is a note-off.
-										int newVol = ((chMsg.Data2 * PROGRESS_MILLIS / VolumePercent));
+										int newVol = ((chMsg.Data2 * 100 / VolumePercent));
 										if (newVol > 127) {
 											newVol = 127;
 										}
@@ -581,7 +581,7 @@ namespace Valvolio.Midi {
 						}
 						totProcessedMessages++;
 					}
-					trackIndex[msgIndex++] = indexAdjust;
+					trackIndex[trackOrdinal++] = messageIndex;
 				}
 			}
 			// Length is the last computed millis, whether it came from a beat marker or a message.

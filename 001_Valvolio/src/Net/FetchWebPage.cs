@@ -450,7 +450,7 @@ namespace Valvolio.Net
 
 		private string textFetched;
 
-		private int bytesFetched;
+		private int percentDone;
         private bool cancelled, completed;
 
 		public string PageText
@@ -461,8 +461,8 @@ namespace Valvolio.Net
 
 		public int PercentDone
 		{
-			get { return bytesFetched; }
-			internal set { bytesFetched = value; }
+			get { return percentDone; }
+			internal set { percentDone = value; }
 		}
 
         public bool Cancelled

@@ -209,7 +209,7 @@ namespace Valvolio.Net
 				int j = searchRes.IndexOf("\"", i + 1);
 				if (j < 0) break;
 				string sub = searchRes.Substring(i + 1, j - (i + 1));
-				string subUp = sub.ToLower();
+				string subLower = sub.ToLower();
 
 				// Removes Google cache website amendments and redirects from GOogle URLs
 				if (sub.StartsWith("/url?q="))
@@ -218,11 +218,11 @@ namespace Valvolio.Net
 					if (i >= 0)
 					{
 						sub = sub.Substring(7, i - 7);
-						subUp = sub.ToLower();
+						subLower = sub.ToLower();
 					}
 				}
 
-				if ((subUp.StartsWith("http://") || subUp.StartsWith("https://")) && !subUp.Contains("google.") && !subUp.Contains("bing.") && !subUp.Contains("youtube."))
+				if ((subLower.StartsWith("http://") || subLower.StartsWith("https://")) && !subLower.Contains("google.") && !subLower.Contains("bing.") && !subLower.Contains("youtube."))
 				{
 					// Remove the web cache site proxy
 					if (sub.Contains("webcache.google"))

@@ -82,7 +82,7 @@ namespace Valvolio.Midi.Chords
         public void BuildChordGroups (MidiChordCollection MidiChords)
         {
             MidiChordGroup grp;
-            bool removeTiming, splitMeasure;
+            bool afterTimeGap, splitMeasure;
             int measureBarCount=0;
 
             //----------------
@@ -103,13 +103,13 @@ namespace Valvolio.Midi.Chords
                 // First see if this chord is separated far enough in time to
                 // require staring a new group.
                 //--------
-                removeTiming = splitMeasure = false;
+                afterTimeGap = splitMeasure = false;
                 if ((this.SplitBy & SplitGroupsBy.TimeGap) != 0)
                 {
                     // The gap is measured from the end of the previous chord to the start of this
                     // one, so overlapping chords give a negative gap and never split on time.
                     if (MidiChords[i].StartMilliseconds - MidiChords[i - 1].EndMilliseconds > MillisecondsBetweenGroups)
-                        removeTiming = splitMeasure = true;
+                        afterTimeGap = splitMeasure = true;
                 }
                 if ((this.SplitBy & SplitGroupsBy.Measure) != 0)
                 {
@@ -122,7 +122,7 @@ namespace Valvolio.Midi.Chords
                     // line up so many groups for chaining (with startOfChain and endOfChain individually set).
                     if (measureBarCount >= MeasuresPerGroup)
                     {
-                        // A time gap and a measure split share this flag; removeTiming stays true
+                        // A time gap and a measure split share this flag; afterTimeGap stays true
                         // only when the gap caused the split.
                         splitMeasure = true;
                         measureBarCount = 0;
@@ -134,7 +134,7 @@ namespace Valvolio.Midi.Chords
                 //--------
                 if (splitMeasure)
                 {
-                    grp = new MidiChordGroup(removeTiming);
+                    grp = new MidiChordGroup(afterTimeGap);
                     this.Add(grp);
                 }
                 // Every chord lands in exactly one group; the current group is reused until a

@@ -43,9 +43,9 @@ namespace Valvolio.Midi.Optimizers {
             if (index >= chord.Notes.Count) return -1;
 
             PlayChord plc;
-            List<AbstractNoteLocation> different_plock = Instrument.GetPlayLocations(chord.Notes[index].Data1);
+            List<AbstractNoteLocation> noteLocations = Instrument.GetPlayLocations(chord.Notes[index].Data1);
 
-            foreach (AbstractNoteLocation location in different_plock) {
+            foreach (AbstractNoteLocation location in noteLocations) {
                 // Each branch copies the partial chord so sibling positions never share state.
                 plc = new PlayChord(Instrument, chord);
 

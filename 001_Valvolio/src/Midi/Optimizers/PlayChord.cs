@@ -151,22 +151,22 @@ namespace Valvolio.Midi.Optimizers
 
         public int CompareTo(PlayChord other)
         {
-            int maxMajorBit1 = 0;
-            int minMajorBit1 = 0;
-            int maxMajorBit2 = 0;
-            int minMajorBit2 = 0;
-            GetChordCost(ref maxMajorBit1, ref minMajorBit1);
-            other.GetChordCost(ref maxMajorBit2, ref minMajorBit2);
+            int majorCost1 = 0;
+            int minorCost1 = 0;
+            int majorCost2 = 0;
+            int minorCost2 = 0;
+            GetChordCost(ref majorCost1, ref minorCost1);
+            other.GetChordCost(ref majorCost2, ref minorCost2);
 
             if (this.Instrument.OptimizedAxis == AbstractInstrument.OptimizeAxis.Minor)
             {
-                if (minMajorBit1 < minMajorBit2)
+                if (minorCost1 < minorCost2)
                     return -1;
-                else if (minMajorBit1 == minMajorBit2)
+                else if (minorCost1 == minorCost2)
                 {
-                    if (maxMajorBit1 < maxMajorBit2)
+                    if (majorCost1 < majorCost2)
                         return -1;
-                    else if (maxMajorBit1 == maxMajorBit2)
+                    else if (majorCost1 == majorCost2)
                     {
                         float minorAvg1 = this.AverageLocationMinor;
                         float minorAvg2 = other.AverageLocationMinor;
@@ -182,13 +182,13 @@ namespace Valvolio.Midi.Optimizers
             }
             else
             {
-                if (maxMajorBit1 < maxMajorBit2)
+                if (majorCost1 < majorCost2)
                     return -1;
-                else if (maxMajorBit1 == maxMajorBit2)
+                else if (majorCost1 == majorCost2)
                 {
-                    if (minMajorBit1 < minMajorBit2)
+                    if (minorCost1 < minorCost2)
                         return -1;
-                    else if (minMajorBit1 == minMajorBit2)
+                    else if (minorCost1 == minorCost2)
                     {
                         float majorAvg1 = this.AverageLocationMajor;
                         float majorAvg2 = other.AverageLocationMajor;
@@ -210,9 +210,9 @@ namespace Valvolio.Midi.Optimizers
         public override string ToString()
         {
             StringBuilder sb = new StringBuilder();
-            int maxMajorBit = 0;
-            int minMajorBit = 0;
-            this.GetChordCost(ref maxMajorBit, ref minMajorBit);
+            int majorCost = 0;
+            int minorCost = 0;
+            this.GetChordCost(ref majorCost, ref minorCost);
 
             sb.Append("Chord(");
             sb.Append(this.Count);
@@ -225,9 +225,9 @@ namespace Valvolio.Midi.Optimizers
                 sb.Append(nl.LocationMinor);
             }
             sb.Append(" Cost=");
-            sb.Append(maxMajorBit);
+            sb.Append(majorCost);
             sb.Append("/");
-            sb.Append(minMajorBit);
+            sb.Append(minorCost);
             sb.Append(" Avg=");
             sb.Append(this.AverageLocationMajor);
             sb.Append("/");
