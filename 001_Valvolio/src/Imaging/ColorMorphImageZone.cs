@@ -175,8 +175,8 @@ namespace Valvolio.Imaging
 				for(sat=0;sat<= 100;sat++)
 					for(bright=0;bright<= 100; bright++)
 					{
-						testColor[0]=HSBtoRGB(oHue,(float)(sat/100f),(float)(bright/100f));
-						testColor[1]=HSBtoRGB(curHue,(float)(sat/100f),(float)(bright/100f));
+						testColor[0]=HSBtoRGB(oHue,sat/100f,bright/100f);
+						testColor[1]=HSBtoRGB(curHue,sat/100f,bright/100f);
 
 						// Different HSB inputs often round to the same RGB colour, and only the
 						// first mapping of each colour is kept.
@@ -184,7 +184,7 @@ namespace Valvolio.Imaging
 						{
 							try
 							{
-								colorLookup.Add((Color)testColor[0],(Color)testColor[1]);
+								colorLookup.Add(testColor[0],testColor[1]);
 							}
 							catch{}
 						}
@@ -248,8 +248,7 @@ namespace Valvolio.Imaging
 			}
 
 			// Each channel is truncated, not rounded, when scaled to 0 to 255.
-			Color test=Color.FromArgb((int)(R*255),(int)(G*255),(int)(B*255));
-			return(test);
+			return Color.FromArgb((int)(R*255),(int)(G*255),(int)(B*255));
 		}
 	}
 }

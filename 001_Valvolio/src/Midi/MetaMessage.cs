@@ -65,8 +65,7 @@ namespace Valvolio.Midi
         /// </summary>
         int byteToInt( byte b)
         {
-            int i = ((int)b) & 0xFF;
-            return i;
+            return b & 0xFF;
         }
 
         public TimeSignature getTimeSignature()

@@ -383,8 +383,8 @@ namespace Valvolio.Midi {
 			TimeSigTn = 4;
 			microsPerQuarter = 600000; // default microseconds per 1/4 note
 			int sixtyfourthTicks, measureTicks, beatTicks;
-			sixtyfourthTicks = (int)(MidiFile.Division / 16);
-			measureTicks = (int)((double)MidiFile.Division * TimeSigTn / 1);
+			sixtyfourthTicks = MidiFile.Division / 16;
+			measureTicks = MidiFile.Division * TimeSigTn;
 			beatTicks = measureTicks / TimeSigTn;
 			// Milliseconds per tick. With 600000 µs per quarter, Division 480 and SpeedPercent
 			// 100, this is 600 / 480 = 1.25 ms. At SpeedPercent 50 it becomes 2.5 ms, so playback

@@ -162,7 +162,7 @@ namespace Valvolio.Midi.Instruments
                     for (int i = 0; i < cnt; i++)
                     {
                         //can never be 2 notes on same string:
-                        StringNoteLocation l2 = (StringNoteLocation)(object)ChordLocations[i];
+                        StringNoteLocation l2 = (StringNoteLocation)ChordLocations[i];
                         if (loc .StringNo == l2 .StringNo)
                             return false;
                     }

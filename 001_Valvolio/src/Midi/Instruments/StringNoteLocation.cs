@@ -36,7 +36,7 @@ namespace Valvolio.Midi.Instruments {
 
         public int FretNo {
             get {
-                return (int)LocationMajor;
+                return LocationMajor;
             }
         }
         public int StringNo {

@@ -83,8 +83,7 @@ namespace Valvolio.Midi.Optimizers
                     bestCost = totalCost;
                     foreach (PlayChord chordLocation in locations)
                     {
-                        PlayChord plc = chordLocation;
-                        bestLocations.Add(plc);
+                        bestLocations.Add(chordLocation);
                     }
                 }
                 return;
