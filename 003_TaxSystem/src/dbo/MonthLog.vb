@@ -206,9 +206,9 @@ Public Class MonthLog
   ''' When no row is found, the previous row stays in place and Valid is left false by BaseGetRow.
   ''' </summary>
   Public Function GetRecord(_ID As Integer) As Boolean
-    Dim T As DataRow = Me.GetRow(_ID)
-    If Not T Is Nothing Then
-      Me.DataRow = T
+    Dim row As DataRow = Me.GetRow(_ID)
+    If Not row Is Nothing Then
+      Me.DataRow = row
     End If
     Return Me.Valid
   End Function
@@ -244,7 +244,7 @@ Public Class MonthLog
     Dim Cmd As OleDbCommand = Nothing
     Dim myDA As OleDbDataAdapter = Nothing
     Dim dt As New DataTable
-    Dim T As MonthLog
+    Dim rec As MonthLog
     Try
       Me.Connect()
       Cmd = New OleDbCommand("select * from `MonthLog` where " + WhereClause + ";", Me.Conn)
@@ -255,13 +255,13 @@ Public Class MonthLog
         For Each dr As DataRow In dt.Rows
           ' Without a connection string, every item reuses this object's open connection.
           If Me.ConnectionString.Equals("") Then
-            T = New MonthLog(Me.Conn)
+            rec = New MonthLog(Me.Conn)
           Else
-            T = New MonthLog(Me.ConnectionString)
+            rec = New MonthLog(Me.ConnectionString)
           End If
-          T.SetDataTable(dt, dr)
-          T.Valid = True
-          MonthLogList.Add(T)
+          rec.SetDataTable(dt, dr)
+          rec.Valid = True
+          MonthLogList.Add(rec)
         Next
       Else
         Me.LastError = "No records found"

@@ -30,9 +30,9 @@ Public Class SqlBuilder
     ''' </summary>
     Friend Sub BuildSql(Dt As DataTable)
 
-        Dim values, statement As StringBuilder
+        Dim values, whereClause As StringBuilder
         values = New StringBuilder()                                                    ' ,<values>,...
-        statement = New StringBuilder(" where ")                                        ' where clause for the key columns
+        whereClause = New StringBuilder(" where ")                                      ' where clause for the key columns
         InsertCommand = New StringBuilder()                                             ' insert into <tablename> (<names, ...
         UpdateCommand = New StringBuilder()                                             ' update <tablename> set <name=value>, ...
 
@@ -59,8 +59,8 @@ Public Class SqlBuilder
             If KeyColumns.Contains(columnName) Then                                     ' If this is a key column ..
                 ' A length of 7 is " where " alone, so " and " joins only from the second key
                 ' onward.
-                If statement.Length > 7 Then statement.Append(" and ")                  ' ... if multiple columns, join them with and
-                statement.Append("`").Append(c.ColumnName).Append("`").Append("=").Append(columnValue)
+                If whereClause.Length > 7 Then whereClause.Append(" and ")              ' ... if multiple columns, join them with and
+                whereClause.Append("`").Append(c.ColumnName).Append("`").Append("=").Append(columnValue)
             ElseIf Not info.SqlDataType.StartsWith("timestamp") Then
                 If UpdateCommand.Length > 0 Then UpdateCommand.Append(", ")             ' ... if not the first item in update, add comma
                 UpdateCommand.Append("`").Append(c.ColumnName).Append("`").Append("=").Append(columnValue)
@@ -73,7 +73,7 @@ Public Class SqlBuilder
         InsertCommand.Append(") values (").Append(values).Append(");")
 
         UpdateCommand.Insert(0, "update `" + TableName + "` set ")
-        UpdateCommand.Append(statement).Append(";")
+        UpdateCommand.Append(whereClause).Append(";")
 
     End Sub
     ''' <summary>

@@ -38,28 +38,28 @@ Namespace dbo
         ''' </summary>
         Default Public Property Address(I As Integer) As String
             Get
-                Dim A As String = ""
+                Dim suffix As String = ""
 
                 Select Case (I)
                     Case 0
-                        A = "1"
+                        suffix = "1"
                     Case 1
-                        A = "2"
+                        suffix = "2"
                 End Select
 
-                Return GetStringColumn("Address" & A, "")
+                Return GetStringColumn("Address" & suffix, "")
             End Get
             Set(value As String)
-                Dim A As String = ""
+                Dim suffix As String = ""
 
                 Select Case (I)
                     Case 0
-                        A = "1"
+                        suffix = "1"
                     Case 1
-                        A = "2"
+                        suffix = "2"
                 End Select
 
-                SetColumn("Address" & A, value)
+                SetColumn("Address" & suffix, value)
             End Set
         End Property
 
@@ -274,10 +274,10 @@ Namespace dbo
         End Sub
 
         Public Function GetRecord(_Id As Integer) As Boolean
-            Dim A As DataRow = GetRow(_Id)
+            Dim row As DataRow = GetRow(_Id)
             ' When no row matches, the current row is kept and Valid is returned as it stood.
-            If A IsNot Nothing Then
-                DataRow = A
+            If row IsNot Nothing Then
+                DataRow = row
             End If
             Return Valid
         End Function
@@ -311,7 +311,7 @@ Namespace dbo
         End Function
 
         Public Function GetRecords(WhereClause As String) As List(Of TaxCollectorInfo)
-            Dim A As New List(Of TaxCollectorInfo)
+            Dim records As New List(Of TaxCollectorInfo)
             Dim Cmd As OleDbCommand = Nothing
             Dim Da As OleDbDataAdapter = Nothing
             Dim Dt As New DataTable
@@ -327,19 +327,19 @@ Namespace dbo
 
                 If Dt.Rows.Count > 0 Then
                     For Each R As DataRow In Dt.Rows
-                        Dim D As TaxCollectorInfo
+                        Dim rec As TaxCollectorInfo
 
                         ' Each result shares this object's connection, or gets the same connection
                         ' string, following how this object was constructed.
                         If ConnectionString.Equals("") Then
-                            D = New TaxCollectorInfo(Conn)
+                            rec = New TaxCollectorInfo(Conn)
                         Else
-                            D = New TaxCollectorInfo(ConnectionString)
+                            rec = New TaxCollectorInfo(ConnectionString)
                         End If
 
-                        D.SetDataTable(Dt, R)
-                        D.Valid = True
-                        A.Add(D)
+                        rec.SetDataTable(Dt, R)
+                        rec.Valid = True
+                        records.Add(rec)
                     Next R
                 Else
                     ' No match returns an empty list, not Nothing. The reason is left in
@@ -360,7 +360,7 @@ Namespace dbo
                 Disconnect()
             End Try
 
-            Return A
+            Return records
         End Function
 
         Public Function Delete(_Id As Integer) As Boolean
@@ -371,15 +371,15 @@ Namespace dbo
 
         Public Function Delete() As Boolean
             If Not Valid Then
-                LastError = "A valid current record is needed to delete"
+                LastError = "deleted valid current record is needed to delete"
                 Return False
             End If
 
             ' Clear runs even when the delete fails, so the in-memory record is dropped either
             ' way. Only the return value tells the outcome.
-            Dim A As Boolean = Delete(Id)
+            Dim deleted As Boolean = Delete(Id)
             Clear()
-            Return A
+            Return deleted
         End Function
 
         Public Function Insert() As Boolean
@@ -457,22 +457,22 @@ Namespace dbo
         ''' their separators.
         ''' </summary>
         Public Overrides Function ToString() As String
-            Dim A As New StringBuilder
-            A.Append(Id & ", ")
-            A.Append(CollectorName & ", ")
-            A.Append(Address(0) & ", ")
-            A.Append(Address(1) & ", ")
-            A.Append(CityStateZip & ", ")
-            A.Append(Phone & ", ")
-            A.Append(CertFee & ", ")
-            A.Append(CertSchoolText & ", ")
-            A.Append(CertTextFile & ", ")
-            A.Append(Email & ", ")
-            A.Append(Website & ", ")
-            A.Append(CertDiscountRange & ", ")
-            A.Append(CertFaceRange & ", ")
-            A.Append(CertPenaltyRange)
-            Return A.ToString
+            Dim sb As New StringBuilder
+            sb.Append(Id & ", ")
+            sb.Append(CollectorName & ", ")
+            sb.Append(Address(0) & ", ")
+            sb.Append(Address(1) & ", ")
+            sb.Append(CityStateZip & ", ")
+            sb.Append(Phone & ", ")
+            sb.Append(CertFee & ", ")
+            sb.Append(CertSchoolText & ", ")
+            sb.Append(CertTextFile & ", ")
+            sb.Append(Email & ", ")
+            sb.Append(Website & ", ")
+            sb.Append(CertDiscountRange & ", ")
+            sb.Append(CertFaceRange & ", ")
+            sb.Append(CertPenaltyRange)
+            Return sb.ToString
         End Function
     End Class
 End Namespace

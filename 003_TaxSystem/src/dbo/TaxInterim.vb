@@ -924,29 +924,29 @@ Public Class TaxInterim
         Dim Results As New List(Of TaxInterim)
         Dim Cmd As OleDb.OleDbCommand = Nothing
         Dim Adapter As OleDb.OleDbDataAdapter = Nothing
-        Dim T As New DataTable
+        Dim dt As New DataTable
         Try
             Connect()
             Cmd = new OleDb.OleDbCommand("select * from `TaxInterim` where " & WhereClause & ";", Conn)
             Cmd.Transaction = Trans
             Adapter = New OleDb.OleDbDataAdapter(Cmd)
-            Adapter.Fill(T)
-            If T.Rows.Count > 0 Then
-                For Each R As DataRow In T.Rows
-                    Dim O As TaxInterim
+            Adapter.Fill(dt)
+            If dt.Rows.Count > 0 Then
+                For Each R As DataRow In dt.Rows
+                    Dim rec As TaxInterim
                     If ConnectionString.Equals("") Then
-                        O = New TaxInterim(Conn)
+                        rec = New TaxInterim(Conn)
                     Else
-                        O = New TaxInterim(ConnectionString)
+                        rec = New TaxInterim(ConnectionString)
                     End If
-                    O.SetDataTable(T, R)
-                    O.Valid = True
-                    Results.Add(O)
+                    rec.SetDataTable(dt, R)
+                    rec.Valid = True
+                    Results.Add(rec)
                 Next
             Else
                 LastError = "No records found"
             End If
-            T.Dispose()
+            dt.Dispose()
         Catch oleExcept As OleDb.OleDbException
             LastError = TranslateException(oleExcept)
         Catch Except As Exception

@@ -403,9 +403,9 @@ Public Class TaxMasterChangeLog
 			LastError = "A valid current record is needed to delete"
 			Return False
 		Else
-			Dim Row As Boolean = Delete(Id)
+			Dim deleted As Boolean = Delete(Id)
 			Clear()
-			Return Row
+			Return deleted
 		End If
 	End Function
 

@@ -253,9 +253,9 @@ Public Class TaxMasterNotes
 			LastError = "A valid current record is needed to delete"
 			Return False
 		Else
-			Dim Row As Boolean = Delete(Id)
+			Dim deleted As Boolean = Delete(Id)
 			Clear()
-			Return Row
+			Return deleted
 		End If
 	End Function
 

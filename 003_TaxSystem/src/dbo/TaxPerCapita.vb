@@ -286,7 +286,7 @@ End Property
         Dim Records As New List(Of TaxPerCapita)
         Dim Cmd As OleDb.OleDbCommand = Nothing
         Dim Adapter As OleDb.OleDbDataAdapter = Nothing
-        Dim Rows As New DataTable
+        Dim dt As New DataTable
         Try
             Connect()
             ' WhereClause is placed as given after "where", so it has to be a complete condition;
@@ -294,9 +294,9 @@ End Property
             Cmd = New OleDb.OleDbCommand("select * from `" & "TaxPerCapita" & "` where " & WhereClause & ";", Conn)
             Cmd.Transaction = Trans
             Adapter = New OleDb.OleDbDataAdapter(Cmd)
-            Adapter.Fill(Rows)
-            If Rows.Rows.Count > 0 Then
-                For Each Row As DataRow In Rows.Rows
+            Adapter.Fill(dt)
+            If dt.Rows.Count > 0 Then
+                For Each Row As DataRow In dt.Rows
                     Dim Tmp As TaxPerCapita
                     ' Each record gets its own object; with a connection string it opens its own
                     ' connection, otherwise it shares this one.
@@ -305,14 +305,14 @@ End Property
                     Else
                         Tmp = New TaxPerCapita(ConnectionString)
                     End If
-                    Tmp.SetDataTable(Rows, Row)
+                    Tmp.SetDataTable(dt, Row)
                     Tmp.Valid = True
                     Records.Add(Tmp)
                 Next
             Else
                 LastError = "No records found"
             End If
-            Rows.Dispose()
+            dt.Dispose()
         Catch Except As OleDb.OleDbException
             LastError = TranslateException(Except)
         Catch Except As Exception

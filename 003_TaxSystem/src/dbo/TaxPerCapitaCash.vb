@@ -305,15 +305,15 @@ Public Class TaxPerCapitaCash
       da.Fill(dt)
       If dt.Rows.Count > 0 Then
         For Each row As DataRow In dt.Rows
-          Dim dbo As TaxPerCapitaCash
+          Dim rec As TaxPerCapitaCash
           If Me.ConnectionString.Equals("") Then
-            dbo = New TaxPerCapitaCash(Me.Conn)
+            rec = New TaxPerCapitaCash(Me.Conn)
           Else
-            dbo = New TaxPerCapitaCash(Me.ConnectionString)
+            rec = New TaxPerCapitaCash(Me.ConnectionString)
           End If
-          dbo.SetDataTable(dt, row)
-          dbo.Valid = True
-          list.Add(dbo)
+          rec.SetDataTable(dt, row)
+          rec.Valid = True
+          list.Add(rec)
         Next
       Else
         LastError = "No records found"

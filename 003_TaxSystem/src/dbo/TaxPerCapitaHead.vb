@@ -508,10 +508,10 @@ Public Class TaxPerCapitaHead
    ''' LastError tells the two apart.
    ''' </summary>
    Public Function GetRecords(WhereClause As String) As List(Of TaxPerCapitaHead)
-      Dim Rows As New List(Of TaxPerCapitaHead)
+      Dim records As New List(Of TaxPerCapitaHead)
       Dim Cmd As OleDb.OleDbCommand = Nothing
       Dim DataAdapter As OleDb.OleDbDataAdapter = Nothing
-      Dim DataTable As New DataTable
+      Dim dt As New DataTable
 
       Try
          Connect()
@@ -520,30 +520,30 @@ Public Class TaxPerCapitaHead
                                       " where " & WhereClause & ";", Conn)
          Cmd.Transaction = Trans
          DataAdapter = New OleDb.OleDbDataAdapter(Cmd)
-         DataAdapter.Fill(DataTable)
-         If DataTable.Rows.Count > 0 Then
-            For Each R As DataRow In DataTable.Rows
-               Dim NewTable As TaxPerCapitaHead
+         DataAdapter.Fill(dt)
+         If dt.Rows.Count > 0 Then
+            For Each R As DataRow In dt.Rows
+               Dim rec As TaxPerCapitaHead
                ' Each result gets its own instance. With no connection string, it shares this
                ' instance's connection but is not given Trans.
                If ConnectionString.Equals("") Then
-                  NewTable = New TaxPerCapitaHead(Conn)
+                  rec = New TaxPerCapitaHead(Conn)
                Else
-                  NewTable = New TaxPerCapitaHead(ConnectionString)
+                  rec = New TaxPerCapitaHead(ConnectionString)
                End If
                ' Every returned instance refers to the same filled DataTable, each with its own
                ' row.
-               NewTable.SetDataTable(DataTable, R)
+               rec.SetDataTable(dt, R)
                ' Marked valid so that Delete() on a returned instance works without another
                ' lookup.
-               NewTable.Valid = True
-               Rows.Add(NewTable)
+               rec.Valid = True
+               records.Add(rec)
             Next
          Else
             ' Only LastError marks the empty case; the list is still returned.
             LastError = "No records found"
          End If
-         DataTable.Dispose()
+         dt.Dispose()
 
       Catch Except As OleDb.OleDbException
          LastError = TranslateException(Except)
@@ -555,7 +555,7 @@ Public Class TaxPerCapitaHead
          Disconnect()
       End Try
 
-      Return Rows
+      Return records
    End Function
    ''' <summary>
    ''' Deletes by key alone and does not touch the current row or Valid.
