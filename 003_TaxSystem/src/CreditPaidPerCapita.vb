@@ -48,31 +48,31 @@ Public Class CreditPaidPerCapita
             Exit Sub
         End If
 
-        Dim da As New TaxSystem.dbo.TaxPerCapitaCash(TaxMenu.conn)
-        da.AccountNo = pc.AccountNo
-        da.Type = pc.Type
+        Dim credit As New TaxSystem.dbo.TaxPerCapitaCash(TaxMenu.conn)
+        credit.AccountNo = pc.AccountNo
+        credit.Type = pc.Type
         ' Negating each stored amount makes this entry offset the original payment, e.g.
         ' FaceAmount1 25.00 is written as -25.00.
-        da.FaceAmount(0) = CDec(row.Item("FaceAmount1")) * -1
-        da.FaceAmount(1) = CDec(row.Item("FaceAmount2")) * -1
-        da.DiscountAmount(0) = CDec(row.Item("DiscountAmount1")) * -1
-        da.DiscountAmount(1) = CDec(row.Item("DiscountAmount2")) * -1
-        da.PenaltyAmount(0) = CDec(row.Item("PenaltyAmount1")) * -1
-        da.PenaltyAmount(1) = CDec(row.Item("PenaltyAmount2")) * -1
+        credit.FaceAmount(0) = CDec(row.Item("FaceAmount1")) * -1
+        credit.FaceAmount(1) = CDec(row.Item("FaceAmount2")) * -1
+        credit.DiscountAmount(0) = CDec(row.Item("DiscountAmount1")) * -1
+        credit.DiscountAmount(1) = CDec(row.Item("DiscountAmount2")) * -1
+        credit.PenaltyAmount(0) = CDec(row.Item("PenaltyAmount1")) * -1
+        credit.PenaltyAmount(1) = CDec(row.Item("PenaltyAmount2")) * -1
         ' The lookup in acct_Leave skips rows with Credit 'X', so a reversal is never picked as
         ' the payment to reverse.
-        da.Credit = "X"
-        da.BatchNo = batchNo.Text
+        credit.Credit = "X"
+        credit.BatchNo = batchNo.Text
         Try
             ' An empty or non-date cell makes CDate throw, so the cash date is used.
-            da.DatePaid = CDate(dgvUnpay.Rows(0).Cells(1).Value)
+            credit.DatePaid = CDate(dgvUnpay.Rows(0).Cells(1).Value)
         Catch
-            da.DatePaid = TaxMenu.taxDates.CashDate
+            credit.DatePaid = TaxMenu.taxDates.CashDate
         End Try
         ' The cash entry is written before the tax record is reset, so a failed insert leaves the
         ' tax still marked paid.
-        If Not da.Insert Then
-            MsgBox("Error on insert: " + da.LastError)
+        If Not credit.Insert Then
+            MsgBox("Error on insert: " + credit.LastError)
             Exit Sub
         End If
 

@@ -166,41 +166,41 @@ Public Class CreditPaidTaxBill
     ''' leaves the tax still marked paid.
     ''' </summary>
     Friend Function creditPayment(tm As dbo.TaxMaster, cash As dbo.TaxDailyCash, batch As String) As Boolean
-        Dim da As New dbo.TaxDailyCash(TaxMenu.conn)
-        da.ParcelNo = cash.ParcelNo
+        Dim credit As New dbo.TaxDailyCash(TaxMenu.conn)
+        credit.ParcelNo = cash.ParcelNo
         For i = 0 To 7
-            da.CtyFace(i) = cash.CtyFace(i) * -1
-            da.CtyDiscount(i) = cash.CtyDiscount(i) * -1
-            da.CtyPenalty(i) = cash.CtyPenalty(i) * -1
+            credit.CtyFace(i) = cash.CtyFace(i) * -1
+            credit.CtyDiscount(i) = cash.CtyDiscount(i) * -1
+            credit.CtyPenalty(i) = cash.CtyPenalty(i) * -1
         Next
         For i = 0 To 5
-            da.SchFace(i) = cash.SchFace(i) * -1
-            da.SchDiscount(i) = cash.SchDiscount(i) * -1
-            da.SchPenalty(i) = cash.SchPenalty(i) * -1
+            credit.SchFace(i) = cash.SchFace(i) * -1
+            credit.SchDiscount(i) = cash.SchDiscount(i) * -1
+            credit.SchPenalty(i) = cash.SchPenalty(i) * -1
         Next
         For i = 0 To 2
-            da.FixedFace(i) = cash.FixedFace(i) * -1
-            da.FixedDiscount(i) = cash.FixedDiscount(i) * -1
-            da.FixedPenalty(i) = cash.FixedPenalty(i) * -1
+            credit.FixedFace(i) = cash.FixedFace(i) * -1
+            credit.FixedDiscount(i) = cash.FixedDiscount(i) * -1
+            credit.FixedPenalty(i) = cash.FixedPenalty(i) * -1
         Next
-        da.TwpPerCapFace = cash.TwpPerCapFace * -1
-        da.TwpPerCapDiscount = cash.TwpPerCapDiscount * -1
-        da.TwpPerCapPenalty = cash.TwpPerCapPenalty * -1
-        da.SchPerCapFace = cash.SchPerCapFace * -1
-        da.SchPerCapDiscount = cash.SchPerCapDiscount * -1
-        da.SchPerCapPenalty = cash.SchPerCapPenalty * -1
-        da.Credit = "X"
-        da.BatchNo = batch
-        da.CheckNo = cash.CheckNo
-        da.BillNo = cash.BillNo
-        da.InstallmentCode = cash.InstallmentCode
-        da.InstallmentNo = cash.InstallmentNo
-        da.SchPartial = cash.SchPartial
+        credit.TwpPerCapFace = cash.TwpPerCapFace * -1
+        credit.TwpPerCapDiscount = cash.TwpPerCapDiscount * -1
+        credit.TwpPerCapPenalty = cash.TwpPerCapPenalty * -1
+        credit.SchPerCapFace = cash.SchPerCapFace * -1
+        credit.SchPerCapDiscount = cash.SchPerCapDiscount * -1
+        credit.SchPerCapPenalty = cash.SchPerCapPenalty * -1
+        credit.Credit = "X"
+        credit.BatchNo = batch
+        credit.CheckNo = cash.CheckNo
+        credit.BillNo = cash.BillNo
+        credit.InstallmentCode = cash.InstallmentCode
+        credit.InstallmentNo = cash.InstallmentNo
+        credit.SchPartial = cash.SchPartial
         ' The credit keeps the payment's date, so a listing by date shows the two together.
-        da.DatePaid = cash.DatePaid
-        da.DatePosted = TaxMenu.taxDates.CashDate
-        If Not da.Insert Then
-            MsgBox("Error on insert: " + da.LastError)
+        credit.DatePaid = cash.DatePaid
+        credit.DatePosted = TaxMenu.taxDates.CashDate
+        If Not credit.Insert Then
+            MsgBox("Error on insert: " + credit.LastError)
             Return False
         End If
 

@@ -910,11 +910,11 @@ Public Class EnterPaidTaxes
 
     End Sub
 
-    Private Sub checkChanged(Optional ByVal isInstatmentNo As Boolean = False)
+    Private Sub checkChanged(Optional ByVal isInstallmentNo As Boolean = False)
         showTots()
         ' When called from the installment box itself, focus moves on to the check number instead
         ' of going back into that box.
-        If installmentNo.Enabled And Not isInstatmentNo Then
+        If installmentNo.Enabled And Not isInstallmentNo Then
             installmentNo.Focus()
         Else
             checkNo.Focus()

@@ -50,14 +50,14 @@ Public Class InterimDataEdit
     End Sub
 
     Private Sub showNextBillNo()
-        Dim sIh As TaxSystem.dbo.TaxInterimHead = TaxMenu.getFirstInterimHead()
+        Dim head As TaxSystem.dbo.TaxInterimHead = TaxMenu.getFirstInterimHead()
 
-        If Not sIh.Valid Then
+        If Not head.Valid Then
             MsgBox("Internal error: Invalid interim header record.")
             Return
         End If
 
-        Me.Text = "Interim Data: NEW BILL #" & sIh.NextBillNo
+        Me.Text = "Interim Data: NEW BILL #" & head.NextBillNo
     End Sub
 
     Private Sub showBill()
@@ -169,19 +169,19 @@ Public Class InterimDataEdit
         End If
 
         If adding Then
-            Dim sIh As TaxSystem.dbo.TaxInterimHead = TaxMenu.getFirstInterimHead()
+            Dim head As TaxSystem.dbo.TaxInterimHead = TaxMenu.getFirstInterimHead()
 
-            If Not sIh.Valid Then
+            If Not head.Valid Then
                 MsgBox("Internal error: Invalid interim header record.")
                 Return
             End If
 
-            taxInterim.BillNo = sIh.NextBillNo
+            taxInterim.BillNo = head.NextBillNo
             ' The header counter is advanced and saved before the bill insert, so a failed insert
             ' still uses up that bill number.
-            sIh.NextBillNo += 1
-            If Not sIh.Update Then
-                MsgBox("Update header error: " & sIh.LastError)
+            head.NextBillNo += 1
+            If Not head.Update Then
+                MsgBox("Update header error: " & head.LastError)
                 Return
             End If
         End If

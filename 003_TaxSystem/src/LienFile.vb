@@ -65,7 +65,7 @@ Partial Class LienFile
         Dim cFace As Decimal(), bFace As Decimal(), bPena As Decimal()
         Dim data As StringBuilder, dlg As SaveFileDialog, lienFileName As String
         Dim sw As IO.StreamWriter, twp As Decimal
-        Dim ln As String, begFare As Decimal, endFare As Decimal
+        Dim ln As String, mcccFace As Decimal, mcccPena As Decimal
 
         ' Checking both boxes selects parcels unpaid for either the boro or the school, not only
         ' those unpaid for both.
@@ -181,22 +181,22 @@ Partial Class LienFile
                         ' characters throws here, and the outer Catch then ends the whole file.
                         data.Append(tm.ParcelNo.Substring(0, 5) & tm.ParcelNo.Substring(6, 2) & tm.ParcelNo.Substring(9))
                         data.Append(lienYear.Text)
-                        begFare = 0 : endFare = 0
-                        ' begFare and endFare stay 0 unless the county flag is "Y". The MCCC
+                        mcccFace = 0 : mcccPena = 0
+                        ' mcccFace and mcccPena stay 0 unless the county flag is "Y". The MCCC
                         ' fields written below are then zero.
                         If cbt.Checked AndAlso Not tm.PaidBoro.Equals("X") Then
-                            If lmf.County(1).Equals("Y") Then begFare = TaxMenu.faceRate(1) : endFare = TaxMenu.penaRate(1)
+                            If lmf.County(1).Equals("Y") Then mcccFace = TaxMenu.faceRate(1) : mcccPena = TaxMenu.penaRate(1)
                             data.Append(printObj.formatNum(TaxMenu.faceRate(0), 11, False))
                             data.Append(printObj.formatNum(TaxMenu.penaRate(0) - TaxMenu.faceRate(0), 11, False))
                             ' The township face is what is left of the boro face after the county
                             ' and MCCC shares. For example, bFace(0)=1000, faceRate(0)=200 and
-                            ' begFare=50 give 750.
-                            twp = bFace(0) - (TaxMenu.faceRate(0) + begFare)
+                            ' mcccFace=50 give 750.
+                            twp = bFace(0) - (TaxMenu.faceRate(0) + mcccFace)
                             data.Append(printObj.formatNum(twp, 11, False))
                             ' penaRate and bPena hold face plus penalty, so the face is taken off
                             ' to leave only the penalty. For example, bPena(0)=1100,
-                            ' penaRate(0)=220, endFare=55 and twp=750 give 1100-275-750=75.
-                            data.Append(printObj.formatNum(bPena(0) - (TaxMenu.penaRate(0) + endFare) - twp, 11, False))
+                            ' penaRate(0)=220, mcccPena=55 and twp=750 give 1100-275-750=75.
+                            data.Append(printObj.formatNum(bPena(0) - (TaxMenu.penaRate(0) + mcccPena) - twp, 11, False))
                         Else
                             data.Append(printObj.formatNum(0, 11, False))
                             data.Append(printObj.formatNum(0, 11, False))
@@ -213,8 +213,8 @@ Partial Class LienFile
                         ' The MCCC face and penalty are always written, so every record has the
                         ' same number of 11-character amount fields.
                         If True Then
-                            data.Append(printObj.formatNum(begFare, 11, False))
-                            data.Append(printObj.formatNum(endFare - begFare, 11, False))
+                            data.Append(printObj.formatNum(mcccFace, 11, False))
+                            data.Append(printObj.formatNum(mcccPena - mcccFace, 11, False))
                         End If
 
                         ' These fixed-width text fields follow the amounts in this order. Changing
@@ -327,7 +327,7 @@ Partial Class LienFile
         Dim tm As dbo.TaxMaster, cFace As Decimal(), bFace As Decimal(), bPena As Decimal()
         Dim hiliteIt As Boolean = False
         Dim pf10 As Font, pfB6 As Font, pf6 As Font, line As StringBuilder
-        Dim ctyFace As Decimal, ctyPena As Decimal, twpFace As Decimal, twpPena As Decimal
+        Dim parcelFace As Decimal, parcelPena As Decimal, twpFace As Decimal, twpPena As Decimal
         Dim mcccFace As Decimal, mcccPena As Decimal
         Dim prop As Decimal
 
@@ -380,9 +380,8 @@ Partial Class LienFile
             line = New StringBuilder
             line.Append(printObj.formatLeftText(tm.OwnerName(0), 41))
             line.Append(printObj.formatLeftText(tm.PropDesc(1), 41))
-            ' ctyFace and ctyPena hold this parcel's total across all columns. They are used for
-            ' the TOTAL column, not for the county column.
-            ctyFace = 0 : mcccFace = 0 : mcccPena = 0 : twpFace = 0 : twpPena = 0
+            ' parcelFace and parcelPena hold this parcel's total across all columns, for the TOTAL column.
+            parcelFace = 0 : mcccFace = 0 : mcccPena = 0 : twpFace = 0 : twpPena = 0
             If cbt.Checked AndAlso Not tm.PaidBoro.Equals("X") Then
                 If lmf.County(1).Equals("Y") Then mcccFace = TaxMenu.faceRate(1) : mcccPena = TaxMenu.penaRate(1)
                 line.Append(printObj.formatNum(TaxMenu.faceRate(0), 13, True) & "  ")
@@ -390,7 +389,7 @@ Partial Class LienFile
                 line.Append(printObj.formatNum(twpFace, 13, True) & "  ")
                 line.Append(printObj.formatNum(mcccFace, 13, True) & "  ")
                 totCtyFace += TaxMenu.faceRate(0) : totTwpFace += twpFace : totMcccFace += mcccFace
-                ctyFace += bFace(0)
+                parcelFace += bFace(0)
             Else
                 line.Append(printObj.formatNum(0, 13, True) & "  ")
                 line.Append(printObj.formatNum(0, 13, True) & "  ")
@@ -399,16 +398,16 @@ Partial Class LienFile
             If school.Checked And Not tm.PaidSchool.Equals("X") Then
                 line.Append(printObj.formatNum(bFace(1), 13, True) & "  ")
                 totSchFace += bFace(1)
-                ctyFace += bFace(1)
+                parcelFace += bFace(1)
             Else
                 line.Append(printObj.formatNum(0, 13, True) & "  ")
             End If
-            line.Append(printObj.formatNum(ctyFace, 13, True) & "  ")
+            line.Append(printObj.formatNum(parcelFace, 13, True) & "  ")
             If Not totalsOnly.Checked Then printObj.printTextLine(line.ToString)
             line = New StringBuilder
             line.Append(printObj.formatLeftText(tm.OwnerName(1), 41))
             line.Append(printObj.formatLeftText(tm.PropDesc(2), 41))
-            ctyPena = 0
+            parcelPena = 0
             If cbt.Checked And Not tm.PaidBoro.Equals("X") Then
                 ' The penalty row shows penalty only: each penalty-inclusive amount minus its face
                 ' amount.
@@ -419,7 +418,7 @@ Partial Class LienFile
                 totCtyPena += TaxMenu.penaRate(0) - TaxMenu.faceRate(0)
                 totMcccPena += mcccPena - mcccFace
                 totTwpPena += twpPena - twpFace
-                ctyPena += bPena(0) - bFace(0)
+                parcelPena += bPena(0) - bFace(0)
             Else
                 line.Append(printObj.formatNum(0, 13, True) & "  ")
                 line.Append(printObj.formatNum(0, 13, True) & "  ")
@@ -428,11 +427,11 @@ Partial Class LienFile
             If school.Checked And Not tm.PaidSchool.Equals("X") Then
                 line.Append(printObj.formatNum(bPena(1) - bFace(1), 13, True) & "  ")
                 totSchPena += bPena(1) - bFace(1)
-                ctyPena += bPena(1) - bFace(1)
+                parcelPena += bPena(1) - bFace(1)
             Else
                 line.Append(printObj.formatNum(0, 13, True) & "  ")
             End If
-            line.Append(printObj.formatNum(ctyPena, 13, True) & "  ")
+            line.Append(printObj.formatNum(parcelPena, 13, True) & "  ")
             If Not totalsOnly.Checked Then printObj.printTextLine(line.ToString)
             line = New StringBuilder
             line.Append(printObj.formatLeftText(tm.OwnerName(2), 41))

@@ -108,7 +108,7 @@ Public Class LienInterimFile
         Dim lastParcel As String = "~~~"
         Dim firstRec As Boolean = True
         Dim ti As TaxSystem.dbo.TaxInterim
-        Dim face, pena, penaRate As Decimal
+        Dim disc, face, pena As Decimal
 
         Try
             ti = New TaxSystem.dbo.TaxInterim(TaxMenu.conn)
@@ -141,7 +141,7 @@ Public Class LienInterimFile
                 For Each ti In tiList
                     ' The sums below read InterimMenu.faceRate and penaRate right after this call,
                     ' so it must come before them.
-                    Call InterimMenu.calcRates(ti, face, pena, penaRate)
+                    Call InterimMenu.calcRates(ti, disc, face, pena)
                     ' Control break. When a new parcel starts, the previous parcel is written
                     ' using lastTI and its sums, then the sums are reset. A parcel whose face
                     ' amounts are all zero writes no record.
@@ -339,7 +339,7 @@ Public Class LienInterimFile
     ''' </summary>
     Private Sub pd_PrintLien(ByVal sender As Object, ByVal ev As PrintPageEventArgs)
         Dim returnBill As Boolean = False
-        Dim face, pena, rate As Decimal
+        Dim disc, face, pena As Decimal
 
         printObj.newPage(ev.Graphics, ev.MarginBounds)
         Dim f As Font = TaxMenu.getRegularFont(10)
@@ -365,7 +365,7 @@ Public Class LienInterimFile
             End If
             Dim ti As TaxSystem.dbo.TaxInterim = tiList(rowIdx)
 
-            Call InterimMenu.calcRates(ti, face, pena, rate)
+            Call InterimMenu.calcRates(ti, disc, face, pena)
             ' A parcel is printed only when the first row of the next parcel is read, or at the
             ' end of the list.
             If Not curParcel = ti.ParcelNo And Not firstLien Then

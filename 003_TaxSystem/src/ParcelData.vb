@@ -56,27 +56,27 @@ Public Class ParcelData
         Dim da As OleDb.OleDbDataAdapter
         Dim dt As DataTable
         Dim wh As String = ""
-        Dim oderBy As String = "ParcelNo"
+        Dim orderBy As String = "ParcelNo"
         Dim name As String = search.Text
 
         Cursor = Cursors.WaitCursor
         Select Case searchType.SelectedIndex
             Case 1
                 wh = "where OwnerName1 like ? "
-                oderBy = "OwnerName1"
+                orderBy = "OwnerName1"
             Case 2
                 wh = "where StreetName like ? "
-                oderBy = "PropDesc1"
+                orderBy = "PropDesc1"
             Case Else
                 wh = "where ParcelNo like ? "
-                oderBy = "ParcelNo"
+                orderBy = "ParcelNo"
         End Select
         dgvParcel.SuspendLayout()
         Try
             ' The CR/LF pairs break lines inside the wrapped Address and Description cells.
             sql = "select ParcelNo, OwnerName1, OwnerName2 + chr(13) + chr(10) + OwnerName3 + chr(13) + chr(10) + Address1 as Address, " &
                     "PropDesc1 + chr(13) + chr(10) + PropDesc2 + chr(13) + chr(10) + PropDesc3 + chr(13) + chr(10) + PropDesc4 as Description from TaxMaster " &
-                    wh & "order by " & oderBy & ";"
+                    wh & "order by " & orderBy & ";"
             da = New OleDb.OleDbDataAdapter(sql, TaxMenu.conn)
             ' OLE DB binds parameters by position, so the name is not used. The trailing % makes
             ' this a prefix match, and an empty search lists every parcel.

@@ -24,16 +24,16 @@ Public Class ParcelDataNote
     End Sub
 
     Private Sub ok_Click(sender As Object, e As EventArgs) Handles ok.Click
-        Dim ok3 As Boolean
+        Dim saved As Boolean
 
         taxNotes.Notes = notes.Text
         taxNotes.NoteType = noteType
 
         If taxNotes.Valid Then
-            ok3 = taxNotes.Update
+            saved = taxNotes.Update
             ' On a failed save the dialog stays open and okClicked stays False, so the caller sees
             ' nothing saved.
-            If Not ok3 Then
+            If Not saved Then
                 MsgBox("Error: " & taxNotes.LastError)
                 Exit Sub
             End If
@@ -42,8 +42,8 @@ Public Class ParcelDataNote
             ' ones.
             taxNotes.ParcelNo = parcelNo
             taxNotes.DateCreated = Now
-            ok3 = taxNotes.Insert
-            If Not ok3 Then
+            saved = taxNotes.Insert
+            If Not saved Then
                 MsgBox("Error: " & taxNotes.LastError)
                 Exit Sub
             End If

@@ -240,10 +240,10 @@ Public Class PerCapitaDataEdit
 
     Private Sub doPreviousInterim()
         Dim s = "select top 1 AccountNo from TaxPerCapita where AccountNo < " & acct & " and Type='" & acctType & "' order by AccountNo desc;"
-        Dim nextAcct As String = TaxMenu.SqlSelectScalar(s, Nothing)
+        Dim prevAcct As String = TaxMenu.SqlSelectScalar(s, Nothing)
         ' Nothing means no account of this type lies beyond the current one.
-        If nextAcct IsNot Nothing Then
-            acct = nextAcct
+        If prevAcct IsNot Nothing Then
+            acct = prevAcct
             showAccount()
         Else
             MsgBox("No more accounts.")

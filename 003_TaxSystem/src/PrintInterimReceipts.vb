@@ -100,8 +100,8 @@ Public Class PrintInterimReceipts
             0 + TaxMenu.printAdjX, 25, 50, 25)
             pd.DocumentName = "Interim Receipts"
             printObj = New PrintObject(printToFile, printToFileName)
-            AddHandler printObj.BeginPrint, AddressOf pd_BeginPrintCashRecepts
-            AddHandler printObj.PrintPage, AddressOf pd_PrintCashRecepts
+            AddHandler printObj.BeginPrint, AddressOf pd_BeginPrintCashReceipts
+            AddHandler printObj.PrintPage, AddressOf pd_PrintCashReceipts
 
             printObj.zoom = TaxMenu.printZoom
 
@@ -157,7 +157,7 @@ Public Class PrintInterimReceipts
     ''' Runs at the start of each print job, so every render starts from the first row with cleared
     ''' totals.
     ''' </summary>
-    Private Sub pd_BeginPrintCashRecepts(ByVal sender As Object, ByVal ev As System.Drawing.Printing.PrintEventArgs)
+    Private Sub pd_BeginPrintCashReceipts(ByVal sender As Object, ByVal ev As System.Drawing.Printing.PrintEventArgs)
         printObj.pageNo = 1
         rowIdx = 0
         clearTotals()
@@ -176,7 +176,7 @@ Public Class PrintInterimReceipts
         Return val
     End Function
 
-    Private Sub pd_PrintCashRecepts(ByVal sender As Object, ByVal ev As System.Drawing.Printing.PrintPageEventArgs)
+    Private Sub pd_PrintCashReceipts(ByVal sender As Object, ByVal ev As System.Drawing.Printing.PrintPageEventArgs)
         Dim fullCountyNo As String = TaxMenu.taxDates.CountyNo.Substring(0, 2) + "-" + TaxMenu.taxDates.CountyNo.Substring(2)
         Dim totalsToPrint As Boolean = False
 

@@ -44,7 +44,7 @@ Public Class PrintUnpaidInterims
 
     Private Sub ok_Click(sender As Object, e As EventArgs) Handles ok.Click
         Dim selPrt As New SelectPrinter("UnpaidInterims.txt")
-        Dim selectionMsg As String = ""
+        Dim whereClause As String = ""
 
         selPrt.ShowDialog(Me)
 
@@ -55,7 +55,7 @@ Public Class PrintUnpaidInterims
 
         ' Selects bills issued by the run date and still unpaid at that date, meaning paid after
         ' it or not marked paid. Liens and bills with no assessment difference are left out.
-        selectionMsg = "BillDate <= ? and (DatePaid > ? " &
+        whereClause = "BillDate <= ? and (DatePaid > ? " &
             "or Paid<>'X') and (LienCode<>'L' and AssessmentDiff<>0)"
 
         Dim orderFld As String
@@ -67,10 +67,10 @@ Public Class PrintUnpaidInterims
             orderFld = "Year, BillNo"
         End If
 
-        Dim tmpSql As String = "select * from TaxInterim where " & selectionMsg & "order by " & orderFld & ";"
+        Dim tmpSql As String = "select * from TaxInterim where " & whereClause & "order by " & orderFld & ";"
         Dim da As New OleDb.OleDbDataAdapter(tmpSql, TaxMenu.conn)
         ' OLE DB binds the ? markers by position, not by name, so these two Add calls must stay in
-        ' the same order as the markers in selectionMsg.
+        ' the same order as the markers in whereClause.
         da.SelectCommand.Parameters.Add("@billDate", OleDb.OleDbType.Date).Value = runDate.Value
         da.SelectCommand.Parameters.Add("@datePaid", OleDb.OleDbType.Date).Value = runDate.Value
         dt = New DataTable()

@@ -31,7 +31,7 @@ Public Class YearBegin
         Dim lastYear As String
         Dim tmas As dbo.TaxMaster
         Dim TransUser As OleDb.OleDbTransaction = Nothing
-        Dim traxy As dbo.TaxYears
+        Dim taxYear As dbo.TaxYears
         Dim year As String
         Dim dlg As YearBeginDescriptor
         Dim lastYearPaid As Integer
@@ -84,20 +84,20 @@ Public Class YearBegin
                 ' Lets the status label repaint the current parcel during the long loop.
                 Application.DoEvents()
                 tmas = New dbo.TaxMaster(TaxMenu.conn, TransUser, dr("ParcelNo").ToString)
-                traxy = New dbo.TaxYears(TaxMenu.conn, TransUser, year, tmas.ParcelNo)
+                taxYear = New dbo.TaxYears(TaxMenu.conn, TransUser, year, tmas.ParcelNo)
                 ' An existing row for this year aborts the whole run and rolls back every parcel,
                 ' so the archive cannot be written twice for one year.
-                If traxy.Valid Then
+                If taxYear.Valid Then
                     Throw New Exception("TaxYears record already exists for parcel #" & tmas.ParcelNo & ", tax year " & year)
                 End If
-                traxy.ParcelNo = tmas.ParcelNo
-                traxy.YearPaid = year
-                traxy.CtyAmountPaid = tmas.TotPaidBoro
-                traxy.SchAmountPaid = tmas.TotPaidSchool
-                traxy.CtyAssessment = tmas.BoroAssessment(0)
-                traxy.SchAssessment = tmas.SchoolAssessment
-                traxy.CtyDatePaid = tmas.DatePaidBoro
-                traxy.Descriptor = description
+                taxYear.ParcelNo = tmas.ParcelNo
+                taxYear.YearPaid = year
+                taxYear.CtyAmountPaid = tmas.TotPaidBoro
+                taxYear.SchAmountPaid = tmas.TotPaidSchool
+                taxYear.CtyAssessment = tmas.BoroAssessment(0)
+                taxYear.SchAssessment = tmas.SchoolAssessment
+                taxYear.CtyDatePaid = tmas.DatePaidBoro
+                taxYear.Descriptor = description
                 stillOpen = False
                 ' The coupon is still open if any of the six PaidCoupon slots holds "X".
                 For i = 0 To 5
@@ -106,7 +106,7 @@ Public Class YearBegin
                         Exit For
                     End If
                 Next
-                traxy.Coupon = If(stillOpen, "Y", "N")
+                taxYear.Coupon = If(stillOpen, "Y", "N")
                 lastDate = tmas.DatePaidSchool
                 ' With no school payment date, the latest non-empty date among the four coupon
                 ' dates is used instead, scanning from the last one back.
@@ -121,11 +121,11 @@ Public Class YearBegin
                         Next
                     End If
                 End If
-                traxy.SchDatePaid = lastDate
-                traxy.CtyPaid = tmas.PaidBoro
-                traxy.SchPaid = tmas.PaidSchool
-                If Not traxy.Insert() Then
-                    Throw New Exception("Error inserting TaxYears: " & traxy.LastError)
+                taxYear.SchDatePaid = lastDate
+                taxYear.CtyPaid = tmas.PaidBoro
+                taxYear.SchPaid = tmas.PaidSchool
+                If Not taxYear.Insert() Then
+                    Throw New Exception("Error inserting TaxYears: " & taxYear.LastError)
                 End If
                 ' clear out paid taxes from tax master
                 tmas.PaidBoro = ""
