@@ -18,7 +18,6 @@ Public Class About
 
     Private Sub pliable_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles pliable.LinkClicked
         ' The mailto: prefix makes the shell open a mail client for the shown address.
-        Dim str As String = "mailto:" + pliable.Text
-        Process.Start(str)
+        Process.Start("mailto:" + pliable.Text)
     End Sub
 End Class

@@ -157,9 +157,7 @@ Public Class CashMenu
                 ' File.Delete fails on a read-only file, so that flag is cleared first. If no
                 ' earlier copy exists, GetAttributes throws and the empty Catch lets the copy go
                 ' ahead.
-                Dim attrs As IO.FileAttributes
-                attrs = IO.File.GetAttributes(destName)
-                IO.File.SetAttributes(destName, attrs And Not IO.FileAttributes.ReadOnly)
+                IO.File.SetAttributes(destName, IO.File.GetAttributes(destName) And Not IO.FileAttributes.ReadOnly)
                 IO.File.Delete(destName)
             Catch
 

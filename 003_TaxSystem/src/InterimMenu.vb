@@ -111,7 +111,7 @@ Public Class InterimMenu
         Dim numPeriods, numPeriodsSch As Integer
         Dim baseAmt, extendAmt As Decimal
         Dim i, j, k As Integer
-        Dim cp As String, stateCounty As String
+        Dim stateCounty As String
 
         ' Every slot is cleared first because the school paths fill only slots 0-3 and the fixed
         ' charges are set only when non-zero. Without this, amounts from the previous bill would
@@ -357,8 +357,7 @@ Public Class InterimMenu
                     End If
             End Select
             For k = 0 To 3
-                cp = taxInterim.CurPrev
-                Select Case cp
+                Select Case taxInterim.CurPrev
                     Case "P"
                         millage = intHead.SchPrevMillage(k)
                         RoundPrev = intHead.SRound(k)

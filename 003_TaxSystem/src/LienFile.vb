@@ -27,7 +27,7 @@ Partial Class LienFile
     End Sub
 
     Private Sub ok_Click(sender As Object, e As EventArgs) Handles ok.Click
-        Dim dlg As YearEndCountySelect, ans As String
+        Dim dlg As YearEndCountySelect
 
         If lienYear.Text = "" Then
             MsgBox("Please enter a Lien Year")
@@ -37,8 +37,7 @@ Partial Class LienFile
             dlg = New YearEndCountySelect
             ' Cancelling the county choice leaves the form as it was, without printing.
             If dlg.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
-                ans = dlg.county.SelectedValue.ToString
-                lmf = New dbo.TaxLienMillages(TaxMenu.conn, ans)
+                lmf = New dbo.TaxLienMillages(TaxMenu.conn, dlg.county.SelectedValue.ToString)
             Else
                 Return
             End If

@@ -156,10 +156,8 @@ Public Class PrintPerCapPayments
         Dim pd As New PrintDocument()
         pd.PrinterSettings.PrinterName = TaxMenu.printerName
 
-        Dim adjX As Integer
-        adjX = 0 + TaxMenu.printAdjX
         ' The left margin comes from the configured horizontal print adjustment.
-        pd.DefaultPageSettings.Margins = New Margins(adjX, 25, 50, 25)
+        pd.DefaultPageSettings.Margins = New Margins(0 + TaxMenu.printAdjX, 25, 50, 25)
 
         pd.DocumentName = "Daily Cash Receipts"
 

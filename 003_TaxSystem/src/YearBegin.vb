@@ -194,7 +194,6 @@ Public Class YearBegin
         Dim TransUser As OleDb.OleDbTransaction = Nothing
         Dim dr As DataRow
         Dim ex As Exception
-        Dim cp As String
         If MsgBox("This will change all 'Current' Cty/Twp/Boro interims to 'Previous' and all 'Previous' interims to 'Prior'. This should only be done once." & vbCrLf & vbCrLf & "Are you sure that you want to procede?",
                   MsgBoxStyle.YesNo,
                   "Are you sure?") <> MsgBoxResult.Yes Then
@@ -216,11 +215,10 @@ Public Class YearBegin
                 stat.Text = dr("BillNo").ToString
                 Application.DoEvents()
                 ti = New dbo.TaxInterim(TaxMenu.conn, TransUser, CInt(dr("BillNo")))
-                cp = ti.CurPrev
                 ' Previous ("P") becomes prior ("X"), anything else becomes previous. Rows already
                 ' "X" are excluded by the query, so prior bills never change. A second run would
                 ' push this year's previous bills to prior too.
-                If cp = "P" Then
+                If ti.CurPrev = "P" Then
                     ti.CurPrev = "X"
                 Else
                     ti.CurPrev = "P"

@@ -82,8 +82,7 @@ Public Class SqlBuilder
     ''' </summary>
     Private Sub SetParameter(Row As DataRow, ColumnName As String, Cmd As OleDbCommand)
         If Row(ColumnName) IsNot DBNull.Value AndAlso TypeOf (Row(ColumnName)) Is Date Then
-            Dim date1 As String = Row(ColumnName).ToString()  ' Get the date in the insert
-            Cmd.Parameters.AddWithValue("@" + ColumnName.Replace(" ", "_"), date1)      ' ... add that value from the table
+            Cmd.Parameters.AddWithValue("@" + ColumnName.Replace(" ", "_"), Row(ColumnName).ToString())      ' ... add the date from the table
         Else
 
             Cmd.Parameters.AddWithValue("@" + ColumnName.Replace(" ", "_"),  Row(ColumnName))      ' We have to get the actual value from the table
