@@ -10,7 +10,7 @@ passed=0; failed=0
 runner="$(dotnet nuget locals global-packages -l | sed -n 's/^global-packages: //p')xunit.runner.console/2.9.3/tools/net472/xunit.console.exe"
 [ -f "$runner" ] || { echo "no xunit console runner at $runner"; echo "0 passed, 1 failed"; exit 1; }
 # net48 test assemblies run under Mono (with a display for the WinForms parts).
-for dll in 001_Valvolio/tests/bin/Release/net48/Valvolio.Tests.dll 003_TaxSystem/tests/bin/Release/net48/TaxSystem.Tests.dll; do
+for dll in Valvolio/tests/bin/Release/net48/Valvolio.Tests.dll TaxSystem/tests/bin/Release/net48/TaxSystem.Tests.dll; do
   for try in 1 2 3; do
     # The search for a free display starts away from :99, where every other xvfb-run -a starts; a display another
     # run took at the same moment fails to open, and the run goes again on another one.
@@ -25,7 +25,7 @@ for dll in 001_Valvolio/tests/bin/Release/net48/Valvolio.Tests.dll 003_TaxSystem
   passed=$((passed+t-f-s)); failed=$((failed+f+e))
 done
 # net10.0 test projects run with dotnet test.
-for proj in 002_d/tests/d.Tests.csproj; do
+for proj in d/tests/d.Tests.csproj; do
   [ -f "$proj" ] || continue
   out=$(dotnet test "$proj" -c Release --no-build -nologo 2>&1); echo "$out"
   line=$(echo "$out" | grep -E "Failed: +[0-9]+, Passed: +[0-9]+" | tail -1)

@@ -21,9 +21,9 @@ namespace d.Tests
         {
             string dir = Path.Combine(Path.GetTempPath(), "taxbills-" + Guid.NewGuid().ToString("N"));
             Directory.CreateDirectory(dir);
-            foreach (var image in new[] { "cut.jpg", "cutup.jpg" }) File.Copy(Path.Combine(Root, "002_d", image), Path.Combine(dir, image));
-            Sqlite(dir, File.ReadAllText(Path.Combine(Root, "002_d/forms2print.sql")) + File.ReadAllText(Path.Combine(Root, "002_d/host/sample-forms.sql"))
-                + File.ReadAllText(Path.Combine(Root, "002_d/host/sample-bills.sql")) + string.Concat(sql));
+            foreach (var image in new[] { "cut.jpg", "cutup.jpg" }) File.Copy(Path.Combine(Root, "d", image), Path.Combine(dir, image));
+            Sqlite(dir, File.ReadAllText(Path.Combine(Root, "d/forms2print.sql")) + File.ReadAllText(Path.Combine(Root, "d/host/sample-forms.sql"))
+                + File.ReadAllText(Path.Combine(Root, "d/host/sample-bills.sql")) + string.Concat(sql));
             return dir;
         }
 
@@ -111,8 +111,8 @@ namespace d.Tests
             Environment.SetEnvironmentVariable("TAXDB_HOST", Environment.GetEnvironmentVariable("TAXDB_HOST") ?? "127.0.0.1");
             using var connection = new MySqlConnection($"Server={Environment.GetEnvironmentVariable("TAXDB_HOST")};User ID=root;Pooling=False");
             connection.Open();
-            string sql = "DROP DATABASE IF EXISTS taxdatabase;" + File.ReadAllText(Path.Combine(BillFolder.Root, "002_d/taxdatabase.sql"))
-                + File.ReadAllText(Path.Combine(BillFolder.Root, "002_d/host/sample-bills.sql"))
+            string sql = "DROP DATABASE IF EXISTS taxdatabase;" + File.ReadAllText(Path.Combine(BillFolder.Root, "d/taxdatabase.sql"))
+                + File.ReadAllText(Path.Combine(BillFolder.Root, "d/host/sample-bills.sql"))
                 + "UPDATE taxbillstoprint SET batch = IF(coupononly = 'Y', '8', '7');"
                 // Batch 9: a bill of district 42 without a tax type (H1 gives it).
                 + "CREATE TEMPORARY TABLE district42 AS SELECT * FROM taxbillstoprint WHERE NAME = 'JANE Q TAXPAYER';"

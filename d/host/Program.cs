@@ -1,4 +1,4 @@
-// Host example for the 002_d scripts: the part the Peachpie console or web host plays, and no more. It makes the
+// Host example for the compiled PHP scripts of d: the part the Peachpie console or web host plays, and no more. It makes the
 // Context in the working folder, runs the script's main method and prints what the script echoes; a PDF that the
 // script sends inline (Output "I") is written to a file.
 //
