@@ -106,6 +106,7 @@ namespace Valvolio.CodeGen
 
         public override void generate(StreamWriter outputStream, int tabs, AbstractStatement.Languages language)
         {
+            string arguments = this.Arguments == null ? "" : String.Join(", ", this.Arguments);
             generateTabs(outputStream, tabs);
             generateProtectionLevel(outputStream, this.ProtectionLevel, language);
 
@@ -114,17 +115,17 @@ namespace Valvolio.CodeGen
                 case AbstractStatement.Languages.VB:
                     // A null or empty ReturnType both count as no return value and produce a Sub.
                     if(this.ReturnType == null || this.ReturnType.Equals(""))
-                        outputStream.WriteLine("Sub " + this.Name + "(" + (this.Arguments == null ? "" : String.Join(", ", this.Arguments)) + ")");
+                        outputStream.WriteLine("Sub " + this.Name + "(" + arguments + ")");
                     else
-                        outputStream.WriteLine("Function " + this.Name + "(" + (this.Arguments == null ? "" : String.Join(", ", this.Arguments)) + ") As " + this.ReturnType);
+                        outputStream.WriteLine("Function " + this.Name + "(" + arguments + ") As " + this.ReturnType);
                     break;
                 case AbstractStatement.Languages.CSharp:
                 case AbstractStatement.Languages.Java:
                     // A missing or empty return type is written as void.
                     if (this.ReturnType == null || this.ReturnType.Equals(""))
-                        outputStream.WriteLine("void " + this.Name + "(" + (this.Arguments == null ? "" : String.Join(", ", this.Arguments)) + ") {");
+                        outputStream.WriteLine("void " + this.Name + "(" + arguments + ") {");
                     else
-                        outputStream.WriteLine(this.ReturnType + " " + this.Name + "(" + (this.Arguments == null ? "" : String.Join(", ", this.Arguments)) + ") {");
+                        outputStream.WriteLine(this.ReturnType + " " + this.Name + "(" + arguments + ") {");
                     break;
                 // This throws after the indentation and protection level have already been written
                 // to the stream.
