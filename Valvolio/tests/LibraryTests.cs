@@ -54,6 +54,17 @@ public class LibraryTests
     }
 
     [Fact]
+    public void MethodArgumentsAreWrittenInTheHeader()
+    {
+        MethodConstruct print = new MethodConstruct(AbstractStatement.ProtectionLevels.Public, "Print", new[] { "copies As Integer", "duplex As Boolean" });
+        MemoryStream text = new MemoryStream();
+        StreamWriter writer = new StreamWriter(text);
+        print.generate(writer, 0, AbstractStatement.Languages.VB);
+        writer.Flush();
+        Assert.StartsWith("Public Sub Print(copies As Integer, duplex As Boolean)", Encoding.UTF8.GetString(text.ToArray()));
+    }
+
+    [Fact]
     public void CppIsNotGenerated()
     {
         Assert.Throws<System.NotImplementedException>(() => Generate(AbstractStatement.Languages.CPP));
