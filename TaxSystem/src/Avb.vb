@@ -159,7 +159,7 @@ Public Class Avb
                     S = Un & S
                 Else            'Positive power
                     If Len(S) >= p + 1 Then
-                        S = Left(S, p + 1) & "." & Mid(S, p + 1)
+                        S = Left(S, p + 1) & "." & Mid(S, p + 2)
                     Else        'Need trailing zeroes and maybe a decimal pt
                         ' Pad so the digit count reaches p+1. 1.23E+23 has 3 digits, so 21 zeros
                         ' are appended, 24 digits in all.
