@@ -125,6 +125,7 @@ Public Class CreditPaidPerCapita
             batchNo.Text = row.Item("BatchNo").ToString
 
         Else
+            row = Nothing
             MsgBox("You cannot unpay the Per Capita tax, if it was not paid.")
         End If
     End Sub
