@@ -44,7 +44,7 @@ Public Class EnterPaidPerCapita
                 datePaid.Value = TaxMenu.taxDates.CashDate
             End If
             amtChange()
-            Me.ok.Enabled = Not paid.Checked
+            Me.ok.Enabled = Not paid.Checked AndAlso Not TaxMenu.readOnlyDatabase
             checkNo.Focus()
         Else
             MsgBox("Per Capita Account No. " & Val(acct.Text) & " not found.")
@@ -135,6 +135,7 @@ Public Class EnterPaidPerCapita
             If Not taxPerCap.Paid.Equals("X") Then
                 Dim h As Integer = Val(headCount.Text)
 
+                Dim oldPaid As String = taxPerCap.Paid
                 taxPerCap.Paid = "X"
                 taxPerCap.DatePaid = datePaid.Value()
                 taxPerCap.AmountPaid = Val(amtDue.Text)
@@ -164,6 +165,7 @@ Public Class EnterPaidPerCapita
                 ptc.CheckNo = checkNo.Text
                 ptc.BatchNo = batchNo.Text
                 If Not ptc.Insert Then
+                    taxPerCap.Paid = oldPaid
                     MsgBox("Error (per capita cash): " & ptc.LastError)
                     Exit Sub
                 End If
@@ -173,6 +175,7 @@ Public Class EnterPaidPerCapita
                 ' account.
                 If Not taxPerCap.Update Then
                     ptc.Delete()
+                    taxPerCap.Paid = oldPaid
                     MsgBox("Update error: " & taxPerCap.LastError)
                     Exit Sub
                 End If
