@@ -842,7 +842,7 @@ Public Class EnterPaidTaxes
         Else
             ' After a partial, only the matching column is shown, as the rate minus the amount
             ' already paid. For example, discount 500.00 with 200.00 paid shows 300.00.
-            Select Case taxMaster.SchPaidPartial
+            Select Case If(taxMaster Is Nothing, "", taxMaster.SchPaidPartial)
                 Case "D"
                     sDisAmt.Text = Format(discount(1) - taxMaster.TotPaidSchool, "#####0.00")
                     sFaceAmt.Text = ""
