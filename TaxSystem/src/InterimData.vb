@@ -110,6 +110,7 @@ Public Class InterimData
             f.adding = False
             f.ShowDialog(Me)
             f.Dispose()
+            showGrid()
         End If
     End Sub
 
