@@ -208,16 +208,18 @@ Public Class LienInterimFile
                 ' example, county 4601 turns ...\TxIntLn.txt into ...\46IntLn.txt. A county code
                 ' shorter than 2 characters throws here, after the file is already written.
                 fn = fName.Replace("TxIntLn", countyCode.Text.Substring(0, 2) & "IntLn")
-                Try
-                    File.Delete(fn)
-                Catch
-                    ' didn't exist.
-                End Try
-                Try
-                    File.Move(fName, fn)
-                Catch
-                    ' didn't exist.
-                End Try
+                If Not String.Equals(fn, fName, StringComparison.OrdinalIgnoreCase) Then
+                    Try
+                        File.Delete(fn)
+                    Catch ex As FileNotFoundException
+                        ' didn't exist.
+                    End Try
+                    Try
+                        File.Move(fName, fn)
+                    Catch ex As FileNotFoundException
+                        ' didn't exist.
+                    End Try
+                End If
                 fileCreated = True
             Else
                 MsgBox("There are no interims to lien")
@@ -246,6 +248,7 @@ Public Class LienInterimFile
 
             dlg.ShowDialog(Me)
             If Not dlg.okClicked Then
+                dlg.Dispose()
                 Exit Sub
             End If
 
