@@ -74,8 +74,8 @@ Public Class ParcelData
         dgvParcel.SuspendLayout()
         Try
             ' The CR/LF pairs break lines inside the wrapped Address and Description cells.
-            sql = "select ParcelNo, OwnerName1, OwnerName2 + chr(13) + chr(10) + OwnerName3 + chr(13) + chr(10) + Address1 as Address, " &
-                    "PropDesc1 + chr(13) + chr(10) + PropDesc2 + chr(13) + chr(10) + PropDesc3 + chr(13) + chr(10) + PropDesc4 as Description from TaxMaster " &
+            sql = "select ParcelNo, OwnerName1, OwnerName2 & chr(13) & chr(10) & OwnerName3 & chr(13) & chr(10) & Address1 as Address, " &
+                    "PropDesc1 & chr(13) & chr(10) & PropDesc2 & chr(13) & chr(10) & PropDesc3 & chr(13) & chr(10) & PropDesc4 as Description from TaxMaster " &
                     wh & "order by " & orderBy & ";"
             da = New OleDb.OleDbDataAdapter(sql, TaxMenu.conn)
             ' OLE DB binds parameters by position, so the name is not used. The trailing % makes

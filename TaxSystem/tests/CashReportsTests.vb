@@ -91,6 +91,19 @@ Public Class CashReportsTests
     End Sub
 
     <Fact>
+    Public Sub ParcelListKeepsTheAddressWhenALineIsEmpty()
+        Dim tm = AddParcel("12345-67-8", "SMITH JOHN")
+        tm.OwnerName(1) = "SMITH MARY"
+        tm.Address(0) = "1 MAIN ST"
+        tm.SetColumnToNull("OwnerName3")
+        Assert.True(tm.Update(), tm.LastError)
+        Using f As New ParcelData(False)
+            f.GetType().GetMethod("showGrid", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, Nothing)
+            Assert.Equal("SMITH MARY" & vbCrLf & vbCrLf & "1 MAIN ST", CType(f.dgvParcel.DataSource, DataTable).Rows(0)("Address"))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub NotesAreListedForTheParcelAndTypeNewestFirst()
         AddNote("12345-67-8", "P", "first", #1/2/2025#)
         AddNote("12345-67-8", "P", "second", #3/4/2025#)

@@ -147,7 +147,7 @@ Public Class DatabaseTests
         tm.Address(0) = "C"
         Assert.True(tm.Insert(), tm.LastError)
         ' ParcelData.search_Click
-        dt = FormQuery("select ParcelNo, OwnerName1, OwnerName2 + chr(13) + chr(10) + OwnerName3 + chr(13) + chr(10) + Address1 as Address from TaxMaster where ParcelNo like ? order by ParcelNo;", "01%")
+        dt = FormQuery("select ParcelNo, OwnerName1, OwnerName2 & chr(13) & chr(10) & OwnerName3 & chr(13) & chr(10) & Address1 as Address from TaxMaster where ParcelNo like ? order by ParcelNo;", "01%")
         Assert.Equal("A" & vbCrLf & "B" & vbCrLf & "C", dt.Rows(0)("Address"))
     End Sub
 

@@ -282,8 +282,8 @@ Namespace Global.System.Data.OleDb
     Private Const I As RegexOptions = RegexOptions.IgnoreCase
 
     ''' <summary>
-    ''' Rewrites outside string literals and `names`: @@Identity, #date#, ISNULL(x), chr() joined
-    ''' with +, Yes/No/True/False, and the DDL types; TOP n becomes LIMIT n. Every ? and every
+    ''' Rewrites outside string literals and `names`: @@Identity, #date#, ISNULL(x), chr(), text
+    ''' joined with &, Yes/No/True/False, and the DDL types; TOP n becomes LIMIT n. Every ? and every
     ''' distinct @name (a name used twice is one parameter) becomes @p1, @p2… in order of first
     ''' appearance; slots is their count.
     ''' </summary>
@@ -296,7 +296,9 @@ Namespace Global.System.Data.OleDb
         s = Regex.Replace(s, "#([^#]*)#", Function(m) "'" & Date.Parse(m.Groups(1).Value, CultureInfo.InvariantCulture).ToString(DateFormat, CultureInfo.InvariantCulture) & "'")
         s = Regex.Replace(s, "\bisnull\s*\(\s*([@?]\w*)\s*\)", "($1 is null)", I)
         s = Regex.Replace(s, "\bchr\s*\(", "char(", I)
-        s = Regex.Replace(s, "\+(?=\s*char\()|(?<=char\(\s*\d+\s*\))\s*\+", " ||")
+        ' Jet's & joins text and reads Null as empty text; SQLite's || would give Null.
+        s = Regex.Replace(s, "[\w.]+(\(\s*\d+\s*\))?(\s*&\s*[\w.]+(\(\s*\d+\s*\))?)+",
+          Function(m) String.Join(" || ", m.Value.Split("&"c).Select(Function(x) "ifnull(" & x.Trim() & ", '')")))
         s = Regex.Replace(s, "(?<![@\w.])(yes|true|no|false)\b", Function(m) If("yes true".Contains(m.Value.ToLower()), "1", "0"), I)
         s = Regex.Replace(s, "\?|@\w+",
           Function(m)
