@@ -667,7 +667,7 @@ Public Class ParcelDataEdit
                 month = SplitDate.Month - 1
             Else
                 ti.Type = "S"
-                If SplitDate.Month <= 7 Then
+                If SplitDate.Month < 7 Then
                     ti.EffectiveDate = New Date(SplitDate.Year - 1, 7, 1)
                 Else
                     ti.EffectiveDate = New Date(SplitDate.Year, 7, 1)
@@ -677,7 +677,7 @@ Public Class ParcelDataEdit
                 ' School months count from July. For a split in March, 3 - 7 = -4, and adding 12
                 ' gives 8 months (Jul-Feb). The second bill then gets 6 - 3 + 1 = 4 (Mar-Jun).
                 month = SplitDate.Month - 7
-                If month <= 0 Then month += 12
+                If month < 0 Then month += 12
             End If
             ti.EffectiveDateEnd = SplitDate.Date
             ' This stores a two-digit year, so a split in 2024 stores 24.
@@ -719,7 +719,7 @@ Public Class ParcelDataEdit
                 month = 12 - SplitDate.Month + 1
             Else
                 ti.Type = "S"
-                If SplitDate.Month <= 7 Then
+                If SplitDate.Month < 7 Then
                     ti.EffectiveDateEnd = New Date(SplitDate.Year, 6, 30)
                 Else
                     ti.EffectiveDateEnd = New Date(SplitDate.Year + 1, 6, 30)
@@ -767,7 +767,9 @@ Public Class ParcelDataEdit
             Else
                 parcelMaster.SchoolDeleted = "X"
             End If
-            parcelMaster.Update()
+            If Not parcelMaster.Update Then
+                Throw New Exception("Error updating tax master: " & parcelMaster.LastError)
+            End If
 
             MsgBox("Successfully split into two interims: " & lastBillNoUsed + 1 & " and " & lastBillNoUsed + 2)
         Catch ex As Exception

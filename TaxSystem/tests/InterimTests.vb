@@ -178,6 +178,35 @@ Public Class InterimTests
     End Sub
 
     <Fact>
+    Public Sub ASchoolSplitInJulyBillsTheSchoolYearOnce()
+        Dim tm As New dbo.TaxMaster(TaxMenu.conn)
+        tm.ParcelNo = "12345-67-8"
+        tm.SchoolAssessment = 10000
+        Assert.True(tm.Insert(), tm.LastError)
+        Dim f As New ParcelDataEdit("12345-67-8")
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick,
+            Sub()
+                For Each open As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                    If open.GetType().Name.Contains("MessageBox") Then open.Controls.OfType(Of Button)().First().PerformClick()
+                Next
+            End Sub
+        t.Start()
+        f.Show()
+        GetType(ParcelDataEdit).GetMethod("splitIntoInterims", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {#7/15/2024#, 12000D, False})
+        t.Dispose()
+        f.Dispose()
+
+        ' July 2024 opens the 2024-25 school year: nothing before the split, twelve months after.
+        Dim first As New dbo.TaxInterim(TaxMenu.conn, 1), second As New dbo.TaxInterim(TaxMenu.conn, 2)
+        Assert.Equal({#7/1/2024#, #7/15/2024#}, {first.EffectiveDate, first.EffectiveDateEnd})
+        Assert.Equal(0, first.MonthsToBill)
+        Assert.Equal({#7/16/2024#, #6/30/2025#}, {second.EffectiveDate, second.EffectiveDateEnd})
+        Assert.Equal(12, second.MonthsToBill)
+        Assert.Equal("X", New dbo.TaxMaster(TaxMenu.conn, "12345-67-8").SchoolDeleted)
+    End Sub
+
+    <Fact>
     Public Sub ThePaymentDateChoosesThePeriodByTheBillsDates()
         Dim ti As dbo.TaxInterim = AddBill(1, "T", 10000)
         Assert.Equal("2", EnterPaidInterims.periodFor(ti, #3/15/2024 4:00:00 PM#))
