@@ -169,7 +169,11 @@ Public Class PerCapitaDataEdit
         taxPerCap.HeadCount = Val(headCount.Text)
         taxPerCap.SpecialCode = specCode.Text
         taxPerCap.BillNo = billNo.Text
-        taxPerCap.DatePaid = datePaid.Value
+        If datePaid.Format = DateTimePickerFormat.Custom Then
+            taxPerCap.DatePaid = TaxMenu.minDate
+        Else
+            taxPerCap.DatePaid = datePaid.Value
+        End If
         taxPerCap.AmountPaid = Val(amountPaid.Text)
         taxPerCap.BucksCode = IIf(bucksCode.Checked, "B", "").ToString()
         taxPerCap.LutheranCode = IIf(lutheranCode.Checked, "L", "").ToString()
