@@ -84,6 +84,7 @@ Public Class PrintInterimReceipts
         Dim selectPrinterDialog As SelectPrinter = New SelectPrinter("InterimReceipts.txt")
         selectPrinterDialog.ShowDialog(Me)
         If Not selectPrinterDialog.okClicked Then
+            selectPrinterDialog.Dispose()
             Exit Sub
         End If
         printToFile = selectPrinterDialog.printToFile.Checked
@@ -94,7 +95,7 @@ Public Class PrintInterimReceipts
         If dt.Rows.Count > 0 Then
 
             Dim pd As New System.Drawing.Printing.PrintDocument()
-            prior = False
+            prior = True
             pd.PrinterSettings.PrinterName = TaxMenu.printerName
             pd.DefaultPageSettings.Margins = New System.Drawing.Printing.Margins(
             0 + TaxMenu.printAdjX, 25, 50, 25)
@@ -460,7 +461,7 @@ NextRowIdx:
             Else
                 ' Totals Only prints the totals block even though no detail line was printed.
                 If totalsToPrint OrElse incompleteTotals OrElse
-                    totalsOnly.Checked Then
+                    more OrElse totalsOnly.Checked Then
                     If incompleteTotals Then
                         ev.HasMorePages = incompleteHasMore
                     End If
