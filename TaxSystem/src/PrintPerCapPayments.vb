@@ -82,6 +82,7 @@ Public Class PrintPerCapPayments
             Dim selPrinter As New SelectPrinter(f)
             selPrinter.ShowDialog(Me)
             If selPrinter.okClicked = False Then
+                selPrinter.Dispose()
                 Return
             End If
             printToFile = selPrinter.printToFile.Checked
@@ -97,7 +98,7 @@ Public Class PrintPerCapPayments
                 printOrder = Print_Order.Acct
                 printPayments()
         End Select
-        If TaxMenu.printPreview = False Or printToFile Then
+        If listing.SelectedIndex <> 2 AndAlso (TaxMenu.printPreview = False Or printToFile) Then
             MsgBox("Done.")
         End If
     End Sub
@@ -175,6 +176,7 @@ Public Class PrintPerCapPayments
 
     Private Sub generateCashFile(dt As DataTable)
         Dim dlg As New SaveFileDialog
+        Dim saved As Boolean = False
         dlg.FileName = "pccash.dat"
 
         If Not (dlg.ShowDialog(Me) <> System.Windows.Forms.DialogResult.OK OrElse dlg.FileName = "") Then
@@ -229,6 +231,7 @@ Public Class PrintPerCapPayments
                 Next
 
                 sw.Flush()
+                saved = True
             Catch ex As Exception
                 MsgBox("Error saving file: " & ex.Message)
             Finally
@@ -240,7 +243,9 @@ Public Class PrintPerCapPayments
             Me.Cursor = Cursors.Default
         End If
 
-        MsgBox("Done.")
+        If saved Then
+            MsgBox("Done.")
+        End If
     End Sub
     Private Sub horizontalBreak()
         printObj.setCursor(2, -1)
@@ -454,28 +459,28 @@ Public Class PrintPerCapPayments
             For j As Integer = 0 To 1
                 ' A column with a blank label gets no line, but its amounts still go into the
                 ' grand total.
+                ' Net paid is face minus discount plus penalty, for example 100.00 - 2.00 + 0
+                ' = 98.00.
+                totAmt(j) += totFace(j) - totDisc(j) + totPena(j)
                 If ph(j).Trim.Equals("") = False Then
                     s = New StringBuilder
                     s.Append(printObj.formatLeftText(ph(j), 30))
                     s.Append(printObj.formatNum(totFace(j), 13, True) & "   ")
                     s.Append(printObj.formatNum(totDisc(j), 13, True) & "   ")
                     s.Append(printObj.formatNum(totPena(j), 13, True) & "   ")
-                    ' Net paid is face minus discount plus penalty, for example 100.00 - 2.00 + 0
-                    ' = 98.00.
-                    totAmt(j) += totFace(j) - totDisc(j) + totPena(j)
                     s.Append(printObj.formatNum(totAmt(j), 13, True))
                     printObj.printTextLine(s.ToString)
                 End If
             Next
         Else
             For j As Integer = 0 To 1
+                totAmt(j) += totFace(j) - totDisc(j) + totPena(j)
                 If ph.SchDesc(j).Trim.Equals("") = False Then
                     s = New StringBuilder
                     s.Append(printObj.formatLeftText(ph.SchDesc(j), 30))
                     s.Append(printObj.formatNum(totFace(j), 13, True) & "   ")
                     s.Append(printObj.formatNum(totDisc(j), 13, True) & "   ")
                     s.Append(printObj.formatNum(totPena(j), 13, True) & "   ")
-                    totAmt(j) += totFace(j) - totDisc(j) + totPena(j)
                     s.Append(printObj.formatNum(totAmt(j), 13, True))
                     printObj.printTextLine(s.ToString)
                 End If

@@ -100,6 +100,8 @@ Public Class PrintObjectTests
             cash.Type = "1"
             cash.FaceAmount(0) = 1000 * acct
             cash.DiscountAmount(0) = 20 * (2 - acct)
+            ' The second column has no label: it prints no line but counts in the grand total.
+            cash.FaceAmount(1) = 5 * (acct - 1)
             cash.DatePaid = Now.Date
             cash.CheckNo = "55" & acct
             cash.BatchNo = "B7"
@@ -148,6 +150,6 @@ Public Class PrintObjectTests
         Assert.Matches("\n +1 +PAYER 1 .* +1000\.00 +20\.00 +0\.00 +980\.00 +551 ", text)
         Assert.Contains("TOTAL NUMBER OF ACCOUNTS LISTED   2", text)
         Assert.Matches("TWP PER CAPITA +3,000\.00 +20\.00 +0\.00 +2,980\.00", text)
-        Assert.Matches("GRAND TOTAL +3,000\.00 +20\.00 +0\.00 +2,980\.00", text)
+        Assert.Matches("GRAND TOTAL +3,005\.00 +20\.00 +0\.00 +2,985\.00", text)
     End Sub
 End Class
