@@ -48,7 +48,10 @@ Public Class PrintUnpaidInterims
 
         selPrt.ShowDialog(Me)
 
-        If selPrt.okClicked = False Then Exit Sub
+        If selPrt.okClicked = False Then
+            selPrt.Dispose()
+            Exit Sub
+        End If
         printToFile = selPrt.printToFile.Checked
         printToFileName = selPrt.printToFileName.Text
         selPrt.Dispose()
