@@ -30,11 +30,16 @@ Public Class UnpaidLetterMemo
         Dim ul As New dbo.TaxUnpaidLetters(TaxMenu.conn, memoType.SelectedValue.ToString)
         ul.Txt = memo.Text
         ' A type with no saved text has no row yet, so the first save inserts one.
+        Dim saved As Boolean
         If ul.Valid Then
-            ul.Update()
+            saved = ul.Update()
         Else
             ul.Letter = memoType.SelectedValue.ToString
-            ul.Insert()
+            saved = ul.Insert()
+        End If
+        If Not saved Then
+            MsgBox("Not updated", MsgBoxStyle.Exclamation)
+            Exit Sub
         End If
         MsgBox("Updated")
     End Sub
