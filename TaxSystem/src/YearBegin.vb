@@ -53,6 +53,7 @@ Public Class YearBegin
             dlg = New YearBeginDescriptor
             ' Cancelling here exits before any data is touched. Finally still restores the cursor.
             If dlg.ShowDialog(Me) <> DialogResult.OK Then
+                dlg.Dispose()
                 Exit Sub
             End If
             description = dlg.descriptor.Text
@@ -237,6 +238,7 @@ Public Class YearBegin
             If TransUser IsNot Nothing Then
                 TransUser.Rollback()
             End If
+            MsgBox(ex.Message)
         Finally
             If TransUser IsNot Nothing Then
                 TransUser.Dispose()
