@@ -55,7 +55,7 @@ Public Class YearMid
             da.Fill(dt)
             da.Dispose()
             ' Every update shares one transaction. Any failed update rolls back all bills, leaves
-            ' the box unchecked, and shows no message.
+            ' the box unchecked, and shows the error message.
             tr = TaxMenu.conn.BeginTransaction
             For Each r As DataRow In dt.Rows
                 stat.Text = r("BillNo").ToString()
@@ -79,6 +79,7 @@ Public Class YearMid
             ymRotateInterims.Checked = True
         Catch ex As Exception
             If tr IsNot Nothing Then tr.Rollback()
+            MsgBox("The school interims were not rotated." & vbCrLf & vbCrLf & ex.Message, vbOKOnly, "Error")
         Finally
             If tr IsNot Nothing Then tr.Dispose()
             Me.Cursor = Cursors.Default
