@@ -86,7 +86,7 @@ Public Class DboTable
     If Me.DataRow Is Nothing Then
       Return defaultValue
     End If
-    Return CvtBool(Me.DataRow(columnName), False)
+    Return CvtBool(Me.DataRow(columnName), defaultValue)
   End Function
 
   Protected Function GetByteColumn(columnName As String, defaultValue As Byte) As Byte
@@ -154,7 +154,7 @@ Public Class DboTable
   End Function
 
   Protected Function GetByteArrayColumn(columnName As String, defaultValue As Byte()) As Byte()
-    If Me.DataRow Is Nothing Then
+    If Me.DataRow Is Nothing OrElse IsDBNull(Me.DataRow(columnName)) Then
       Return defaultValue
     End If
     Return CType(Me.DataRow(columnName), Byte())
@@ -289,10 +289,11 @@ Public Class DboTable
       If Me.Builder.UpdateCommand Is Nothing Then
         Me.Builder.BuildSql(Me.dataTable)
       End If
-      Dim Cmd As New OleDbCommand(Me.Builder.UpdateCommand.ToString, Me.Conn)
-      Me.Builder.SetUpdateParameters(Me.DataRow, Cmd)
-      Cmd.Transaction = Me.Trans
-      Cmd.ExecuteNonQuery()
+      Using Cmd As New OleDbCommand(Me.Builder.UpdateCommand.ToString, Me.Conn)
+        Me.Builder.SetUpdateParameters(Me.DataRow, Cmd)
+        Cmd.Transaction = Me.Trans
+        Cmd.ExecuteNonQuery()
+      End Using
       Me.dataTable.AcceptChanges()
     Catch e As OleDbException
       Me.LastError = Me.TranslateException(e)
@@ -350,9 +351,12 @@ Public Class DboTable
     Catch ex As Exception
       Me.LastError = ex.Message
     Finally
-      If Me.Conn.State = ConnectionState.Closed Then
-        Me.Conn.Open()
-      End If
+      Try
+        If Not Me.Conn Is Nothing AndAlso Me.Conn.State = ConnectionState.Closed Then
+          Me.Conn.Open()
+        End If
+      Catch
+      End Try
       Me.Disconnect()
     End Try
     Return TableCount > 0
@@ -367,16 +371,20 @@ Public Class DboTable
 
     Me.PopulateColInfo()
 
+    Dim da As OleDbDataAdapter = Nothing
+    Dim dt As DataTable = Nothing
+    Dim cmd As OleDbCommand = Nothing
     Try
       Me.Connect()
-      Dim da As New OleDbDataAdapter("select * from `" + Me.TableName + "` where 1=0;", Me.Conn)
-      Dim dt As New DataTable
+      da = New OleDbDataAdapter("select * from `" + Me.TableName + "` where 1=0;", Me.Conn)
+      dt = New DataTable
       da.Fill(dt)
       For Each ci As ColumnInfo In Me.ColInfo
         If dt.Columns.Contains(ci.ColumnName) = False Then
-          Dim cmd As New OleDbCommand("alter table `" + Me.TableName + "` add `" + ci.ColumnName + "` " + ci.SqlDataType + ";", Me.Conn)
+          cmd = New OleDbCommand("alter table `" + Me.TableName + "` add `" + ci.ColumnName + "` " + ci.SqlDataType + ";", Me.Conn)
           cmd.ExecuteNonQuery()
           cmd.Dispose()
+          cmd = Nothing
         End If
       Next
       dt.Dispose()
@@ -387,6 +395,15 @@ Public Class DboTable
     Catch ex As Exception
       Me.LastError = ex.Message
     Finally
+      If Not cmd Is Nothing Then
+        cmd.Dispose()
+      End If
+      If Not dt Is Nothing Then
+        dt.Dispose()
+      End If
+      If Not da Is Nothing Then
+        da.Dispose()
+      End If
       Me.Disconnect()
     End Try
     Return False
