@@ -315,8 +315,10 @@ Public Class MonthLog
       Me.Builder.SetInsertParameters(Me.DataRow, Cmd)
       Cmd.Transaction = Me.Trans
       Cmd.ExecuteNonQuery()
+      Cmd.Dispose()
       Cmd = New OleDbCommand("", Me.Conn)
       Cmd.Transaction = Me.Trans
+      Cmd.Dispose()
       ' @@Identity is per connection. It must run on the same connection as the insert and before
       ' Disconnect closes a connection that was opened per call.
       Cmd = New OleDbCommand("select @@Identity;", Me.Conn)
@@ -330,6 +332,9 @@ Public Class MonthLog
       Me.LastError = ex.Message
       Return False
     Finally
+      If Not Cmd Is Nothing Then
+        Cmd.Dispose()
+      End If
       Me.Disconnect()
     End Try
     Return True
