@@ -612,6 +612,7 @@ Public Class TaxBillHeadings
             LastError = ex.Message
             Return False
         Finally
+            If SqlCom IsNot Nothing Then SqlCom.Dispose()
             Disconnect()
         End Try
         Return True
