@@ -842,8 +842,10 @@ Public Class TaxDailyCash
       ' reports @@Identity per connection, so Disconnect waits until Finally.
       Cmd.Transaction = Trans
       Cmd.ExecuteNonQuery()
+      Cmd.Dispose()
       Cmd = New OleDbCommand("", Conn)
       Cmd.Transaction = Trans
+      Cmd.Dispose()
       ' Must run right after the insert on the same connection, or it will not return this row's
       ' Id.
       Cmd = New OleDbCommand("select @@Identity;", Conn)
@@ -858,6 +860,9 @@ Public Class TaxDailyCash
       LastError = ex.Message
       Return False
     Finally
+      If Cmd IsNot Nothing Then
+        Cmd.Dispose()
+      End If
       Disconnect()
     End Try
     Return True
