@@ -1175,7 +1175,11 @@ Inherits DboTable
             LastError = Ex.Message
             Return False
         Finally
-            ' Runs before either return, so the connection is released on success and on failure.
+            ' Runs before either return, so the command and connection are released on success and
+            ' on failure.
+            If Not Sql Is Nothing Then
+                Sql.Dispose()
+            End If
             Disconnect()
         End Try
         Return True
