@@ -992,6 +992,9 @@ Public Class TaxInterim
             LastError = Except.Message
             Return False
         Finally
+            If Cmd IsNot Nothing Then
+                Cmd.Dispose()
+            End If
             Disconnect()
         End Try
         Return True
