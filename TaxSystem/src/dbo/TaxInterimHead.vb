@@ -1050,6 +1050,9 @@ Public Class TaxInterimHead
             LastError = ex.Message
             Return False
         Finally
+            If Cmd IsNot Nothing Then
+                Cmd.Dispose()
+            End If
             Disconnect()
         End Try
         Return True
