@@ -431,8 +431,10 @@ Public Class TaxMasterChangeLog
 			' A table that fired a trigger to insert a row in a child table and that child table
 			' had an identity, we would get the IDENTITY column value for the child row, not the 
 			' parent row.
+			Cmd.Dispose()
 			Cmd = New OleDb.OleDbCommand("", Conn)
 			Cmd.Transaction = Trans
+			Cmd.Dispose()
 			Cmd = New OleDb.OleDbCommand("select @@Identity;", Conn)
 			Cmd.Transaction = Trans
 			Id = Cmd.ExecuteScalar
@@ -446,6 +448,9 @@ Public Class TaxMasterChangeLog
 			Return False
 		Finally
 			' Cleaup and release the Db resources immediately
+			If Cmd IsNot Nothing Then
+				Cmd.Dispose()
+			End If
 			Disconnect()
 		End Try
 
