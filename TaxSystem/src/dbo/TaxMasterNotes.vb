@@ -230,6 +230,9 @@ Public Class TaxMasterNotes
 		Catch ex As Exception
 			LastError = ex.Message
 		Finally
+			If Adapter IsNot Nothing Then
+				Adapter.Dispose()
+			End If
 			If Cmd IsNot Nothing Then
 				Cmd.Dispose()
 			End If
@@ -274,6 +277,7 @@ Public Class TaxMasterNotes
 
 			Cmd.Transaction = Trans
 			Cmd.ExecuteNonQuery()
+			Cmd.Dispose()
 
 			' We try to set the identity on the row just inserted, if available.
 			' Now if there were more than 1 row inserted as a result of a function call/ trigger we would get the
@@ -283,6 +287,7 @@ Public Class TaxMasterNotes
 			' parent row.
 			Cmd = New OleDb.OleDbCommand("", Conn)
 			Cmd.Transaction = Trans
+			Cmd.Dispose()
 			Cmd = New OleDb.OleDbCommand("select @@Identity;", Conn)
 			Cmd.Transaction = Trans
 			Id = Cmd.ExecuteScalar
@@ -296,6 +301,9 @@ Public Class TaxMasterNotes
 			Return False
 		Finally
 			' Cleaup and release the Db resources immediately
+			If Cmd IsNot Nothing Then
+				Cmd.Dispose()
+			End If
 			Disconnect()
 		End Try
 
