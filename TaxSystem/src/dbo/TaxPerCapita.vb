@@ -365,6 +365,7 @@ End Property
             LastError = ex.Message
             Return False
         Finally
+            If Not Cmd Is Nothing Then Cmd.Dispose()
             Disconnect()
         End Try
         Return True
