@@ -325,6 +325,9 @@ Public Class TaxPerCapitaCash
     Catch ex As Exception
       LastError = ex.Message
     Finally
+      If Not da Is Nothing Then
+        da.Dispose()
+      End If
       If Not cmd Is Nothing Then
         cmd.Dispose()
       End If
@@ -362,8 +365,10 @@ Public Class TaxPerCapitaCash
       cmd.Transaction = Trans
       cmd.ExecuteNonQuery()
       
+      cmd.Dispose()
       cmd = new OleDbCommand("", Conn)
       cmd.Transaction = Trans
+      cmd.Dispose()
       cmd = new OleDbCommand("select @@Identity;", Conn)
       cmd.Transaction = Trans
       Id = cmd.ExecuteScalar
@@ -376,6 +381,9 @@ Public Class TaxPerCapitaCash
       LastError = ex.Message
       Return False
     Finally
+      If Not cmd Is Nothing Then
+        cmd.Dispose()
+      End If
       Disconnect()
     End Try
     Return True
