@@ -225,7 +225,7 @@ Namespace dbo
 				If dt.Rows.Count > 0 Then
 					For Each dbrow In dt.Rows
 						If ConnectionString.Equals("") Then
-							rec = New TaxRateChangeLog(Conn)
+							rec = New TaxRateChangeLog(Conn, Trans)
 						Else
 							rec = New TaxRateChangeLog(ConnectionString)
 						End If
@@ -279,8 +279,10 @@ Namespace dbo
 				Builder.SetInsertParameters(DataRow, cmd)
 				cmd.Transaction = Trans
 				cmd.ExecuteNonQuery()
+				cmd.Dispose()
 				cmd = New OleDbCommand("", Conn)
 				cmd.Transaction = Trans
+				cmd.Dispose()
 				' @@Identity returns the last identity made on this connection. It must run on the
 				' same connection and transaction, before Disconnect in Finally.
 				cmd = New OleDbCommand("select @@Identity;", Conn)
@@ -294,6 +296,9 @@ Namespace dbo
 				LastError = ex.Message
 				Return False
 			Finally
+				If Not cmd Is Nothing Then
+					cmd.Dispose()
+				End If
 				Disconnect()
 			End Try
 			' Reached only when nothing was caught, because both Catch branches return False.
