@@ -234,6 +234,9 @@ Public Class refUnpaidLetterTypes
 			LastError = ex.Message
 			Return False
 		Finally
+			If sql IsNot Nothing Then
+				sql.Dispose()
+			End If
 			Disconnect()
 		End Try
 		Return True
