@@ -75,8 +75,8 @@ Public Class InterimData
                 "BillDate, " &
                 "ParcelNo, " &
                 "OwnerName, " &
-                "Address1 + chr(13) + chr(10) + Address2 + chr(13) + chr(10) + Address3 as Address, " &
-                "PropDesc1 + chr(13) + chr(10) + PropDesc2 + chr(13) + chr(10) + PropDesc3 + chr(13) + chr(10) + PropDesc4 as Description, " &
+                "Address1 & chr(13) & chr(10) & Address2 & chr(13) & chr(10) & Address3 as Address, " &
+                "PropDesc1 & chr(13) & chr(10) & PropDesc2 & chr(13) & chr(10) & PropDesc3 & chr(13) & chr(10) & PropDesc4 as Description, " &
                 "TotalPaid, " &
                 "iif(ti.DatePaid < #1/1/1970#, 'NOT PAID' , ti.DatePaid) as DatePaid " &
                 "from TaxInterim ti " &
