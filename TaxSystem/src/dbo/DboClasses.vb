@@ -223,6 +223,9 @@ Namespace dbo
             Catch Except As Exception
                 LastError = Except.Message
             Finally
+                If Not SqlAdapter Is Nothing Then
+                    SqlAdapter.Dispose()
+                End If
                 If Not SqlCmd Is Nothing Then
                     SqlCmd.Dispose()
                 End If
@@ -264,8 +267,10 @@ Namespace dbo
                 Builder.SetInsertParameters(DataRow, SqlCmd)
                 SqlCmd.Transaction = Trans
                 SqlCmd.ExecuteNonQuery()
+                SqlCmd.Dispose()
                 SqlCmd = New OleDbCommand("", Conn)
                 SqlCmd.Transaction = Trans
+                SqlCmd.Dispose()
                 ' select @@Identity returns the last identity value generated on this connection,
                 ' so it has to run on the same Conn, after the insert and before Disconnect in
                 ' Finally.
@@ -282,6 +287,9 @@ Namespace dbo
                 LastError = Except.Message
                 Return False
             Finally
+                If SqlCmd IsNot Nothing Then
+                    SqlCmd.Dispose()
+                End If
                 Disconnect()
             End Try
             ' True is reached only when the insert and the identity read both succeeded. Every
@@ -601,6 +609,9 @@ Namespace dbo
             Catch Except As Exception
                 LastError = Except.Message
             Finally
+                If Not SqlAdapter Is Nothing Then
+                    SqlAdapter.Dispose()
+                End If
                 If Not SqlCmd Is Nothing Then
                     SqlCmd.Dispose()
                 End If
@@ -638,8 +649,10 @@ Namespace dbo
                 Builder.SetInsertParameters(DataRow, SqlCmd)
                 SqlCmd.Transaction = Trans
                 SqlCmd.ExecuteNonQuery()
+                SqlCmd.Dispose()
                 SqlCmd = New OleDbCommand("", Conn)
                 SqlCmd.Transaction = Trans
+                SqlCmd.Dispose()
                 ' select @@Identity returns the last identity value generated on this connection,
                 ' so it has to run on the same Conn, after the insert and before Disconnect in
                 ' Finally.
@@ -654,6 +667,9 @@ Namespace dbo
                 LastError = Except.Message
                 Return False
             Finally
+                If SqlCmd IsNot Nothing Then
+                    SqlCmd.Dispose()
+                End If
                 Disconnect()
             End Try
             Return True

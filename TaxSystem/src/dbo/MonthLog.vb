@@ -272,6 +272,9 @@ Public Class MonthLog
     Catch ex As Exception
       Me.LastError = ex.Message
     Finally
+      If Not myDA Is Nothing Then
+        myDA.Dispose()
+      End If
       If Not Cmd Is Nothing Then
         Cmd.Dispose()
       End If

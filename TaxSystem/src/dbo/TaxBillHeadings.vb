@@ -562,6 +562,7 @@ Public Class TaxBillHeadings
         Catch ex As Exception
             LastError = ex.Message
         Finally
+            If da IsNot Nothing Then da.Dispose()
             If SqlCom IsNot Nothing Then SqlCom.Dispose()
             ' Runs on success and on failure, so the connection opened by Connect is always
             ' released here.

@@ -353,6 +353,9 @@ Namespace dbo
             Catch E As Exception
                 LastError = E.Message
             Finally
+                If Da IsNot Nothing Then
+                    Da.Dispose()
+                End If
                 If Cmd IsNot Nothing Then
                     Cmd.Dispose()
                 End If
@@ -398,8 +401,10 @@ Namespace dbo
                 Builder.SetInsertParameters(DataRow, Cmd)
                 Cmd.Transaction = Trans
                 Cmd.ExecuteNonQuery()
+                Cmd.Dispose()
                 Cmd = New OleDbCommand("", Conn)
                 Cmd.Transaction = Trans
+                Cmd.Dispose()
                 ' @@Identity is read on the same connection and transaction right after the
                 ' insert, so it gives the Id Access assigned to this row. It must run before
                 ' Disconnect.
@@ -416,6 +421,10 @@ Namespace dbo
                 LastError = ex.Message
                 Return False
             Finally
+                If Cmd IsNot Nothing Then
+                    Cmd.Dispose()
+                End If
+
                 Disconnect()
             End Try
         End Function

@@ -1162,6 +1162,7 @@ Public Class TaxCoupons
     Catch ex As Exception
       LastError = ex.Message
     Finally
+      If Not adapter Is Nothing Then adapter.Dispose()
       If Not cmd Is Nothing Then cmd.Dispose()
       Disconnect()
     End Try
@@ -1217,6 +1218,9 @@ Public Class TaxCoupons
       LastError = ex.Message
       Return False
     Finally
+      If cmd IsNot Nothing Then
+        cmd.Dispose()
+      End If
       ' Runs on success and failure alike, so the connection is released even when a Catch returns
       ' False early.
       Disconnect()

@@ -788,6 +788,9 @@ Public Class TaxDailyCash
     Catch ex As Exception
       LastError = ex.Message
     Finally
+      If Adapter IsNot Nothing Then
+        Adapter.Dispose()
+      End If
       If Cmd IsNot Nothing Then
         Cmd.Dispose()
       End If

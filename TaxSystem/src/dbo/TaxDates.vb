@@ -1119,6 +1119,9 @@ Inherits DboTable
         Catch Ex As Exception
             LastError = Ex.Message
         Finally
+            If Not da Is Nothing Then
+                da.Dispose()
+            End If
             If Not sql Is Nothing Then
                 sql.Dispose()
             End If

@@ -952,6 +952,9 @@ Public Class TaxInterim
         Catch Except As Exception
             LastError = Except.Message
         Finally
+            If Adapter IsNot Nothing Then
+                Adapter.Dispose()
+            End If
             If Cmd IsNot Nothing Then
                 Cmd.Dispose()
             End If

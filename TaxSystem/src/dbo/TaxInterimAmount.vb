@@ -573,7 +573,8 @@ Public Class TaxInterimAmount
     Catch ex As Exception
       LastError = ex.Message
     Finally
-      ' The adapter is not disposed here, only the command.
+      ' The adapter and the command are both disposed here.
+      If Not Adapter Is Nothing Then Adapter.Dispose()
       If Not Cmd Is Nothing Then Cmd.Dispose()
       Disconnect()
     End Try
@@ -628,6 +629,7 @@ Public Class TaxInterimAmount
       LastError = ex.Message
       Return False
     Finally
+      If Not Cmd Is Nothing Then Cmd.Dispose()
       Disconnect()
     End Try
 

@@ -994,6 +994,9 @@ Public Class TaxInterimHead
         Catch ex As Exception
             LastError = ex.Message
         Finally
+            If da IsNot Nothing Then
+                da.Dispose()
+            End If
             If cmd IsNot Nothing Then
                 cmd.Dispose()
             End If

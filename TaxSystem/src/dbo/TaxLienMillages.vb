@@ -783,6 +783,9 @@ Namespace dbo
             Catch e As Exception
                 LastError = e.Message
             Finally
+                If da Is Nothing = False Then
+                    da.Dispose()
+                End If
                 If cmd Is Nothing = False Then
                     cmd.Dispose()
                 End If
@@ -855,6 +858,10 @@ Namespace dbo
                 LastError = e.Message
                 Return False
             Finally
+                If cmd Is Nothing = False Then
+                    cmd.Dispose()
+                End If
+
                 Me.Disconnect()
             End Try
 

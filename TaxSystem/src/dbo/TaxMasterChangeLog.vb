@@ -380,6 +380,9 @@ Public Class TaxMasterChangeLog
 		Catch ex As Exception
 			LastError = ex.Message
 		Finally
+			If Adapter IsNot Nothing Then
+				Adapter.Dispose()
+			End If
 			If Cmd IsNot Nothing Then
 				Cmd.Dispose()
 			End If

@@ -318,6 +318,7 @@ End Property
         Catch Except As Exception
             LastError = Except.Message
         Finally
+            If Not Adapter Is Nothing Then Adapter.Dispose()
             If Not Cmd Is Nothing Then Cmd.Dispose()
             Disconnect()
         End Try

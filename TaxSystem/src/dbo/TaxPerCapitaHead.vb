@@ -550,6 +550,7 @@ Public Class TaxPerCapitaHead
       Catch Except As Exception
          LastError = Except.Message
       Finally
+         If Not DataAdapter Is Nothing Then DataAdapter.Dispose()
          If Not Cmd Is Nothing Then Cmd.Dispose()
          ' Runs on success and on failure alike.
          Disconnect()
@@ -605,6 +606,9 @@ Public Class TaxPerCapitaHead
          LastError = Except.Message
          Return False
       Finally
+         If Not Cmd Is Nothing Then
+            Cmd.Dispose()
+         End If
          Disconnect()
       End Try
       Return True

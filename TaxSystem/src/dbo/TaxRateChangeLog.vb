@@ -242,6 +242,9 @@ Namespace dbo
 			Catch ex As Exception
 				LastError = ex.Message
 			Finally
+				If Not da Is Nothing Then
+					da.Dispose()
+				End If
 				If Not cmd Is Nothing Then
 					cmd.Dispose()
 				End If

@@ -975,6 +975,9 @@ Public Class TaxMaster
     Catch Ex As Exception
       LastError = Ex.Message
     Finally
+      If Adapter IsNot Nothing Then
+        Adapter.Dispose()
+      End If
       If Sql IsNot Nothing Then
         Sql.Dispose()
       End If
@@ -1033,6 +1036,9 @@ Public Class TaxMaster
       LastError = Ex.Message
       Return False
     Finally
+      If Sql IsNot Nothing Then
+        Sql.Dispose()
+      End If
       Disconnect()
     End Try
     Return True

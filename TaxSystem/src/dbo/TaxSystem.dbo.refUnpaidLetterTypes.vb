@@ -184,6 +184,9 @@ Public Class refUnpaidLetterTypes
 		Catch ex As Exception
 			LastError = ex.Message
 		Finally
+			If adapter IsNot Nothing Then
+				adapter.Dispose()
+			End If
 			If sql IsNot Nothing Then
 				sql.Dispose()
 			End If

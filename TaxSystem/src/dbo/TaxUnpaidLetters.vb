@@ -172,6 +172,9 @@ Namespace dbo
 			Catch ex As Exception
 				LastError = ex.Message
 			Finally
+				If Not da Is Nothing Then
+					da.Dispose()
+				End If
 				If Not cmd Is Nothing Then
 					cmd.Dispose()
 				End If
@@ -219,6 +222,9 @@ Namespace dbo
 				LastError = ex.Message
 				Return False
 			Finally
+				If Not cmd Is Nothing Then
+					cmd.Dispose()
+				End If
 				Disconnect()
 			End Try
 			Return True

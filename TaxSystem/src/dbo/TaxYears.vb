@@ -302,6 +302,7 @@ Public Class TaxYears
     Catch ex As Exception
       LastError = ex.Message
     Finally
+      If Not DA Is Nothing Then DA.Dispose()
       If Not Cmd Is Nothing Then Cmd.Dispose()
       Disconnect()
     End Try
@@ -361,6 +362,7 @@ Public Class TaxYears
       LastError = ex.Message
       Return False
     Finally
+      If Cmd IsNot Nothing Then Cmd.Dispose()
       Disconnect()
     End Try
   End Function
