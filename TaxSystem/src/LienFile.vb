@@ -97,7 +97,10 @@ Partial Class LienFile
         printerSel = New SelectPrinter("ParcelsToLien.txt")
         printerSel.ShowDialog(Me)
         ' Cancelling the printer choice ends the run before both the report and the lien file.
-        If Not printerSel.okClicked Then Return
+        If Not printerSel.okClicked Then
+            printerSel.Dispose()
+            Return
+        End If
         printToFile = printerSel.printToFile.Checked
         printToFileName = printerSel.printToFileName.Text
         printerSel.Dispose()

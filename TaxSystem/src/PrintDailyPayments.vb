@@ -77,6 +77,7 @@ Public Class PrintDailyPayments
         Dim selPrinter As New SelectPrinter("DailyPayments.txt")
         selPrinter.ShowDialog(Me)
         If selPrinter.okClicked = False Then
+            selPrinter.Dispose()
             Return
         End If
         printToFile = selPrinter.printToFile.Checked
@@ -388,6 +389,7 @@ Public Class PrintDailyPayments
         Dim selPrinter As New SelectPrinter("TaxCert.txt")
         selPrinter.ShowDialog(Me)
         If selPrinter.okClicked = False Then
+            selPrinter.Dispose()
             Return
         End If
         printToFile = selPrinter.printToFile.Checked

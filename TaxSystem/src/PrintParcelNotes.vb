@@ -36,7 +36,10 @@ Public Class PrintParcelNotes
     Private Sub ok_Click(sender As Object, e As EventArgs) Handles ok.Click
         Dim selPrt As New SelectPrinter("ParcelNotes.txt")
         selPrt.ShowDialog(Me)
-        If selPrt.okClicked = False Then Exit Sub
+        If selPrt.okClicked = False Then
+            selPrt.Dispose()
+            Exit Sub
+        End If
         printToFile = selPrt.printToFile.Checked
         printToFileName = selPrt.printToFileName.Text
         selPrt.Dispose()

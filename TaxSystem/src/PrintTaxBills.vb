@@ -67,7 +67,10 @@ Public Class PrintTaxBills
 
         Dim selPrinter As New SelectPrinter("TaxBills.txt")
         selPrinter.ShowDialog(Me)
-        If Not selPrinter.okClicked Then Return
+        If Not selPrinter.okClicked Then
+            selPrinter.Dispose()
+            Return
+        End If
         printToFile = selPrinter.printToFile.Checked
         printToFileName = selPrinter.printToFileName.Text
         selPrinter.Dispose()

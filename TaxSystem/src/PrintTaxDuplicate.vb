@@ -48,7 +48,10 @@ Public Class PrintTaxDuplicate
 
         Dim selPrinter As New SelectPrinter("TaxDuplicate.txt")
         selPrinter.ShowDialog(Me)
-        If Not selPrinter.okClicked Then Return
+        If Not selPrinter.okClicked Then
+            selPrinter.Dispose()
+            Return
+        End If
         printToFile = selPrinter.printToFile.Checked
         printToFileName = selPrinter.printToFileName.Text
         selPrinter.Dispose()

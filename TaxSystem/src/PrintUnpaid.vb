@@ -76,7 +76,10 @@ Public Class PrintUnpaid
         End If
         Dim selPrt As New SelectPrinter("Unpaid.txt")
         selPrt.ShowDialog(Me)
-        If selPrt.okClicked = False Then Exit Sub
+        If selPrt.okClicked = False Then
+            selPrt.Dispose()
+            Exit Sub
+        End If
         printToFile = selPrt.printToFile.Checked
         printToFileName = selPrt.printToFileName.Text
         selPrt.Dispose()

@@ -60,7 +60,10 @@ Public Class PrintUnpaidInterimLetters
 
         Dim selPrt As New SelectPrinter("UnpaidInterimLetters.txt")
         selPrt.ShowDialog(Me)
-        If selPrt.okClicked = False Then Exit Sub
+        If selPrt.okClicked = False Then
+            selPrt.Dispose()
+            Exit Sub
+        End If
         printToFile = selPrt.printToFile.Checked
         printToFileName = selPrt.printToFileName.Text
         selPrt.Dispose()

@@ -71,7 +71,10 @@ Public Class PrintUnpaidLetters
 
         Dim selPrt As New SelectPrinter("UnpaidLetters.txt")
         selPrt.ShowDialog(Me)
-        If selPrt.okClicked = False Then Exit Sub
+        If selPrt.okClicked = False Then
+            selPrt.Dispose()
+            Exit Sub
+        End If
         printToFile = selPrt.printToFile.Checked
         printToFileName = selPrt.printToFileName.Text
         selPrt.Dispose()

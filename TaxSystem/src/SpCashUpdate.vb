@@ -54,7 +54,10 @@ Public Class SpCashUpdate
         ' The printer is chosen before anything is posted, so cancelling posts nothing.
         Dim selPrinter As New SelectPrinter("SpCashUpdate.txt")
         selPrinter.ShowDialog(Me)
-        If Not selPrinter.okClicked Then Return
+        If Not selPrinter.okClicked Then
+            selPrinter.Dispose()
+            Return
+        End If
         printToFile = selPrinter.printToFile.Checked
         printToFileName = selPrinter.printToFileName.Text
         selPrinter.Dispose()
