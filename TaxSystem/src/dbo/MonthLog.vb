@@ -272,6 +272,9 @@ Public Class MonthLog
     Catch ex As Exception
       Me.LastError = ex.Message
     Finally
+      If Not myDA Is Nothing Then
+        myDA.Dispose()
+      End If
       If Not Cmd Is Nothing Then
         Cmd.Dispose()
       End If
@@ -315,8 +318,10 @@ Public Class MonthLog
       Me.Builder.SetInsertParameters(Me.DataRow, Cmd)
       Cmd.Transaction = Me.Trans
       Cmd.ExecuteNonQuery()
+      Cmd.Dispose()
       Cmd = New OleDbCommand("", Me.Conn)
       Cmd.Transaction = Me.Trans
+      Cmd.Dispose()
       ' @@Identity is per connection. It must run on the same connection as the insert and before
       ' Disconnect closes a connection that was opened per call.
       Cmd = New OleDbCommand("select @@Identity;", Me.Conn)
@@ -330,6 +335,9 @@ Public Class MonthLog
       Me.LastError = ex.Message
       Return False
     Finally
+      If Not Cmd Is Nothing Then
+        Cmd.Dispose()
+      End If
       Me.Disconnect()
     End Try
     Return True

@@ -1119,6 +1119,9 @@ Inherits DboTable
         Catch Ex As Exception
             LastError = Ex.Message
         Finally
+            If Not da Is Nothing Then
+                da.Dispose()
+            End If
             If Not sql Is Nothing Then
                 sql.Dispose()
             End If
@@ -1175,7 +1178,11 @@ Inherits DboTable
             LastError = Ex.Message
             Return False
         Finally
-            ' Runs before either return, so the connection is released on success and on failure.
+            ' Runs before either return, so the command and connection are released on success and
+            ' on failure.
+            If Not Sql Is Nothing Then
+                Sql.Dispose()
+            End If
             Disconnect()
         End Try
         Return True

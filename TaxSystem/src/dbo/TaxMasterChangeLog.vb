@@ -380,6 +380,9 @@ Public Class TaxMasterChangeLog
 		Catch ex As Exception
 			LastError = ex.Message
 		Finally
+			If Adapter IsNot Nothing Then
+				Adapter.Dispose()
+			End If
 			If Cmd IsNot Nothing Then
 				Cmd.Dispose()
 			End If
@@ -431,8 +434,10 @@ Public Class TaxMasterChangeLog
 			' A table that fired a trigger to insert a row in a child table and that child table
 			' had an identity, we would get the IDENTITY column value for the child row, not the 
 			' parent row.
+			Cmd.Dispose()
 			Cmd = New OleDb.OleDbCommand("", Conn)
 			Cmd.Transaction = Trans
+			Cmd.Dispose()
 			Cmd = New OleDb.OleDbCommand("select @@Identity;", Conn)
 			Cmd.Transaction = Trans
 			Id = Cmd.ExecuteScalar
@@ -446,6 +451,9 @@ Public Class TaxMasterChangeLog
 			Return False
 		Finally
 			' Cleaup and release the Db resources immediately
+			If Cmd IsNot Nothing Then
+				Cmd.Dispose()
+			End If
 			Disconnect()
 		End Try
 

@@ -318,6 +318,7 @@ End Property
         Catch Except As Exception
             LastError = Except.Message
         Finally
+            If Not Adapter Is Nothing Then Adapter.Dispose()
             If Not Cmd Is Nothing Then Cmd.Dispose()
             Disconnect()
         End Try
@@ -365,6 +366,7 @@ End Property
             LastError = ex.Message
             Return False
         Finally
+            If Not Cmd Is Nothing Then Cmd.Dispose()
             Disconnect()
         End Try
         Return True

@@ -184,6 +184,9 @@ Public Class refUnpaidLetterTypes
 		Catch ex As Exception
 			LastError = ex.Message
 		Finally
+			If adapter IsNot Nothing Then
+				adapter.Dispose()
+			End If
 			If sql IsNot Nothing Then
 				sql.Dispose()
 			End If
@@ -234,6 +237,9 @@ Public Class refUnpaidLetterTypes
 			LastError = ex.Message
 			Return False
 		Finally
+			If sql IsNot Nothing Then
+				sql.Dispose()
+			End If
 			Disconnect()
 		End Try
 		Return True
