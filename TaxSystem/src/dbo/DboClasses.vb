@@ -157,8 +157,8 @@ Namespace dbo
 
         Public Function GetRecord(ByVal _ID As Integer) As Boolean
             Dim Row As DataRow = GetRow(_ID)
-            ' When no row comes back, the current row is left as it was and the result is whatever
-            ' Valid already was. Straight after Construct that is False.
+            ' When no row comes back, the current row is left as it was, and GetRow has cleared Valid,
+            ' so the result is False.
             If Not Row Is Nothing Then
                 DataRow = Row
             End If

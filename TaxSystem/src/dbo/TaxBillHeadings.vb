@@ -485,8 +485,8 @@ Public Class TaxBillHeadings
 
     ' Public routines
     Public Function GetRecord(ByVal _CountySchool As String) As Boolean
-        ' When no row matches, the currently loaded record is kept. The returned Valid then
-        ' reflects that earlier record, not this lookup.
+        ' When no row matches, the currently loaded record is kept, but GetRow has cleared Valid,
+        ' so False is returned.
         Dim dRow As DataRow = GetRow(_CountySchool)
         If dRow IsNot Nothing Then
             DataRow = dRow

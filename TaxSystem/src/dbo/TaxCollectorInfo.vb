@@ -275,7 +275,8 @@ Namespace dbo
 
         Public Function GetRecord(_Id As Integer) As Boolean
             Dim row As DataRow = GetRow(_Id)
-            ' When no row matches, the current row is kept and Valid is returned as it stood.
+            ' When no row matches, the current row is kept and GetRow has cleared Valid, so False is
+            ' returned.
             If row IsNot Nothing Then
                 DataRow = row
             End If

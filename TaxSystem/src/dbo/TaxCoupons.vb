@@ -1087,8 +1087,8 @@ Public Class TaxCoupons
   Public Function GetRecord(ByVal _ParcelNo As String) As Boolean
     Dim R As DataRow
     R = GetRow(_ParcelNo)
-    ' When no row is found, the current row is left as it was and the result is whatever Valid
-    ' already holds. Right after a constructor's Clear, that is False.
+    ' When no row is found, the current row is left as it was and GetRow has cleared Valid, so
+    ' the result is False.
     If Not R Is Nothing Then DataRow = R
     Return Valid
   End Function

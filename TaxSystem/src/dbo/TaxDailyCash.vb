@@ -703,8 +703,8 @@ Public Class TaxDailyCash
 
 #Region "Get Records"
   ''' <summary>
-  ''' If no row comes back, the current row is left as it was, and the result is whatever Valid
-  ''' already held.
+  ''' If no row comes back, the current row is left as it was, and GetRow has cleared Valid, so
+  ''' the result is False.
   ''' </summary>
   Public Function GetRecord(_Id As Integer) As Boolean
     Dim dRow As DataRow = GetRow(_Id)

@@ -492,8 +492,8 @@ Public Class TaxInterimAmount
   End Sub
 
   ''' <summary>
-  ''' When no row is found, the current DataRow is left unchanged. The return value then reflects
-  ''' whatever state the instance already had.
+  ''' When no row is found, the current DataRow is left unchanged, and GetRow has cleared Valid, so
+  ''' False is returned.
   ''' </summary>
   Public Function GetRecord(_BillNo As Integer) As Boolean
     Dim Row As DataRow = GetRow(_BillNo)

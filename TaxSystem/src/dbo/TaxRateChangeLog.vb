@@ -175,8 +175,8 @@ Namespace dbo
 		End Sub
 		Public Function GetRecord(ByVal _ID As Integer) As Boolean
 			Dim row As DataRow = GetRow(_ID)
-			' With no row found, the current row is kept, so the result is whatever Valid already
-			' was. Right after construction that is False.
+			' With no row found, the current row is kept, and GetRow has cleared Valid, so the result
+			' is False.
 			If Not row Is Nothing Then
 				DataRow = row
 			End If

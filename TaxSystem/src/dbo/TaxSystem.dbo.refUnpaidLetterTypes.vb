@@ -120,7 +120,7 @@ Public Class refUnpaidLetterTypes
 		If dr IsNot Nothing Then
 			DataRow = dr
 		End If
-		' When no row matches, the current record and Valid keep their previous values.
+		' When no row matches, the current record is kept and GetRow has cleared Valid.
 		Return Valid
 	End Function
 
