@@ -387,8 +387,6 @@ Public Class DboTable
           cmd = Nothing
         End If
       Next
-      dt.Dispose()
-      da.Dispose()
       Return True
     Catch e As OleDbException
       Me.LastError = Me.TranslateException(e)
