@@ -141,6 +141,20 @@ Public Class InterimTests
         Assert.Equal({"270.00", "5.40", "0.00", "264.60"}, amounts("2400002").Skip(4).Take(4).ToArray())
     End Sub
 
+    ''' <summary>Runs a step that shows message boxes, answering each with its first button.</summary>
+    Private Sub AnsweringMessageBoxes(run As Action)
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick,
+            Sub()
+                For Each open As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                    If open.GetType().Name.Contains("MessageBox") Then open.Controls.OfType(Of Button)().First().PerformClick()
+                Next
+            End Sub
+        t.Start()
+        run()
+        t.Dispose()
+    End Sub
+
     <Fact>
     Public Sub AddingABillTakesTheNextNumberAndLogsTheParcelsNewAssessment()
         Dim tm As New dbo.TaxMaster(TaxMenu.conn)
@@ -155,16 +169,7 @@ Public Class InterimTests
         f.p3.Text = "12345" : f.p4.Text = "67" : f.p5.Text = "8"
         GetType(InterimDataEdit).GetMethod("p5_Leave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f, EventArgs.Empty})
         f.assessNew.Text = "15000"
-        Dim t As New Timer With {.Interval = 50}
-        AddHandler t.Tick,
-            Sub()
-                For Each open As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                    If open.GetType().Name.Contains("MessageBox") Then open.Controls.OfType(Of Button)().First().PerformClick()
-                Next
-            End Sub
-        t.Start()
-        f.ok.PerformClick()
-        t.Dispose()
+        AnsweringMessageBoxes(AddressOf f.ok.PerformClick)
         f.Dispose()
 
         Dim ti As New dbo.TaxInterim(TaxMenu.conn, 1)
@@ -184,17 +189,11 @@ Public Class InterimTests
         tm.SchoolAssessment = 10000
         Assert.True(tm.Insert(), tm.LastError)
         Dim f As New ParcelDataEdit("12345-67-8")
-        Dim t As New Timer With {.Interval = 50}
-        AddHandler t.Tick,
+        AnsweringMessageBoxes(
             Sub()
-                For Each open As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                    If open.GetType().Name.Contains("MessageBox") Then open.Controls.OfType(Of Button)().First().PerformClick()
-                Next
-            End Sub
-        t.Start()
-        f.Show()
-        GetType(ParcelDataEdit).GetMethod("splitIntoInterims", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {#7/15/2024#, 12000D, False})
-        t.Dispose()
+                f.Show()
+                GetType(ParcelDataEdit).GetMethod("splitIntoInterims", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {#7/15/2024#, 12000D, False})
+            End Sub)
         f.Dispose()
 
         ' July 2024 opens the 2024-25 school year: nothing before the split, twelve months after.
