@@ -123,11 +123,13 @@ public class CollectionsTests
         graph.AddEdge(1, 2, false);
         Assert.Equal(new[] { "v0", "v1", "v2" }, graph.FindPath("v0", "v2"));
         Assert.Null(graph.FindPath("v2", "v0"));
+        Assert.Null(graph.FindPath("v9", "v0"));
 
         PWeightedGraph<string, int> weighted = new PWeightedGraph<string, int>(4);
         foreach (int i in new[] { 0, 1, 2 }) weighted.AddVertex(i, "v" + i);
         weighted.AddEdge(0, 3, 1);
         weighted.AddEdge(0, 2, 5);
         Assert.Equal(new[] { "v0", "v2" }, weighted.FindPath("v0", "v2"));
+        Assert.Null(weighted.FindPath("v9", "v0"));
     }
 }

@@ -81,15 +81,29 @@ public class LibraryTests
     {
         Color red = Color.FromArgb(200, 30, 30);
         Bitmap flag = new Bitmap(40, 100, PixelFormat.Format32bppPArgb);
-        using (Graphics g = Graphics.FromImage(flag)) g.Clear(red);
+        using (Graphics g = Graphics.FromImage(flag))
+        {
+            g.Clear(red);
+            g.FillRectangle(new SolidBrush(Color.FromArgb(255, 0, 0)), 0, 40, 40, 10);
+            g.FillRectangle(new SolidBrush(Color.FromArgb(140, 120, 120)), 0, 70, 40, 10);
+        }
         ColorMorphImageZone zone = new ColorMorphImageZone(0, 10, 40, 20, red, Color.FromArgb(30, 30, 200), 15);
         Assert.Equal(Color.FromArgb(85, 63, 191), zone.MorphColor(ColorMorphImageZone.HSBtoRGB(10, 0.5f, 0.5f)));
+        // A colour between the table's whole percents is recoloured too.
+        Color offGrid = zone.MorphColor(Color.FromArgb(201, 31, 29));
+        Assert.True(offGrid.B > offGrid.R, offGrid.ToString());
         ColorMorphImage morph = new ColorMorphImage(0);
         morph.Zones.Add(zone);
+        // Saturation raised past 100 stays at 100; a silver zone takes the desired hue.
+        morph.Zones.Add(new ColorMorphImageZone(0, 40, 40, 10, Color.FromArgb(150, 100, 100), Color.FromArgb(0, 0, 255), 15));
+        morph.Zones.Add(new ColorMorphImageZone(0, 70, 40, 10, Color.White, Color.FromArgb(0, 0, 255), 15) { IsSilver = true });
         morph.SourceImage = flag;
         Bitmap result = (Bitmap)morph.GetResultImage();
         Assert.Equal(Color.FromArgb(30, 30, 198), result.GetPixel(5, 20));
         Assert.Equal(red, result.GetPixel(5, 60));
+        Assert.Equal(Color.FromArgb(0, 0, 255), result.GetPixel(5, 45));
+        Color silver = result.GetPixel(5, 75);
+        Assert.True(silver.B > silver.R, silver.ToString());
         Assert.True(morph.ticks > 0);
     }
 

@@ -1,4 +1,6 @@
+using System;
 using System.Linq;
+using Thread = System.Threading.Thread;
 using System.Text.RegularExpressions;
 using System.Windows.Forms;
 using Valvolio.Midi;
@@ -39,6 +41,38 @@ public class MidiTests
         Assert.Equal("0: ElectricBassFinger", player.MidiFile.GetInstrumentList().Single().InstrumentNameWithTrack);
         Assert.Equal(new[] { 0, 250 }, NoteOns(player).Select(n => n.MilliSeconds));
         Assert.Equal(new[] { 250, 500 }, NoteOns(player).Select(n => n.NoteOffMilliseconds));
+
+        // An asynchronous load of a missing file tells its listeners.
+        MidiFile missing = new MidiFile();
+        System.Threading.ManualResetEvent told = new System.Threading.ManualResetEvent(false);
+        missing.Progress += (s, e) => { if (e.Cancelled) told.Set(); };
+        missing.LoadAsync(TestSupport.TempFile("missing.mid"));
+        Assert.True(told.WaitOne(2000));
+    }
+
+    [Fact]
+    public void AHandlerThatCancelsStopsLoadingAndNormalizing()
+    {
+        int loadCancels = 0, normalizeCancels = 0;
+        MidiFile midi = new MidiFile();
+        midi.Progress += (s, e) => { if (e.Completed) { } else if (e.Cancelled) loadCancels++; else e.Cancelled = true; };
+        midi.Load(TestSupport.Midi("cancel.mid", Tempo.Concat(Notes(40, 43, 45)).ToArray()));
+        Assert.Equal(1, loadCancels);
+        Assert.Single(midi.Tracks[0].Messages);
+
+        midi = new MidiFile();
+        midi.Load(TestSupport.Midi("cancel.mid", Tempo.Concat(Notes(40, 43, 45)).ToArray()));
+        MidiPlayer player = new MidiPlayer(midi, 0, 0, 100, 100);
+        EventHandler<MidiPlayerEventArgs> cancelFirst = (s, e) => { if (e.Completed) { } else if (e.Cancelled) normalizeCancels++; else e.Cancelled = true; };
+        player.NormalizeProgress += cancelFirst;
+        player.Normalize();
+        Assert.Equal(1, normalizeCancels);
+        // Normalizing ends with the tick it was cancelled in.
+        Assert.Single(NoteOns(player));
+        // The next normalization runs whole.
+        player.NormalizeProgress -= cancelFirst;
+        player.Normalize();
+        Assert.Equal(3, NoteOns(player).Length);
     }
 
     [Fact]
@@ -109,5 +143,16 @@ public class MidiTests
         string[] log = TestSupport.StubLog(player.Play, lines => lines.Any(l => l.StartsWith("midiOutClose")));
         Assert.Equal(new[] { "midiOutShortMsg C0 00 00", "midiOutShortMsg 90 28 64", "midiOutShortMsg 80 28 00" },
             log.Where(l => l.Contains("ShortMsg")).Select(l => Regex.Replace(l, @"handle=\d+ ", "")));
+
+        // A seek back to the start is forgotten when playing starts again.
+        MidiPlayer song = Normalized("song.mid", Tempo.Concat(Notes(40, 43, 45, 47)).ToArray());
+        song.Play();
+        Thread.Sleep(200);
+        song.SetPosition(0);
+        song.Stop();
+        song.Play();
+        Thread.Sleep(100);
+        Assert.InRange(song.Position, 0, 1000);
+        song.Stop();
     }
 }

@@ -2,6 +2,7 @@ using System;
 using System.IO;
 using System.Linq;
 using System.Net;
+using System.Threading;
 using Valvolio.Misc;
 using Valvolio.Net;
 using Xunit;
@@ -55,6 +56,29 @@ public class NetTests
             // The engine address is fixed in the library; the proxy setting brings it here.
             WebRequest.DefaultWebProxy = new WebProxy(url);
             try { Assert.Equal(new[] { "http://tax.example/pay", "https://s.example/" }, new WebSearch(WebSearch.SearchEngine.Bing).Search("tax bill")); }
+            finally { WebRequest.DefaultWebProxy = old; }
+        }
+    }
+
+    [Fact]
+    public void CancelledAsyncSearchAndFetchReportNoCompletion()
+    {
+        string url;
+        IWebProxy old = WebRequest.DefaultWebProxy;
+        ManualResetEvent completed = new ManualResetEvent(false);
+        using (TestSupport.Serve("<a href=\"http://tax.example/pay\">p</a>", out url))
+        {
+            WebRequest.DefaultWebProxy = new WebProxy(url);
+            try
+            {
+                WebSearch search = new WebSearch(WebSearch.SearchEngine.Bing);
+                search.SearchProgress += (s, e) => { if (e.Completed) completed.Set(); else if (e.PercentDone == 20) search.Cancel(); };
+                search.SearchAsync("tax bill");
+                FetchWebPage page = new FetchWebPage();
+                page.FetchProgress += (s, e) => { if (e.Completed) completed.Set(); else if (e.PercentDone == 20) page.Cancel(); };
+                page.FetchAsync(url + "/boro/index.html");
+                Assert.False(completed.WaitOne(1500));
+            }
             finally { WebRequest.DefaultWebProxy = old; }
         }
     }

@@ -88,9 +88,11 @@ namespace Valvolio.Collections
         /// <returns>An array of vertices representing the path between the two vertices.</returns>
         public T[] FindPath(T Value1, T Value2)
         {
-            // The first vertex with an equal value wins; a missing value gives -1.
+            // The first vertex with an equal value wins; a missing value gives -1, and a missing
+            // start value gives no path.
             int index1 = FindIndex(Value1);
             int index2 = FindIndex(Value2);
+            if (index1 < 0) return null;
 
             // The path stack uses the default stack capacity, so a path longer than 4096 vertices
             // overflows it.

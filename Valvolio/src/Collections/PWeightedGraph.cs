@@ -71,12 +71,13 @@ namespace Valvolio.Collections
 
         /// <summary>
         /// Returns the vertex values from Value1 to Value2 along the first depth-first path found,
-        /// or null when there is none; if a value is absent FindIndex gives -1 and indexing throws.
+        /// or null when there is none, as when the start value is absent (FindIndex gives -1).
         /// </summary>
         public T[] FindPath(T Value1, T Value2)
         {
             int index1 = FindIndex(Value1);
             int index2 = FindIndex(Value2);
+            if (index1 < 0) return null;
             PStack<T> resultStack = new PStack<T>();
             // Visited flags from an earlier search must be reset or those vertices would be
             // skipped.

@@ -290,9 +290,9 @@ namespace Valvolio.Imaging
                                         bri = (short)(result.GetBrightness() * 100);
                                     }
                                     isMatch = false;
-                                    // Silver and black zones never pass the match test here, so
-                                    // they leave pixels unchanged.
-                                    if (zone.IsSilver || zone.IsBlack) { }    // no color match test for silver or black
+                                    // Silver and black zones take every pixel in the zone, as they
+                                    // have no hue to match.
+                                    if (zone.IsSilver || zone.IsBlack) isMatch = true;    // no color match test for silver or black
                                     else
                                         isMatch = colorInRange(hue, zone.originalHue, zone.colorMatchRange);
 
@@ -312,13 +312,13 @@ namespace Valvolio.Imaging
                                                 hue += 360;
 
                                             sat = (short)(zone.deisiredSaturation + (sat - zone.originalSaturation));
-                                            // Saturation wraps rather than clamps: 110 becomes 10
-                                            // and -5 becomes 95.
+                                            // Saturation is clamped: 110 becomes 100 and -5
+                                            // becomes 0.
                                             if (sat > 100)
-                                                sat -= 100;
+                                                sat = 100;
                                             else
                                                 if (sat < 0)
-                                                sat += 100;
+                                                sat = 0;
                                         }
                                         // Note, brightness will be whatever it originally was
                                         if (method == METHOD.COLOR_MAP)
@@ -366,7 +366,8 @@ namespace Valvolio.Imaging
     internal class ImageRegion
     {
         public bool isThread;
-        public bool inThread;
+        // Volatile: the main thread and the band's worker wait on each other through it.
+        public volatile bool inThread;
         public short y;
         public short height;
         public short bytesPerLine;

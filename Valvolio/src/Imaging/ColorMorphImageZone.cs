@@ -121,8 +121,11 @@ namespace Valvolio.Imaging
 		public Color MorphColor
 			( Color c)
 		{
-			// A colour outside the table is returned unchanged.
+			// A colour off the table's whole-percent grid is looked up by its own hue, saturation and
+			// brightness; one outside the hue window is returned unchanged.
 			Color rColor=c;
+			if(!colorLookup.ContainsKey(c))
+				c=HSBtoRGB((short)c.GetHue(),(short)(c.GetSaturation()*100)/100f,(short)(c.GetBrightness()*100)/100f);
 
 			if(colorLookup.ContainsKey(c))
 				rColor=(Color)colorLookup[c];

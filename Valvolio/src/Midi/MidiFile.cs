@@ -80,6 +80,7 @@ namespace Valvolio.Midi {
 			loadWorker = new BackgroundWorker();
 			loadWorker.DoWork += new DoWorkEventHandler(LoadDoWork);
 			loadWorker.WorkerReportsProgress = false;
+			loadWorker.WorkerSupportsCancellation = true;
 			loadWorker.RunWorkerAsync(fileName);
 		}
 
@@ -92,6 +93,7 @@ namespace Valvolio.Midi {
 			FileName = fileName;
 			Division = 0;
 			Tracks = new MidiTrackCollection();
+			loadingEventArgs.Cancelled = false;
 			try {
 				fileStream = new FileStream(fileName, FileMode.Open, FileAccess.Read, FileShare.Read);
 				skipHeader(fileStream);
@@ -101,7 +103,8 @@ namespace Valvolio.Midi {
 				// One args instance is reused for every Progress call, so handlers see its values
 				// change between calls.
 				loadingEventArgs.TrackCount = TrackCount;
-				for(trackNo=0; trackNo<TrackCount; trackNo++) {
+				// A handler that sets Cancelled stops the reading.
+				for(trackNo=0; trackNo<TrackCount && !loadingEventArgs.Cancelled; trackNo++) {
 					trackEventIndex = 0;
 					readTrack(fileStream);
 				}
@@ -109,6 +112,9 @@ namespace Valvolio.Midi {
 				onComplete();
 			}
 			catch(Exception exception) {
+				// Listeners get the cancelled notice, as an asynchronous load has no other way to
+				// tell them it failed.
+				onCancelled();
 				throw exception;
 			}
 			finally {
@@ -298,7 +304,7 @@ namespace Valvolio.Midi {
 			loadingEventArgs.CurrentTrackLength = trackData.Length;
 			track = new MidiTrack(trackNo);
 			
-			while(trackIndex < trackData.Length) { 
+			while(trackIndex < trackData.Length && !loadingEventArgs.Cancelled) { 
 				previousTicks = ticks;
 				ticks += getVariableLengthInt();
 

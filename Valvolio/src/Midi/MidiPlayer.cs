@@ -20,6 +20,8 @@ namespace Valvolio.Midi {
 		protected const int MOM_DONE = 0x3C9;
 		int currentMessageIndex;
 		int handle;
+		// The callback handed to the device is kept here, so it is not collected while the device is open.
+		MidiOutProc outProc;
 		Stopwatch stopWatch;
 		Timer musicTimer;
 		int pendingMessageIndex;
@@ -81,6 +83,7 @@ namespace Valvolio.Midi {
 			normalizeWorker = new BackgroundWorker();
 			normalizeWorker.DoWork += NormalizeDoWork;
 			normalizeWorker.WorkerReportsProgress = false;
+			normalizeWorker.WorkerSupportsCancellation = true;
 			normalizeWorker.RunWorkerAsync();
 		}
 		void NormalizeDoWork(object sender, DoWorkEventArgs e) {
@@ -152,9 +155,10 @@ namespace Valvolio.Midi {
 		}
 		internal void startPlaying() {
 			// Opens device 0. Any non-zero result throws before any timer is created.
-			int rtn = midiOutOpen(ref handle, 0, HandleMessage, 0, CALLBACK_FUNCTION);
+			int rtn = midiOutOpen(ref handle, 0, outProc = HandleMessage, 0, CALLBACK_FUNCTION);
 			if (rtn != 0) throw new Exception("Midi error: " + rtn);
 			Position = 0;
+			watchAdjust = 0;
 			progressCount = 0;
 			currentMessageIndex = pendingMessageIndex = 0;
 			musicTimer = new Timer(1);
@@ -192,7 +196,8 @@ namespace Valvolio.Midi {
 		}
 		private void onNormalizingProgress(MidiMessage msg) {
 			EventHandler<MidiPlayerEventArgs> handler = NormalizeProgress;
-			if (handler != null) {
+			// Once cancelled, the rest of the tick is normalized without being reported.
+			if (handler != null && !normalizeEventArgs.Cancelled) {
 				normalizeEventArgs.ClearMessages();
 				normalizeEventArgs.AddMessage(msg);
 				normalizeEventArgs.Position = totProcessedMessages;
@@ -214,7 +219,8 @@ namespace Valvolio.Midi {
 				else {
 					handler(this, normalizeEventArgs);
 				}
-				// A handler may set Cancelled on the shared args to request cancellation.
+				// A handler may set Cancelled on the shared args to request cancellation; Normalize
+				// then stops.
 				if (normalizeEventArgs.Cancelled) onNormalizingCancelled();
 			}
 		}
@@ -372,6 +378,7 @@ namespace Valvolio.Midi {
 			int[] trackIndex = new int[MidiFile.Tracks.Count];
 
 			this.NormalizedTracks = new MidiMessageCollection();
+			normalizeEventArgs.Cancelled = false;
 			long tick, lastTempoTick;
 			tick = lastTempoTick = 0;
 			long msgTick;
@@ -397,8 +404,8 @@ namespace Valvolio.Midi {
 			measure = beat = 0;
 			eof = false;
 			// Ticks advance one at a time. eof stays true only when no track has any unread
-			// message left.
-			for (; !eof; tick++) {
+			// message left, or when a handler cancelled.
+			for (; !eof && !normalizeEventArgs.Cancelled; tick++) {
 				// start by assuming that it is the end of file
 				eof = true;
 				// this loop goes as long as needed (very often taking several

@@ -82,7 +82,7 @@ namespace Valvolio.Net
 			catch { }
 
             // Raises the cancelled event right away, whether or not the worker has stopped. The
-            // worker itself does not check CancellationPending.
+            // worker's fetch then reports no more progress and no completion.
             onCancelled();
 		}
 
@@ -99,11 +99,13 @@ namespace Valvolio.Net
 			fetchWorker = new BackgroundWorker();
 			fetchWorker.DoWork += FetchDoWork;
 			fetchWorker.WorkerReportsProgress = false;
+			fetchWorker.WorkerSupportsCancellation = true;
 			fetchWorker.RunWorkerAsync(PageURL);
 		}
 
 		void onProgress(int percentDone)
 		{
+			if (fetchWorker != null && fetchWorker.CancellationPending) return;
 			EventHandler<FetchWebPageEventArgs> eh = FetchProgress;
 			PercentDone = percentDone;
 			if (eh != null)
@@ -118,6 +120,7 @@ namespace Valvolio.Net
 
 		void onComplete()
 		{
+			if (fetchWorker != null && fetchWorker.CancellationPending) return;
 			EventHandler<FetchWebPageEventArgs> eh = FetchProgress;
 			PercentDone = 100;
 			if (eh != null)

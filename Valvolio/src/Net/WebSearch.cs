@@ -67,8 +67,8 @@ namespace Valvolio.Net
             }
             catch { }
 
-            // Raises the cancelled event immediately. The worker does not check
-            // CancellationPending.
+            // Raises the cancelled event immediately. The worker's search then reports no more
+            // progress and no completion.
             onCancelled();
         }
 
@@ -82,11 +82,13 @@ namespace Valvolio.Net
 			searchWorker = new BackgroundWorker();
 			searchWorker.DoWork += SearchDoWork;
 			searchWorker.WorkerReportsProgress = false;
+			searchWorker.WorkerSupportsCancellation = true;
 			searchWorker.RunWorkerAsync(searchString);
 		}
 
 		void onProgress(int percentDone)
 		{
+			if (searchWorker != null && searchWorker.CancellationPending) return;
 			EventHandler<WebSearchEventArgs> eh = SearchProgress;
 			PercentDone = percentDone;
 			if (eh != null)
@@ -101,6 +103,7 @@ namespace Valvolio.Net
 
 		void onComplete()
 		{
+			if (searchWorker != null && searchWorker.CancellationPending) return;
 			EventHandler<WebSearchEventArgs> eh = SearchProgress;
             PercentDone = 100;
 			if (eh != null)
