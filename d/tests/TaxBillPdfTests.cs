@@ -181,6 +181,31 @@ namespace d.Tests
             Assert.DoesNotContain("JANE Q TAXPAYER", BillFolder.Text(Request(script, "7'").Pdf));
         }
 
+        [Theory]
+        [InlineData("taxbill-sample-5.php")]
+        [InlineData("taxbill-sample.php")]
+        public void TheAccountComesFromTheSettings(string script)
+        {
+            using (var connection = new MySqlConnection($"Server={Environment.GetEnvironmentVariable("TAXDB_HOST")};User ID=root;Pooling=False"))
+            {
+                connection.Open();
+                new MySqlCommand("CREATE OR REPLACE USER 'taxbills'@'%' IDENTIFIED BY 'bills-pw'; GRANT ALL ON taxdatabase.* TO 'taxbills'@'%';", connection).ExecuteNonQuery();
+            }
+            try
+            {
+                Environment.SetEnvironmentVariable("TAXDB_USER", "taxbills");
+                Environment.SetEnvironmentVariable("TAXDB_PASSWORD", "bills-pw");
+                Assert.Contains("JANE Q TAXPAYER", BillFolder.Text(Request(script, "7").Pdf));
+                Environment.SetEnvironmentVariable("TAXDB_PASSWORD", "not-the-password");
+                Assert.ThrowsAny<MySqlException>(() => Request(script, "7"));
+            }
+            finally
+            {
+                Environment.SetEnvironmentVariable("TAXDB_USER", null);
+                Environment.SetEnvironmentVariable("TAXDB_PASSWORD", null);
+            }
+        }
+
         [Fact]
         public void FourPaymentCouponsLeaveTheirFreeSlotToThePayInFullInstruction()
         {

@@ -105,8 +105,10 @@ namespace CompiledScripts
             locals.SetItemValue(new Pchp.Core.IntStringKey(@"taxtype"), (PhpValue)@"S");
             locals.SetItemValue(new Pchp.Core.IntStringKey(@"boxconn"), PhpValue.FromClass(new Peachpie.Library.PDO.PDO(ctx, @"sqlite:forms2print.db")));
 
+            // The account is a setting: TAXDB_USER and TAXDB_PASSWORD, else root without a password.
             locals.SetItemValue(new Pchp.Core.IntStringKey(@"conn"), PhpValue.FromClass(
-                new Peachpie.Library.MySql.MySqli.mysqli(ctx, @"192.168.1.90", @"root", @"", @"taxdatabase", -1, null, 0)));
+                new Peachpie.Library.MySql.MySqli.mysqli(ctx, @"192.168.1.90", System.Environment.GetEnvironmentVariable("TAXDB_USER") ?? @"root",
+                    System.Environment.GetEnvironmentVariable("TAXDB_PASSWORD") ?? @"", @"taxdatabase", -1, null, 0)));
 
             // Reads the configured batch row. Its result and first row are stored in locals, where
             // included scripts sharing this array can read them.

@@ -73,7 +73,8 @@ e.dash_php.IncludeDash(@ctx, @locals, @this, @self);
             @locals.SetItemValue(new IntStringKey("mcode"), (PhpValue)"97");
             @locals.SetItemValue(new IntStringKey("taxtype"), (PhpValue)"S");
             @locals.SetItemValue(new IntStringKey("boxconn"), PhpValue.FromClass(new Peachpie.Library.PDO.PDO(@ctx, "sqlite:forms2print.db")));
-            var connection = new Peachpie.Library.MySql.MySqli.mysqli(@ctx, "192.168.1.90", "root", "", "taxdatabase", -1, (string)null, 0);
+            // The account is a setting: TAXDB_USER and TAXDB_PASSWORD, else root without a password.
+            var connection = new Peachpie.Library.MySql.MySqli.mysqli(@ctx, "192.168.1.90", System.Environment.GetEnvironmentVariable("TAXDB_USER") ?? "root", System.Environment.GetEnvironmentVariable("TAXDB_PASSWORD") ?? "", "taxdatabase", -1, (string)null, 0);
             @locals.SetItemValue(new IntStringKey("conn"), PhpValue.FromClass(connection));
             // The config row is fetched before FillBoxData runs, so anything that script reads
             // from crow or cresult is already set.
