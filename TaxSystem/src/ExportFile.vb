@@ -17,12 +17,12 @@ Public Class ExportFile
     End Sub
 
     ''' <summary>
-    ''' Wraps a value in double quotes only when it contains a comma, so it stays a single column.
-    ''' Values without a comma pass through unchanged.
+    ''' Wraps a value in double quotes, with its own quotes doubled, only when it contains a comma,
+    ''' a quote or a line break, so it stays a single column. Other values pass through unchanged.
     ''' </summary>
     Private Function csv(ByVal p As String) As String
-        If p.Contains(",") Then
-            p = """" & p & """"
+        If p.Contains(",") OrElse p.Contains("""") OrElse p.Contains(vbCr) OrElse p.Contains(vbLf) Then
+            p = """" & p.Replace("""", """""") & """"
         End If
         Return p
     End Function

@@ -123,7 +123,7 @@ Public Class InterimDataEdit
         assessNew.Text = Format(taxInterim.NewAssessment, "#########0")
         assessChange.Text = Format(taxInterim.AssessmentDiff, "#########0")
         homesteadAmt.Text = Format(taxInterim.Homestead, "######0.00")
-        If taxInterim.ParcelNo.Length >= 8 Then
+        If taxInterim.ParcelNo.Length >= 10 Then
             ' Parcel numbers are stored as 5-2-1 digits joined by dashes, e.g. "12345-67-8".
             ' Offsets 5 and 8 are the dashes.
             p3.Text = taxInterim.ParcelNo.Substring(0, 5)
@@ -491,9 +491,9 @@ Public Class InterimDataEdit
         Dim ea As InterimDataEditAmounts = New InterimDataEditAmounts(Me.taxInterim)
         ea.ShowDialog(Me)
         ea.Dispose()
-        ' The amounts dialog works on the same taxInterim object, and the form is then refreshed
-        ' with showBill.
-        Me.showBill()
+        ' The amounts dialog saves the bill's stored amounts, which calcRates reads; only the amounts
+        ' are refreshed, so what is typed on this form stays.
+        recalculateAmounts()
     End Sub
 
     ''' <summary>

@@ -82,8 +82,9 @@ Partial Class LienFile
         If TaxMenu.isDualCounty() And cbt.Checked Then
             td = TaxMenu.getTaxDates()
             ' Single quotes are doubled so the county number stays inside the SQL literal. Parcels
-            ' with a blank or null CountyNo are also included.
-            selDist += " and (CountyNo='' or CountyNo is null or CountyNo='" & Replace(lmf.CountyNo, "'", "''") & "')"
+            ' with a blank or null CountyNo are also included. The selection is bracketed so the
+            ' county applies to both halves of a boro-or-school selection.
+            selDist = "(" & selDist & ") and (CountyNo='' or CountyNo is null or CountyNo='" & Replace(lmf.CountyNo, "'", "''") & "')"
         End If
 
         Try
@@ -235,11 +236,12 @@ Partial Class LienFile
                     sw = Nothing
                     ' The output is renamed to start with the first two characters of the county
                     ' number. The old target is deleted first because File.Move throws when the
-                    ' destination exists. Errors from either step are ignored, so the file can
-                    ' stay under the name the user chose.
+                    ' destination exists, unless the name holds no "TxLiens" and so is the file
+                    ' just written. Errors from either step are ignored, so the file can stay
+                    ' under the name the user chose.
                     ln = lienFileName.Replace("TxLiens", TaxMenu.getTaxDates(lmf.CountyNo).CountyNo.Substring(0, 2) & "TxLiens")
                     Try
-                        IO.File.Delete(ln)
+                        If ln <> lienFileName Then IO.File.Delete(ln)
                     Catch
                     End Try
                     Try

@@ -81,6 +81,33 @@ Public Class CashReportsTests
     End Function
 
     <Fact>
+    Public Sub ExportQuotesANameWithACommaAndDoublesItsQuotes()
+        Dim tm As dbo.TaxMaster = AddParcel("00001-00-0", "SMITH ""JACK"", JOHN")
+        tm.PropDesc(0) = "LOT 1"
+        Assert.True(tm.Update(), tm.LastError)
+        Dim csvFile As String = IO.Path.Combine(Folder, "TxExport.csv")
+        Dim f As New ExportFile
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick,
+            Sub()
+                For Each open As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                    If open.GetType().Name.Contains("MessageBox") Then
+                        open.Controls.OfType(Of Button)().First().PerformClick()
+                    Else
+                        AnswerSaveDialog(open, csvFile)
+                    End If
+                Next
+            End Sub
+        t.Start()
+        f.Show()
+        f.ok.PerformClick()
+        t.Dispose()
+        f.Dispose()
+        Dim row As String = IO.File.ReadAllLines(csvFile)(1)
+        Assert.StartsWith("TEST TWP,05/20/2025,12-00001-00-0,""SMITH """"JACK"""", JOHN"",,,,LOT 1,NOT PAID,", row)
+    End Sub
+
+    <Fact>
     Public Sub NewParcelNumberIsPaddedAndMustNotExist()
         Assert.Equal("00123-06-0", ParcelNew.formatParcelNo("123", "6", ""))
         Assert.Equal("12345-67-8", ParcelNew.formatParcelNo("12345", "67", "8"))

@@ -183,6 +183,31 @@ Public Class InterimTests
     End Sub
 
     <Fact>
+    Public Sub EditingABillKeepsWhatIsTypedWhenTheAmountsAreEdited()
+        ' A bill saved without the last digit of its parcel number.
+        Dim ti As dbo.TaxInterim = AddBill(1, "T", 10000)
+        ti.ParcelNo = "12345-67-"
+        Assert.True(ti.Update(), ti.LastError)
+        Dim f As New InterimDataEdit("", "1")
+        f.Show()
+        f.name1.Text = "NEW OWNER"
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick,
+            Sub()
+                For Each open As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                    If TypeOf open Is InterimDataEditAmounts Then DirectCast(open, InterimDataEditAmounts).btUpdate.PerformClick()
+                Next
+            End Sub
+        t.Start()
+        f.btEditValues.PerformClick()
+        t.Dispose()
+        Assert.Equal("NEW OWNER", f.name1.Text)
+        Assert.Equal("250", f.faceAmt.Text)
+        f.Dispose()
+        Assert.True(New dbo.TaxInterimAmount(TaxMenu.conn).GetRecord(1))
+    End Sub
+
+    <Fact>
     Public Sub ASchoolSplitInJulyBillsTheSchoolYearOnce()
         Dim tm As New dbo.TaxMaster(TaxMenu.conn)
         tm.ParcelNo = "12345-67-8"

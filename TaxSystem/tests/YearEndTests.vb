@@ -175,6 +175,61 @@ Public Class YearEndTests
     End Sub
 
     <Fact>
+    Public Sub DualCountyLienFileTakesTheChosenCountysUnpaidParcelsIntoTheFileSaved()
+        ' The dual county: 2201 and 2202, each with a county millage.
+        Assert.True(TaxMenu.taxDates.Delete(), TaxMenu.taxDates.LastError)
+        For Each county In {"2201", "2202"}
+            Dim td As New dbo.TaxDates(TaxMenu.conn)
+            td.CountyNo = county
+            td.CtyDesc(0) = "COUNTY" : td.CtyMillage(0) = 50 : td.County(0) = "Y"
+            td.SchMillage(0) = 200
+            Assert.True(td.Insert(), td.LastError)
+        Next
+        TaxMenu.loadTaxDates()
+        Assert.Equal("", LienMillageFile.createLienMillages())
+        For Each county In {"2201", "2202"}
+            Dim tm As New dbo.TaxMaster(TaxMenu.conn, "12345-67-8")
+            tm.ParcelNo = "0000" & county.Substring(3) & "-00-0"
+            tm.CountyNo = county
+            Assert.True(tm.Insert(), tm.LastError)
+        Next
+
+        Dim report As String = IO.Path.Combine(Folder, "ParcelsToLien.txt"), lienFile As String = IO.Path.Combine(Folder, "liens.txt")
+        Dim f As New LienFile
+        Dim t As New Windows.Forms.Timer With {.Interval = 50}
+        AddHandler t.Tick,
+            Sub()
+                For Each open As Windows.Forms.Form In Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form)().ToList()
+                    If TypeOf open Is YearEndCountySelect Then
+                        DirectCast(open, YearEndCountySelect).county.SelectedValue = "2201"
+                        DirectCast(open, YearEndCountySelect).ok.PerformClick()
+                    ElseIf TypeOf open Is SelectPrinter Then
+                        DirectCast(open, SelectPrinter).printToFile.Checked = True
+                        DirectCast(open, SelectPrinter).printToFileName.Text = report
+                        DirectCast(open, SelectPrinter).ok.PerformClick()
+                    ElseIf open.GetType().Name.Contains("MessageBox") Then
+                        open.Controls.OfType(Of Windows.Forms.Button)().OrderBy(Function(b) b.Left).First().PerformClick()
+                    Else
+                        AnswerSaveDialog(open, lienFile)
+                    End If
+                Next
+            End Sub
+        t.Start()
+        f.Show()
+        f.cbt.Checked = True
+        f.school.Checked = True
+        f.ok.PerformClick()
+        t.Dispose()
+        f.Dispose()
+
+        ' County 2201's parcel and the one without a county (taken as the first county), not 2202's.
+        Dim listed = IO.File.ReadAllLines(report).Where(Function(l) l.StartsWith("22-0")).Select(Function(l) l.Substring(0, 16)).ToArray()
+        Assert.Equal({"22-01-00001-00-0", "22-01-12345-67-8"}, listed)
+        ' Saved under a name without TxLiens, the file stays where it was saved.
+        Assert.Equal(2, IO.File.ReadAllLines(lienFile).Length)
+    End Sub
+
+    <Fact>
     Public Sub SavingLastYearsPaymentsArchivesEachParcelAndClearsThePayments()
         Dim tm As New dbo.TaxMaster(TaxMenu.conn, "12345-67-8")
         tm.PaidBoro = "X" : tm.TotPaidBoro = 49 : tm.DatePaidBoro = #4/10/2025#

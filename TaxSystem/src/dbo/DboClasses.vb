@@ -202,9 +202,9 @@ Namespace dbo
                     For Each Row As DataRow In Data.Rows
                         Dim NewTaxCertRequestor As TaxCertRequestor
                         ' Each result takes this instance's connection string if it has one,
-                        ' otherwise it shares Conn. Trans is not passed to the new objects.
+                        ' otherwise it shares Conn and Trans.
                         If ConnectionString.Equals("") Then
-                            NewTaxCertRequestor = New TaxCertRequestor(Conn)
+                            NewTaxCertRequestor = New TaxCertRequestor(Conn, Trans)
                         Else
                             NewTaxCertRequestor = New TaxCertRequestor(ConnectionString)
                         End If
@@ -590,9 +590,9 @@ Namespace dbo
                     For Each Row As DataRow In Data.Rows
                         Dim NewTaxCerts As TaxCerts
                         ' Each result takes this instance's connection string if it has one,
-                        ' otherwise it shares Conn. Trans is not passed to the new objects.
+                        ' otherwise it shares Conn and Trans.
                         If ConnectionString.Equals("") Then
-                            NewTaxCerts = New TaxCerts(Conn)
+                            NewTaxCerts = New TaxCerts(Conn, Trans)
                         Else
                             NewTaxCerts = New TaxCerts(ConnectionString)
                         End If

@@ -255,7 +255,7 @@ Public Class MonthLog
         For Each dr As DataRow In dt.Rows
           ' Without a connection string, every item reuses this object's open connection.
           If Me.ConnectionString.Equals("") Then
-            rec = New MonthLog(Me.Conn)
+            rec = New MonthLog(Me.Conn, Me.Trans)
           Else
             rec = New MonthLog(Me.ConnectionString)
           End If

@@ -541,7 +541,7 @@ Public Class TaxBillHeadings
                     ' Each new record reuses this object's open connection when no connection
                     ' string was set. Otherwise it gets its own connection string.
                     If ConnectionString.Equals("") Then
-                        NewRec = New TaxBillHeadings(Conn)
+                        NewRec = New TaxBillHeadings(Conn, Trans)
                     Else
                         NewRec = New TaxBillHeadings(ConnectionString)
                     End If

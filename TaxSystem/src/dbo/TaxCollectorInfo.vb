@@ -333,7 +333,7 @@ Namespace dbo
                         ' Each result shares this object's connection, or gets the same connection
                         ' string, following how this object was constructed.
                         If ConnectionString.Equals("") Then
-                            rec = New TaxCollectorInfo(Conn)
+                            rec = New TaxCollectorInfo(Conn, Trans)
                         Else
                             rec = New TaxCollectorInfo(ConnectionString)
                         End If

@@ -1141,7 +1141,7 @@ Public Class TaxCoupons
           ' Each result uses the same source as this object: the open connection when the
           ' connection string is empty, otherwise the connection string.
           If ConnectionString.Equals("") Then
-            c = New TaxCoupons(Conn)
+            c = New TaxCoupons(Conn, Trans)
           Else
             c = New TaxCoupons(ConnectionString)
           End If

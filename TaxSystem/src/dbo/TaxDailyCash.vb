@@ -768,7 +768,7 @@ Public Class TaxDailyCash
           ' Each result follows the caller's setup. It shares this instance's open connection when
           ' there is no connection string, and otherwise gets the string so it can open its own.
           If ConnectionString.Equals("") Then
-            NewTaxDailyCash = New TaxDailyCash(Conn)
+            NewTaxDailyCash = New TaxDailyCash(Conn, Trans)
           Else
             NewTaxDailyCash = New TaxDailyCash(ConnectionString)
           End If

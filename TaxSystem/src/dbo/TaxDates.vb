@@ -1097,10 +1097,9 @@ Inherits DboTable
                 For Each Row As DataRow In dt.Rows
                     Dim TO_TaxDates As TaxDates
                     ' Each result copies this object's mode: it shares Conn when no connection
-                    ' string is set, otherwise it gets its own connection string. Trans is not
-                    ' passed on to the new objects.
+                    ' string is set, with its Trans, otherwise it gets its own connection string.
                     If ConnectionString.Equals("") Then
-                        TO_TaxDates = New TaxDates(Conn)
+                        TO_TaxDates = New TaxDates(Conn, Trans)
                     Else
                         TO_TaxDates = New TaxDates(ConnectionString)
                     End If 

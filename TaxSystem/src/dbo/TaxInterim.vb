@@ -935,7 +935,7 @@ Public Class TaxInterim
                 For Each R As DataRow In dt.Rows
                     Dim rec As TaxInterim
                     If ConnectionString.Equals("") Then
-                        rec = New TaxInterim(Conn)
+                        rec = New TaxInterim(Conn, Trans)
                     Else
                         rec = New TaxInterim(ConnectionString)
                     End If

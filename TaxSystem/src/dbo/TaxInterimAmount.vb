@@ -553,7 +553,7 @@ Public Class TaxInterimAmount
           ' With no connection string, each result shares this instance's Conn. Otherwise each
           ' result gets its own instance built from the string.
           If ConnectionString.Equals("") Then
-            nRow = New TaxInterimAmount(Conn)
+            nRow = New TaxInterimAmount(Conn, Trans)
           Else
             nRow = New TaxInterimAmount(ConnectionString)
           End If

@@ -972,10 +972,9 @@ Public Class TaxInterimHead
             If dt.Rows.Count > 0 Then
                 For Each dr As DataRow In dt.Rows
                     ' Each returned record gets either the same connection object or the same
-                    ' connection string as this one. The Trans of this object is not passed on to
-                    ' them.
+                    ' connection string as this one; with the connection object, also its Trans.
                     If ConnectionString.Equals("") Then
-                        T = New TaxInterimHead(Conn)
+                        T = New TaxInterimHead(Conn, Trans)
                     Else
                         T = New TaxInterimHead(ConnectionString)
                     End If

@@ -689,7 +689,7 @@ Namespace dbo
 
         ''' <summary>
         ''' Returns Valid rather than whether a row was found. When no row matches, the current row
-        ''' is left unchanged, so the result still reflects the record held before the call.
+        ''' is left unchanged, and GetRow has cleared Valid, so False is returned.
         ''' </summary>
         Public Function GetRecord(_CountyNo As String) As Boolean
             Dim _dataRow As DataRow = GetRow(_CountyNo)
@@ -761,7 +761,7 @@ Namespace dbo
                         ' gets the shared Conn when there is no connection string; otherwise it
                         ' gets the connection string to open its own.
                         If ConnectionString.Equals("") Then
-                            _Row = New TaxLienMillages(Conn)
+                            _Row = New TaxLienMillages(Conn, Trans)
                         Else
                             _Row = New TaxLienMillages(ConnectionString)
                         End If

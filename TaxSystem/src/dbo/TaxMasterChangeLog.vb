@@ -361,7 +361,7 @@ Public Class TaxMasterChangeLog
 
 				For Each R As DataRow In Tbl.Rows
 					If ConnectionString.Equals("") Then
-						Tmp = New TaxMasterChangeLog(Conn)
+						Tmp = New TaxMasterChangeLog(Conn, Trans)
 					Else
 						Tmp = New TaxMasterChangeLog(ConnectionString)
 					End If

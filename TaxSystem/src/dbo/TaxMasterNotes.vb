@@ -211,7 +211,7 @@ Public Class TaxMasterNotes
 
 				For Each R As DataRow In Tbl.Rows
 					If ConnectionString.Equals("") Then
-						Tmp = New TaxMasterNotes(Conn)
+						Tmp = New TaxMasterNotes(Conn, Trans)
 					Else
 						Tmp = New TaxMasterNotes(ConnectionString)
 					End If

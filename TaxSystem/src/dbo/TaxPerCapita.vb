@@ -301,7 +301,7 @@ End Property
                     ' Each record gets its own object; with a connection string it opens its own
                     ' connection, otherwise it shares this one.
                     If ConnectionString.Equals("") Then
-                        Tmp = New TaxPerCapita(Me.Conn)
+                        Tmp = New TaxPerCapita(Me.Conn, Me.Trans)
                     Else
                         Tmp = New TaxPerCapita(ConnectionString)
                     End If

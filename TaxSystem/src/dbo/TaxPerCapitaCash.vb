@@ -307,7 +307,7 @@ Public Class TaxPerCapitaCash
         For Each row As DataRow In dt.Rows
           Dim rec As TaxPerCapitaCash
           If Me.ConnectionString.Equals("") Then
-            rec = New TaxPerCapitaCash(Me.Conn)
+            rec = New TaxPerCapitaCash(Me.Conn, Me.Trans)
           Else
             rec = New TaxPerCapitaCash(Me.ConnectionString)
           End If

@@ -525,9 +525,9 @@ Public Class TaxPerCapitaHead
             For Each R As DataRow In dt.Rows
                Dim rec As TaxPerCapitaHead
                ' Each result gets its own instance. With no connection string, it shares this
-               ' instance's connection but is not given Trans.
+               ' instance's connection and Trans.
                If ConnectionString.Equals("") Then
-                  rec = New TaxPerCapitaHead(Conn)
+                  rec = New TaxPerCapitaHead(Conn, Trans)
                Else
                   rec = New TaxPerCapitaHead(ConnectionString)
                End If

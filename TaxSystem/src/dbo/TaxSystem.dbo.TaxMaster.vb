@@ -951,10 +951,10 @@ Public Class TaxMaster
       If DT.Rows.Count > 0 Then
         For Each DR As DataRow In DT.Rows
           Dim Obj As TaxMaster
-          ' Each result gets its own TaxMaster on the same connection or connection string. Trans
-          ' is not passed on, so later operations on these objects run outside this transaction.
+          ' Each result gets its own TaxMaster on the same connection, with its Trans, or on the
+          ' same connection string.
           If ConnectionString.Equals("") Then
-            Obj = New TaxMaster(Conn)
+            Obj = New TaxMaster(Conn, Trans)
           Else
             Obj = New TaxMaster(ConnectionString)
           End If

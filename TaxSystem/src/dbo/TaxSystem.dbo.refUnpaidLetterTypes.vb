@@ -167,7 +167,7 @@ Public Class refUnpaidLetterTypes
 					' Each returned record reuses the caller's connection when no connection
 					' string is set. Otherwise it gets the connection string.
 					If ConnectionString.Equals("") Then
-						refUnpaidLetterTypes = New refUnpaidLetterTypes(Conn)
+						refUnpaidLetterTypes = New refUnpaidLetterTypes(Conn, Trans)
 					Else
 						refUnpaidLetterTypes = New refUnpaidLetterTypes(ConnectionString)
 					End If

@@ -155,7 +155,7 @@ Namespace dbo
 				If dt.Rows.Count > 0 Then
 					For Each dbrow In dt.Rows
 						If ConnectionString.Equals("") Then
-							rec = New TaxUnpaidLetters(Conn)
+							rec = New TaxUnpaidLetters(Conn, Trans)
 						Else
 							rec = New TaxUnpaidLetters(ConnectionString)
 						End If

@@ -284,7 +284,7 @@ Public Class TaxYears
         For Each dr As DataRow In DT.Rows
           Dim rec As TaxYears
           If ConnectionString.Equals("") Then
-            rec = New TaxYears(Conn)
+            rec = New TaxYears(Conn, Trans)
           Else
             rec = New TaxYears(ConnectionString)
           End If
