@@ -1,7 +1,7 @@
 ''' <summary>
 ''' The lien, year-begin and mid-year jobs on a fresh database opened the way TaxMenu opens it:
-''' the lien millage file, saving last year's payments, the data imports and their MonthLog
-''' counts, the backup and restore, and AVBround through Avb.
+''' the lien millage file and the lien file, saving last year's payments, the data imports and
+''' their MonthLog counts, the backup and restore, and AVBround through Avb.
 ''' </summary>
 Public Class YearEndTests
     Implements IDisposable
@@ -50,10 +50,11 @@ Public Class YearEndTests
     End Function
 
     ''' <summary>
-    ''' Runs a menu step's Click handler, answering its message boxes with the first button (Yes/OK)
-    ''' and the descriptor dialog with OK.
+    ''' Runs a menu step's Click handler, answering its message boxes with the first button (Yes/OK),
+    ''' the descriptor dialog and the county choice (its first county) with OK, the printer choice
+    ''' with reportFile and the save dialog with saveAs.
     ''' </summary>
-    Private Sub ClickAnswering(f As Windows.Forms.Form, handler As String, Optional e As EventArgs = Nothing)
+    Private Sub ClickAnswering(f As Windows.Forms.Form, handler As String, Optional e As EventArgs = Nothing, Optional reportFile As String = "", Optional saveAs As String = "")
         Dim t As New Windows.Forms.Timer With {.Interval = 50}
         AddHandler t.Tick,
             Sub()
@@ -61,8 +62,16 @@ Public Class YearEndTests
                     If TypeOf open Is YearBeginDescriptor Then
                         DirectCast(open, YearBeginDescriptor).descriptor.Text = "2025 TAXES"
                         DirectCast(open, YearBeginDescriptor).ok.PerformClick()
+                    ElseIf TypeOf open Is YearEndCountySelect Then
+                        DirectCast(open, YearEndCountySelect).ok.PerformClick()
+                    ElseIf TypeOf open Is SelectPrinter Then
+                        DirectCast(open, SelectPrinter).printToFile.Checked = True
+                        DirectCast(open, SelectPrinter).printToFileName.Text = reportFile
+                        DirectCast(open, SelectPrinter).ok.PerformClick()
                     ElseIf open.GetType().Name.Contains("MessageBox") Then
                         open.Controls.OfType(Of Windows.Forms.Button)().OrderBy(Function(b) b.Left).First().PerformClick()
+                    Else
+                        AnswerSaveDialog(open, saveAs)
                     End If
                 Next
             End Sub
@@ -196,30 +205,11 @@ Public Class YearEndTests
 
         Dim report As String = IO.Path.Combine(Folder, "ParcelsToLien.txt"), lienFile As String = IO.Path.Combine(Folder, "liens.txt")
         Dim f As New LienFile
-        Dim t As New Windows.Forms.Timer With {.Interval = 50}
-        AddHandler t.Tick,
-            Sub()
-                For Each open As Windows.Forms.Form In Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form)().ToList()
-                    If TypeOf open Is YearEndCountySelect Then
-                        DirectCast(open, YearEndCountySelect).county.SelectedValue = "2201"
-                        DirectCast(open, YearEndCountySelect).ok.PerformClick()
-                    ElseIf TypeOf open Is SelectPrinter Then
-                        DirectCast(open, SelectPrinter).printToFile.Checked = True
-                        DirectCast(open, SelectPrinter).printToFileName.Text = report
-                        DirectCast(open, SelectPrinter).ok.PerformClick()
-                    ElseIf open.GetType().Name.Contains("MessageBox") Then
-                        open.Controls.OfType(Of Windows.Forms.Button)().OrderBy(Function(b) b.Left).First().PerformClick()
-                    Else
-                        AnswerSaveDialog(open, lienFile)
-                    End If
-                Next
-            End Sub
-        t.Start()
         f.Show()
         f.cbt.Checked = True
         f.school.Checked = True
-        f.ok.PerformClick()
-        t.Dispose()
+        ' The county choice lists 2201 first.
+        ClickAnswering(f, "ok_Click", reportFile:=report, saveAs:=lienFile)
         f.Dispose()
 
         ' County 2201's parcel and the one without a county (taken as the first county), not 2202's.
