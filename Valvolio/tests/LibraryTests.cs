@@ -2,6 +2,7 @@ using System.Drawing;
 using System.Drawing.Imaging;
 using System.IO;
 using System.Linq;
+using System.Reflection;
 using System.Text;
 using System.Threading;
 using System.Windows.Forms;
@@ -105,6 +106,16 @@ public class LibraryTests
         Color silver = result.GetPixel(5, 75);
         Assert.True(silver.B > silver.R, silver.ToString());
         Assert.True(morph.ticks > 0);
+
+        // The worker threads are background threads, so a morph never disposed does not keep the process alive.
+        ColorMorphImage threaded = new ColorMorphImage(1);
+        threaded.Zones.Add(zone);
+        threaded.SourceImage = flag;
+        threaded.GetResultImage();
+        Thread[] workers = (Thread[])typeof(ColorMorphImage).GetField("threads", BindingFlags.NonPublic | BindingFlags.Instance).GetValue(threaded);
+        bool background = workers[0].IsBackground;
+        threaded.Dispose();
+        Assert.True(background);
     }
 
     [Fact]

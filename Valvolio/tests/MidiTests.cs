@@ -154,5 +154,11 @@ public class MidiTests
         Thread.Sleep(100);
         Assert.InRange(song.Position, 0, 1000);
         song.Stop();
+
+        // A pending handler that cancels stops the playing.
+        song.PlayPending += (s, e) => e.Cancelled = true;
+        song.Play();
+        Thread.Sleep(200);
+        Assert.False(song.Playing);
     }
 }

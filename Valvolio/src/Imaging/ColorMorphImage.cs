@@ -174,6 +174,7 @@ namespace Valvolio.Imaging
                             {
                                 threads[i] = new Thread(new ParameterizedThreadStart(processImageRegion));
                                 threads[i].Priority = ThreadPriority.AboveNormal;
+                                threads[i].IsBackground = true;
                                 threadRegions[i] = new ImageRegion(srcImage, ypos, height);
                                 threads[i].Start(threadRegions[i]);
                             }

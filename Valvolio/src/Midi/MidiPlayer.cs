@@ -246,7 +246,7 @@ namespace Valvolio.Midi {
 			if (handler != null) {
 				MidiPlayerEventArgs progArgs = new MidiPlayerEventArgs(Position, Length);
 				handler(this, progArgs);
-				if (progArgs.Cancelled) onCancelled();
+				if (progArgs.Cancelled) Stop();
 			}
 		}
 		private void onPending(List<MidiMessage> msgList) {
@@ -255,7 +255,7 @@ namespace Valvolio.Midi {
 				MidiPlayerEventArgs pendArgs = new MidiPlayerEventArgs();
 				pendArgs.Messages = msgList;
 				handler(this, pendArgs);
-				if (pendArgs.Cancelled) onCancelled();
+				if (pendArgs.Cancelled) Stop();
 			}
 		}
 		private void onComplete() {
